@@ -1,0 +1,48 @@
+namespace Esprit
+{
+    using System;
+    using System.Collections;
+    using System.ComponentModel.Design;
+    using System.Runtime.InteropServices;
+    using System.Runtime.InteropServices.CustomMarshalers;
+    using System.Runtime.CompilerServices;
+    
+    
+    /// <summary>
+    /// Dual COM collection; GUID and DispIds must match the type library for calls to bind.
+    /// </summary>
+    [ComImport()]
+    [Guid("9098CCF7-8A0C-4F9D-8276-644BA9112216")]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual | TypeLibTypeFlags.FNonExtensible)]
+    public interface ICustomMachineAxes : System.Collections.IEnumerable
+    {
+        
+        /// <summary>
+        /// Takes no arguments; the new axis is returned for the caller to set up.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(1)]
+        [return : MarshalAs(UnmanagedType.Interface)]
+        CustomMachineAxis Add();
+
+        /// <summary>
+        /// Index is a VARIANT, so the accepted key kinds are up to the COM side; DispId 2 is not
+        /// declared.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(3)]
+        void Remove(
+                        [In()]
+                        [MarshalAs(UnmanagedType.Struct)]
+                        object Index);
+
+        /// <summary>
+        /// Enumerator at DispId -4, wrapped by the custom marshaler so foreach works.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(-4)]
+        [TypeLibFunc(TypeLibFuncFlags.FRestricted)]
+        [return : MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
+        new System.Collections.IEnumerator GetEnumerator();
+    }
+}

@@ -1,0 +1,78 @@
+namespace Esprit
+{
+    using EspritGeometryBase;
+    using Marshal = System.Runtime.InteropServices.Marshal;
+    using System;
+    using System.Diagnostics.CodeAnalysis;
+    using System.Runtime.CompilerServices;
+    using System.Runtime.InteropServices;
+
+
+    /// <summary>
+    /// Wrapper for a single work coordinate system; plane data moves as the ESPPLANE struct or as a
+    /// raw array of doubles.
+    /// </summary>
+    [Guid("E2F02809-1AD9-4EC9-9C4F-3B386CC77ED6")]
+    [ClassInterface(ClassInterfaceType.None)]
+    [ComImport]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
+    public class WorkCoordinateClass : IWorkCoordinate,
+                                       WorkCoordinate
+    {
+
+        #region Methods (6) 
+
+        [DispId(25)]
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern void FireProgrammableEvent();
+        
+        [DispId(113)]
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern void Activate();
+        
+        /// <summary>
+        /// The array is an output buffer with SizeConst 15, so the caller should supply exactly 15
+        /// doubles.
+        /// </summary>
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
+        [DispId(0x6003000C)]
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern void GetElement([Out, MarshalAs(UnmanagedType.LPArray, SizeParamIndex=0, SizeConst=15)] double[] Ele);
+
+        [DispId(115)]
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern void Save([In, MarshalAs(UnmanagedType.BStr)] string File);
+        
+        /// <summary>
+        /// Mirrors GetElement; 15 doubles are marshaled from the caller's array into the coordinate
+        /// system.
+        /// </summary>
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
+        [DispId(0x6003000D)]
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern void SetElement([In, MarshalAs(UnmanagedType.LPArray, SizeParamIndex=0, SizeConst=15)] double[] Ele);
+
+        /// <summary>
+        /// Setter and getter share DispId 0x74 because COM models WorkPlane as a single property
+        /// with put and get accessors.
+        /// </summary>
+        [DispId(0x74)]
+        [SpecialName]
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern void set_WorkPlane([In] ref ESPPLANE pVal);
+        #endregion Methods 
+
+        #region Properties (1) 
+
+        /// <summary>
+        /// Returns the struct by value, so changing the result has no effect until it is passed
+        /// back through set_WorkPlane.
+        /// </summary>
+        [DispId(0x74)]
+        [SpecialName]
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public virtual extern ESPPLANE get_WorkPlane();
+        #endregion Properties 
+
+    }
+}
