@@ -14,7 +14,7 @@ namespace EspritCommands
     /// only fixes the signatures and the order of the members.
     /// </summary>
     [ClassInterface(ClassInterfaceType.None), ComSourceInterfaces("EspritCommands._IAddInEvents\0\0"), DefaultMember("AddCommand"), Guid("75A51AC3-2722-40B7-9D6D-ADB06420A40D"), ComImport, TypeLibType((short) 2)]
-    public class AddInClass : IAddIn, AddIn, _IAddInEvents_Event, IAddInServer
+    public partial class AddInClass : IAddIn, AddIn, _IAddInEvents_Event, IAddInServer
     {
         /// <summary>
         /// Cookie and UserId here have the same names as the first two arguments of every event in
@@ -139,77 +139,206 @@ namespace EspritCommands
         private IConnectionPoint m_ConnectionPoint = null;
         private IConnectionPointContainer m_ConnectionPointContainer = null;
 
-        public void add_OnCommand(_IAddInEvents_OnCommandEventHandler eventHandler)
+        public event _IAddInEvents_OnCommandEventHandler OnCommand
         {
-            // Locking on this instance makes add and remove run one at a time. The sink list and
-            // the connection point therefore always change together.
-            Monitor.Enter(this);
-            try
+            add
             {
-                // Init runs lazily on the first subscription. It runs again after the last sink is
-                // removed, because removal sets the connection point back to null.
-                if (this.m_ConnectionPoint == null)
+                // Locking on this instance makes add and remove run one at a time. The sink list and
+                // the connection point therefore always change together.
+                Monitor.Enter(this);
+                try
                 {
-                    this.Init();
+                    // Init runs lazily on the first subscription. It runs again after the last sink is
+                    // removed, because removal sets the connection point back to null.
+                    if (this.m_ConnectionPoint == null)
+                    {
+                        this.Init();
+                    }
+                    // Each subscription gets its own sink helper and its own Advise cookie. The same
+                    // handler added twice is advised twice and needs two removals.
+                    _IAddInEvents_SinkHelper delegateHelper = new _IAddInEvents_SinkHelper();
+                    int num = 0;
+                    this.m_ConnectionPoint.Advise(delegateHelper, out num);
+                    // The cookie returned by Advise is kept so Unadvise can detach exactly this helper
+                    // and no other.
+                    delegateHelper.m_dwCookie = num;
+                    delegateHelper.m_OnCommandDelegate = value;
+                    this.m_aEventSinkHelpers.Add(delegateHelper);
                 }
-                // Each subscription gets its own sink helper and its own Advise cookie. The same
-                // handler added twice is advised twice and needs two removals.
-                _IAddInEvents_SinkHelper delegateHelper = new _IAddInEvents_SinkHelper();
-                int num = 0;
-                this.m_ConnectionPoint.Advise(delegateHelper, out num);
-                // The cookie returned by Advise is kept so Unadvise can detach exactly this helper
-                // and no other.
-                delegateHelper.m_dwCookie = num;
-                delegateHelper.m_OnCommandDelegate = eventHandler;
-                this.m_aEventSinkHelpers.Add(delegateHelper);
+                finally
+                {
+                    Monitor.Exit(this);
+                }
             }
-            finally
+            remove
             {
-                Monitor.Exit(this);
+                Monitor.Enter(this);
+                try
+                {
+                    // A null list means no sink is attached. Removal is then a no-op, as it is for a
+                    // handler that was never added.
+                    if (this.m_aEventSinkHelpers != null)
+                    {
+                        int count = this.m_aEventSinkHelpers.Count;
+                        int num2 = 0;
+                        if (0 < count)
+                        {
+                            do
+                            {
+                                _IAddInEvents_SinkHelper helper = (_IAddInEvents_SinkHelper) this.m_aEventSinkHelpers[num2];
+                                // Only the first matching helper is removed, matched by delegate
+                                // equality. The loop breaks right after RemoveAt, so the index shift
+                                // that RemoveAt causes never matters.
+                                if ((helper.m_OnCommandDelegate != null) && (helper.m_OnCommandDelegate.Equals(value) == true))
+                                {
+                                    this.m_aEventSinkHelpers.RemoveAt(num2);
+                                    this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+                                    // count was read before RemoveAt, so count <= 1 means the list has
+                                    // just become empty. The connection point is then released and
+                                    // both fields set to null, so the next add goes through Init
+                                    // again.
+                                    if (count <= 1)
+                                    {
+                                        Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                        this.m_ConnectionPoint = null;
+                                        this.m_aEventSinkHelpers = null;
+                                    }
+                                    break;
+                                }
+                                num2++;
+                            }
+                            while (num2 < count);
+                        }
+                    }
+                }
+                finally
+                {
+                    Monitor.Exit(this);
+                }
             }
         }
 
-        public void add_OnCommandUI(_IAddInEvents_OnCommandUIEventHandler eventHandler)
+        public event _IAddInEvents_OnCommandUIEventHandler OnCommandUI
         {
-            Monitor.Enter(this);
-            try
+            add
             {
-                if (this.m_ConnectionPoint == null)
+                Monitor.Enter(this);
+                try
                 {
-                    this.Init();
+                    if (this.m_ConnectionPoint == null)
+                    {
+                        this.Init();
+                    }
+                    _IAddInEvents_SinkHelper delegateHelper = new _IAddInEvents_SinkHelper();
+                    int num = 0;
+                    this.m_ConnectionPoint.Advise(delegateHelper, out num);
+                    delegateHelper.m_dwCookie = num;
+                    delegateHelper.m_OnCommandUIDelegate = value;
+                    this.m_aEventSinkHelpers.Add(delegateHelper);
                 }
-                _IAddInEvents_SinkHelper delegateHelper = new _IAddInEvents_SinkHelper();
-                int num = 0;
-                this.m_ConnectionPoint.Advise(delegateHelper, out num);
-                delegateHelper.m_dwCookie = num;
-                delegateHelper.m_OnCommandUIDelegate = eventHandler;
-                this.m_aEventSinkHelpers.Add(delegateHelper);
+                finally
+                {
+                    Monitor.Exit(this);
+                }
             }
-            finally
+            remove
             {
-                Monitor.Exit(this);
+                Monitor.Enter(this);
+                try
+                {
+                    if (this.m_aEventSinkHelpers != null)
+                    {
+                        int count = this.m_aEventSinkHelpers.Count;
+                        int num2 = 0;
+                        if (0 < count)
+                        {
+                            do
+                            {
+                                _IAddInEvents_SinkHelper helper = (_IAddInEvents_SinkHelper) this.m_aEventSinkHelpers[num2];
+                                if ((helper.m_OnCommandUIDelegate != null) && (helper.m_OnCommandUIDelegate.Equals(value) == true))
+                                {
+                                    this.m_aEventSinkHelpers.RemoveAt(num2);
+                                    this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+                                    if (count <= 1)
+                                    {
+                                        Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                        this.m_ConnectionPoint = null;
+                                        this.m_aEventSinkHelpers = null;
+                                    }
+                                    break;
+                                }
+                                num2++;
+                            }
+                            while (num2 < count);
+                        }
+                    }
+                }
+                finally
+                {
+                    Monitor.Exit(this);
+                }
             }
         }
 
-        public void add_OnContextHelp(_IAddInEvents_OnContextHelpEventHandler eventHandler)
+        public event _IAddInEvents_OnContextHelpEventHandler OnContextHelp
         {
-            Monitor.Enter(this);
-            try
+            add
             {
-                if (this.m_ConnectionPoint == null)
+                Monitor.Enter(this);
+                try
                 {
-                    this.Init();
+                    if (this.m_ConnectionPoint == null)
+                    {
+                        this.Init();
+                    }
+                    _IAddInEvents_SinkHelper delegateHelper = new _IAddInEvents_SinkHelper();
+                    int num = 0;
+                    this.m_ConnectionPoint.Advise(delegateHelper, out num);
+                    delegateHelper.m_dwCookie = num;
+                    delegateHelper.m_OnContextHelpDelegate = value;
+                    this.m_aEventSinkHelpers.Add(delegateHelper);
                 }
-                _IAddInEvents_SinkHelper delegateHelper = new _IAddInEvents_SinkHelper();
-                int num = 0;
-                this.m_ConnectionPoint.Advise(delegateHelper, out num);
-                delegateHelper.m_dwCookie = num;
-                delegateHelper.m_OnContextHelpDelegate = eventHandler;
-                this.m_aEventSinkHelpers.Add(delegateHelper);
+                finally
+                {
+                    Monitor.Exit(this);
+                }
             }
-            finally
+            remove
             {
-                Monitor.Exit(this);
+                Monitor.Enter(this);
+                try
+                {
+                    if (this.m_aEventSinkHelpers != null)
+                    {
+                        int count = this.m_aEventSinkHelpers.Count;
+                        int num2 = 0;
+                        if (0 < count)
+                        {
+                            do
+                            {
+                                _IAddInEvents_SinkHelper helper = (_IAddInEvents_SinkHelper) this.m_aEventSinkHelpers[num2];
+                                if ((helper.m_OnContextHelpDelegate != null) && (helper.m_OnContextHelpDelegate.Equals(value) == true))
+                                {
+                                    this.m_aEventSinkHelpers.RemoveAt(num2);
+                                    this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+                                    if (count <= 1)
+                                    {
+                                        Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                        this.m_ConnectionPoint = null;
+                                        this.m_aEventSinkHelpers = null;
+                                    }
+                                    break;
+                                }
+                                num2++;
+                            }
+                            while (num2 < count);
+                        }
+                    }
+                }
+                finally
+                {
+                    Monitor.Exit(this);
+                }
             }
         }
 
@@ -235,129 +364,6 @@ namespace EspritCommands
             this.m_ConnectionPointContainer.FindConnectionPoint(ref riid, out ppCP);
             this.m_ConnectionPoint = (IConnectionPoint) ppCP;
             this.m_aEventSinkHelpers = new ArrayList();
-        }
-
-        public void remove_OnCommand(_IAddInEvents_OnCommandEventHandler eventHandler)
-        {
-            Monitor.Enter(this);
-            try
-            {
-                // A null list means no sink is attached. Removal is then a no-op, as it is for a
-                // handler that was never added.
-                if (this.m_aEventSinkHelpers != null)
-                {
-                    int count = this.m_aEventSinkHelpers.Count;
-                    int num2 = 0;
-                    if (0 < count)
-                    {
-                        do
-                        {
-                            _IAddInEvents_SinkHelper helper = (_IAddInEvents_SinkHelper) this.m_aEventSinkHelpers[num2];
-                            // Only the first matching helper is removed, matched by delegate
-                            // equality. The loop breaks right after RemoveAt, so the index shift
-                            // that RemoveAt causes never matters.
-                            if ((helper.m_OnCommandDelegate != null) && (helper.m_OnCommandDelegate.Equals(eventHandler) == true))
-                            {
-                                this.m_aEventSinkHelpers.RemoveAt(num2);
-                                this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-                                // count was read before RemoveAt, so count <= 1 means the list has
-                                // just become empty. The connection point is then released and
-                                // both fields set to null, so the next add goes through Init
-                                // again.
-                                if (count <= 1)
-                                {
-                                    Marshal.ReleaseComObject(this.m_ConnectionPoint);
-                                    this.m_ConnectionPoint = null;
-                                    this.m_aEventSinkHelpers = null;
-                                }
-                                break;
-                            }
-                            num2++;
-                        }
-                        while (num2 < count);
-                    }
-                }
-            }
-            finally
-            {
-                Monitor.Exit(this);
-            }
-        }
-
-        public void remove_OnCommandUI(_IAddInEvents_OnCommandUIEventHandler eventHandler)
-        {
-            Monitor.Enter(this);
-            try
-            {
-                if (this.m_aEventSinkHelpers != null)
-                {
-                    int count = this.m_aEventSinkHelpers.Count;
-                    int num2 = 0;
-                    if (0 < count)
-                    {
-                        do
-                        {
-                            _IAddInEvents_SinkHelper helper = (_IAddInEvents_SinkHelper) this.m_aEventSinkHelpers[num2];
-                            if ((helper.m_OnCommandUIDelegate != null) && (helper.m_OnCommandUIDelegate.Equals(eventHandler) == true))
-                            {
-                                this.m_aEventSinkHelpers.RemoveAt(num2);
-                                this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-                                if (count <= 1)
-                                {
-                                    Marshal.ReleaseComObject(this.m_ConnectionPoint);
-                                    this.m_ConnectionPoint = null;
-                                    this.m_aEventSinkHelpers = null;
-                                }
-                                break;
-                            }
-                            num2++;
-                        }
-                        while (num2 < count);
-                    }
-                }
-            }
-            finally
-            {
-                Monitor.Exit(this);
-            }
-        }
-
-        public void remove_OnContextHelp(_IAddInEvents_OnContextHelpEventHandler eventHandler)
-        {
-            Monitor.Enter(this);
-            try
-            {
-                if (this.m_aEventSinkHelpers != null)
-                {
-                    int count = this.m_aEventSinkHelpers.Count;
-                    int num2 = 0;
-                    if (0 < count)
-                    {
-                        do
-                        {
-                            _IAddInEvents_SinkHelper helper = (_IAddInEvents_SinkHelper) this.m_aEventSinkHelpers[num2];
-                            if ((helper.m_OnContextHelpDelegate != null) && (helper.m_OnContextHelpDelegate.Equals(eventHandler) == true))
-                            {
-                                this.m_aEventSinkHelpers.RemoveAt(num2);
-                                this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-                                if (count <= 1)
-                                {
-                                    Marshal.ReleaseComObject(this.m_ConnectionPoint);
-                                    this.m_ConnectionPoint = null;
-                                    this.m_aEventSinkHelpers = null;
-                                }
-                                break;
-                            }
-                            num2++;
-                        }
-                        while (num2 < count);
-                    }
-                }
-            }
-            finally
-            {
-                Monitor.Exit(this);
-            }
         }
 
         public void Dispose()
