@@ -90,7 +90,7 @@ namespace EspritTools
     /// Turns .NET event subscriptions into connection-point Advise and Unadvise calls on the COM
     /// source. One helper and one cookie are kept per subscribed handler.
     /// </summary>
-    internal sealed class _IToolEvents_EventProvider : _IToolEvents_Event, System.IDisposable
+    internal sealed partial class _IToolEvents_EventProvider : _IToolEvents_Event, System.IDisposable
     {
         /// <summary>
         /// Set once by the constructor. Init uses it to look the connection point up again after
@@ -131,68 +131,70 @@ namespace EspritTools
         /// Each added handler gets its own helper and its own Advise. The same handler added twice
         /// is called twice per event.
         /// </summary>
-        public void add_OnCreate(global::EspritTools._IToolEvents_OnCreateEventHandler handler)
+        public event global::EspritTools._IToolEvents_OnCreateEventHandler OnCreate
         {
-            // All add_ and remove_ methods lock the same object, so the list, the connection point
-            // and Init never change under each other.
-            lock (this)
+            add
             {
-                if ((this.m_ConnectionPoint == null)) 
+                // All add_ and remove_ methods lock the same object, so the list, the connection point
+                // and Init never change under each other.
+                lock (this)
                 {
-                    this.Init();
-                }
-                global::EspritTools._IToolEvents_SinkHelper tmpSinkHelper = new global::EspritTools._IToolEvents_SinkHelper();
-                int dwCookie;
-                // Advise runs before the helper is stored. If it throws, nothing was added to the
-                // list, so no stale cookie is left to unadvise.
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out dwCookie);
-                // The cookie is the only key Unadvise accepts. Without it the helper could never
-                // be detached.
-                tmpSinkHelper.m_dwCookie = dwCookie;
-                tmpSinkHelper.m_OnCreateDelegate = handler;
-                // The list is the only place remove_ can find the helper and its cookie again.
-                this.m_aEventSinkHelpers.Add(tmpSinkHelper);
-            }
-        }
-        
-        /// <summary>
-        /// Removes only the first matching helper, so a handler added twice needs two removals. An
-        /// unknown handler, or a call before any add (list null), does nothing.
-        /// </summary>
-        public void remove_OnCreate(global::EspritTools._IToolEvents_OnCreateEventHandler handler)
-        {
-            lock (this)
-            {
-                if ((this.m_aEventSinkHelpers != null)) 
-                {
-                    int cnt = this.m_aEventSinkHelpers.Count;
-                    for (int i = 0; (i < cnt); i = (i + 1))
+                    if ((this.m_ConnectionPoint == null)) 
                     {
-                        global::EspritTools._IToolEvents_SinkHelper tmpSinkHelper = ((global::EspritTools._IToolEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
-                        // Helpers advised for other event kinds hold null here and are skipped.
-                        // Delegate equality compares target and method, so a fresh delegate built
-                        // from the same method on the same object still matches.
-                        if ((((tmpSinkHelper.m_OnCreateDelegate != null) && tmpSinkHelper.m_OnCreateDelegate.Equals(handler))))
+                        this.Init();
+                    }
+                    global::EspritTools._IToolEvents_SinkHelper tmpSinkHelper = new global::EspritTools._IToolEvents_SinkHelper();
+                    int dwCookie;
+                    // Advise runs before the helper is stored. If it throws, nothing was added to the
+                    // list, so no stale cookie is left to unadvise.
+                    this.m_ConnectionPoint.Advise(tmpSinkHelper, out dwCookie);
+                    // The cookie is the only key Unadvise accepts. Without it the helper could never
+                    // be detached.
+                    tmpSinkHelper.m_dwCookie = dwCookie;
+                    tmpSinkHelper.m_OnCreateDelegate = value;
+                    // The list is the only place remove_ can find the helper and its cookie again.
+                    this.m_aEventSinkHelpers.Add(tmpSinkHelper);
+                }
+            }
+            /// <summary>
+            /// Removes only the first matching helper, so a handler added twice needs two removals. An
+            /// unknown handler, or a call before any add (list null), does nothing.
+            /// </summary>
+            remove
+            {
+                lock (this)
+                {
+                    if ((this.m_aEventSinkHelpers != null)) 
+                    {
+                        int cnt = this.m_aEventSinkHelpers.Count;
+                        for (int i = 0; (i < cnt); i = (i + 1))
                         {
-                            // The helper leaves the list before Unadvise runs. If Unadvise throws,
-                            // the helper is already gone and cannot be unadvised again through
-                            // this list.
-                            this.m_aEventSinkHelpers.RemoveAt(i);
-                            this.m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
-                            // cnt was read before RemoveAt, so 1 means the list is now empty for
-                            // all four event kinds together, not just for this one. The connection
-                            // point is then released and both fields cleared, so the next add_
-                            // call runs Init again.
-                            if ((cnt == 1))
+                            global::EspritTools._IToolEvents_SinkHelper tmpSinkHelper = ((global::EspritTools._IToolEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
+                            // Helpers advised for other event kinds hold null here and are skipped.
+                            // Delegate equality compares target and method, so a fresh delegate built
+                            // from the same method on the same object still matches.
+                            if ((((tmpSinkHelper.m_OnCreateDelegate != null) && tmpSinkHelper.m_OnCreateDelegate.Equals(value))))
                             {
-                                global::System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
-                                this.m_ConnectionPoint = null;
-                                this.m_aEventSinkHelpers = null;
+                                // The helper leaves the list before Unadvise runs. If Unadvise throws,
+                                // the helper is already gone and cannot be unadvised again through
+                                // this list.
+                                this.m_aEventSinkHelpers.RemoveAt(i);
+                                this.m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
+                                // cnt was read before RemoveAt, so 1 means the list is now empty for
+                                // all four event kinds together, not just for this one. The connection
+                                // point is then released and both fields cleared, so the next add_
+                                // call runs Init again.
+                                if ((cnt == 1))
+                                {
+                                    global::System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                    this.m_ConnectionPoint = null;
+                                    this.m_aEventSinkHelpers = null;
+                                }
+                                // Leaving the loop is required. RemoveAt shifted later items down and
+                                // cnt is now one too high, so going on could index past the end. It
+                                // also keeps the rule of one removal per call.
+                                break;
                             }
-                            // Leaving the loop is required. RemoveAt shifted later items down and
-                            // cnt is now one too high, so going on could index past the end. It
-                            // also keeps the rule of one removal per call.
-                            break;
                         }
                     }
                 }
@@ -202,47 +204,49 @@ namespace EspritTools
         /// <summary>
         /// Same steps as add_OnCreate, but only m_OnModifyDelegate is set.
         /// </summary>
-        public void add_OnModify(global::EspritTools._IToolEvents_OnModifyEventHandler handler)
+        public event global::EspritTools._IToolEvents_OnModifyEventHandler OnModify
         {
-            lock (this)
+            add
             {
-                if ((this.m_ConnectionPoint == null)) 
+                lock (this)
                 {
-                    this.Init();
-                }
-                global::EspritTools._IToolEvents_SinkHelper tmpSinkHelper = new global::EspritTools._IToolEvents_SinkHelper();
-                int dwCookie;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out dwCookie);
-                tmpSinkHelper.m_dwCookie = dwCookie;
-                tmpSinkHelper.m_OnModifyDelegate = handler;
-                this.m_aEventSinkHelpers.Add(tmpSinkHelper);
-            }
-        }
-        
-        /// <summary>
-        /// Same steps and rules as remove_OnCreate, matching on m_OnModifyDelegate.
-        /// </summary>
-        public void remove_OnModify(global::EspritTools._IToolEvents_OnModifyEventHandler handler)
-        {
-            lock (this)
-            {
-                if ((this.m_aEventSinkHelpers != null)) 
-                {
-                    int cnt = this.m_aEventSinkHelpers.Count;
-                    for (int i = 0; (i < cnt); i = (i + 1))
+                    if ((this.m_ConnectionPoint == null)) 
                     {
-                        global::EspritTools._IToolEvents_SinkHelper tmpSinkHelper = ((global::EspritTools._IToolEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
-                        if ((((tmpSinkHelper.m_OnModifyDelegate != null) && tmpSinkHelper.m_OnModifyDelegate.Equals(handler))))
+                        this.Init();
+                    }
+                    global::EspritTools._IToolEvents_SinkHelper tmpSinkHelper = new global::EspritTools._IToolEvents_SinkHelper();
+                    int dwCookie;
+                    this.m_ConnectionPoint.Advise(tmpSinkHelper, out dwCookie);
+                    tmpSinkHelper.m_dwCookie = dwCookie;
+                    tmpSinkHelper.m_OnModifyDelegate = value;
+                    this.m_aEventSinkHelpers.Add(tmpSinkHelper);
+                }
+            }
+            /// <summary>
+            /// Same steps and rules as remove_OnCreate, matching on m_OnModifyDelegate.
+            /// </summary>
+            remove
+            {
+                lock (this)
+                {
+                    if ((this.m_aEventSinkHelpers != null)) 
+                    {
+                        int cnt = this.m_aEventSinkHelpers.Count;
+                        for (int i = 0; (i < cnt); i = (i + 1))
                         {
-                            this.m_aEventSinkHelpers.RemoveAt(i);
-                            this.m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
-                            if ((cnt == 1))
+                            global::EspritTools._IToolEvents_SinkHelper tmpSinkHelper = ((global::EspritTools._IToolEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
+                            if ((((tmpSinkHelper.m_OnModifyDelegate != null) && tmpSinkHelper.m_OnModifyDelegate.Equals(value))))
                             {
-                                global::System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
-                                this.m_ConnectionPoint = null;
-                                this.m_aEventSinkHelpers = null;
+                                this.m_aEventSinkHelpers.RemoveAt(i);
+                                this.m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
+                                if ((cnt == 1))
+                                {
+                                    global::System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                    this.m_ConnectionPoint = null;
+                                    this.m_aEventSinkHelpers = null;
+                                }
+                                break;
                             }
-                            break;
                         }
                     }
                 }
@@ -252,47 +256,49 @@ namespace EspritTools
         /// <summary>
         /// Same steps as add_OnCreate, but only m_OnDeleteDelegate is set.
         /// </summary>
-        public void add_OnDelete(global::EspritTools._IToolEvents_OnDeleteEventHandler handler)
+        public event global::EspritTools._IToolEvents_OnDeleteEventHandler OnDelete
         {
-            lock (this)
+            add
             {
-                if ((this.m_ConnectionPoint == null)) 
+                lock (this)
                 {
-                    this.Init();
-                }
-                global::EspritTools._IToolEvents_SinkHelper tmpSinkHelper = new global::EspritTools._IToolEvents_SinkHelper();
-                int dwCookie;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out dwCookie);
-                tmpSinkHelper.m_dwCookie = dwCookie;
-                tmpSinkHelper.m_OnDeleteDelegate = handler;
-                this.m_aEventSinkHelpers.Add(tmpSinkHelper);
-            }
-        }
-        
-        /// <summary>
-        /// Same steps and rules as remove_OnCreate, matching on m_OnDeleteDelegate.
-        /// </summary>
-        public void remove_OnDelete(global::EspritTools._IToolEvents_OnDeleteEventHandler handler)
-        {
-            lock (this)
-            {
-                if ((this.m_aEventSinkHelpers != null)) 
-                {
-                    int cnt = this.m_aEventSinkHelpers.Count;
-                    for (int i = 0; (i < cnt); i = (i + 1))
+                    if ((this.m_ConnectionPoint == null)) 
                     {
-                        global::EspritTools._IToolEvents_SinkHelper tmpSinkHelper = ((global::EspritTools._IToolEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
-                        if ((((tmpSinkHelper.m_OnDeleteDelegate != null) && tmpSinkHelper.m_OnDeleteDelegate.Equals(handler))))
+                        this.Init();
+                    }
+                    global::EspritTools._IToolEvents_SinkHelper tmpSinkHelper = new global::EspritTools._IToolEvents_SinkHelper();
+                    int dwCookie;
+                    this.m_ConnectionPoint.Advise(tmpSinkHelper, out dwCookie);
+                    tmpSinkHelper.m_dwCookie = dwCookie;
+                    tmpSinkHelper.m_OnDeleteDelegate = value;
+                    this.m_aEventSinkHelpers.Add(tmpSinkHelper);
+                }
+            }
+            /// <summary>
+            /// Same steps and rules as remove_OnCreate, matching on m_OnDeleteDelegate.
+            /// </summary>
+            remove
+            {
+                lock (this)
+                {
+                    if ((this.m_aEventSinkHelpers != null)) 
+                    {
+                        int cnt = this.m_aEventSinkHelpers.Count;
+                        for (int i = 0; (i < cnt); i = (i + 1))
                         {
-                            this.m_aEventSinkHelpers.RemoveAt(i);
-                            this.m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
-                            if ((cnt == 1))
+                            global::EspritTools._IToolEvents_SinkHelper tmpSinkHelper = ((global::EspritTools._IToolEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
+                            if ((((tmpSinkHelper.m_OnDeleteDelegate != null) && tmpSinkHelper.m_OnDeleteDelegate.Equals(value))))
                             {
-                                global::System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
-                                this.m_ConnectionPoint = null;
-                                this.m_aEventSinkHelpers = null;
+                                this.m_aEventSinkHelpers.RemoveAt(i);
+                                this.m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
+                                if ((cnt == 1))
+                                {
+                                    global::System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                    this.m_ConnectionPoint = null;
+                                    this.m_aEventSinkHelpers = null;
+                                }
+                                break;
                             }
-                            break;
                         }
                     }
                 }
@@ -302,53 +308,55 @@ namespace EspritTools
         /// <summary>
         /// Same steps as add_OnCreate, but only m_OnReorderDelegate is set.
         /// </summary>
-        public void add_OnReorder(global::EspritTools._IToolEvents_OnReorderEventHandler handler)
+        public event global::EspritTools._IToolEvents_OnReorderEventHandler OnReorder
         {
-            lock (this)
+            add
             {
-                if ((this.m_ConnectionPoint == null)) 
+                lock (this)
                 {
-                    this.Init();
-                }
-                global::EspritTools._IToolEvents_SinkHelper tmpSinkHelper = new global::EspritTools._IToolEvents_SinkHelper();
-                int dwCookie;
-                this.m_ConnectionPoint.Advise(tmpSinkHelper, out dwCookie);
-                tmpSinkHelper.m_dwCookie = dwCookie;
-                tmpSinkHelper.m_OnReorderDelegate = handler;
-                this.m_aEventSinkHelpers.Add(tmpSinkHelper);
-            }
-        }
-        
-        /// <summary>
-        /// Same steps and rules as remove_OnCreate, matching on m_OnReorderDelegate.
-        /// </summary>
-        public void remove_OnReorder(global::EspritTools._IToolEvents_OnReorderEventHandler handler)
-        {
-            lock (this)
-            {
-                if ((this.m_aEventSinkHelpers != null)) 
-                {
-                    int cnt = this.m_aEventSinkHelpers.Count;
-                    for (int i = 0; (i < cnt); i = (i + 1))
+                    if ((this.m_ConnectionPoint == null)) 
                     {
-                        global::EspritTools._IToolEvents_SinkHelper tmpSinkHelper = ((global::EspritTools._IToolEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
-                        if ((((tmpSinkHelper.m_OnReorderDelegate != null) && tmpSinkHelper.m_OnReorderDelegate.Equals(handler))))
+                        this.Init();
+                    }
+                    global::EspritTools._IToolEvents_SinkHelper tmpSinkHelper = new global::EspritTools._IToolEvents_SinkHelper();
+                    int dwCookie;
+                    this.m_ConnectionPoint.Advise(tmpSinkHelper, out dwCookie);
+                    tmpSinkHelper.m_dwCookie = dwCookie;
+                    tmpSinkHelper.m_OnReorderDelegate = value;
+                    this.m_aEventSinkHelpers.Add(tmpSinkHelper);
+                }
+            }
+            /// <summary>
+            /// Same steps and rules as remove_OnCreate, matching on m_OnReorderDelegate.
+            /// </summary>
+            remove
+            {
+                lock (this)
+                {
+                    if ((this.m_aEventSinkHelpers != null)) 
+                    {
+                        int cnt = this.m_aEventSinkHelpers.Count;
+                        for (int i = 0; (i < cnt); i = (i + 1))
                         {
-                            this.m_aEventSinkHelpers.RemoveAt(i);
-                            this.m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
-                            if ((cnt == 1))
+                            global::EspritTools._IToolEvents_SinkHelper tmpSinkHelper = ((global::EspritTools._IToolEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
+                            if ((((tmpSinkHelper.m_OnReorderDelegate != null) && tmpSinkHelper.m_OnReorderDelegate.Equals(value))))
                             {
-                                global::System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
-                                this.m_ConnectionPoint = null;
-                                this.m_aEventSinkHelpers = null;
+                                this.m_aEventSinkHelpers.RemoveAt(i);
+                                this.m_ConnectionPoint.Unadvise(tmpSinkHelper.m_dwCookie);
+                                if ((cnt == 1))
+                                {
+                                    global::System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                    this.m_ConnectionPoint = null;
+                                    this.m_aEventSinkHelpers = null;
+                                }
+                                break;
                             }
-                            break;
                         }
                     }
                 }
             }
         }
-
+        
         /// <summary>
         /// The cast throws InvalidCastException if the container lacks IConnectionPointContainer.
         /// No connection is made until the first handler is added.
@@ -360,7 +368,7 @@ namespace EspritTools
         
         public void Dispose()
         {
-            this.Finalize();
+            this.RemoveAllEventSinks();
             global::System.GC.SuppressFinalize(this);
         }
     }
