@@ -48,50 +48,51 @@ namespace EspritProperties {
         /// The connection point is looked up lazily, on the first subscription or again after the
         /// last one was removed.
         /// </summary>
-        public void add_OnValueChanged(_IAttributeDataEvents_OnValueChangedEventHandler value) {
-            lock(this) {
-                if ((this.m_ConnectionPoint == null)) {
-                    this.Init();
+        public event _IAttributeDataEvents_OnValueChangedEventHandler OnValueChanged {
+            add {
+                lock(this) {
+                    if ((this.m_ConnectionPoint == null)) {
+                        this.Init();
+                    }
+                    _IAttributeDataEvents_SinkHelper _eventSinkHelper = new _IAttributeDataEvents_SinkHelper();
+                    int cookie = 0;
+                    // Each handler gets its own sink and its own Advise connection. The cookie
+                    // returned here is the only handle for calling Unadvise on that sink later.
+                    this.m_ConnectionPoint.Advise(_eventSinkHelper, out cookie);
+                    _eventSinkHelper.m_dwCookie = cookie;
+                    _eventSinkHelper.m_OnValueChangedDelegate = value;
+                    this.m_aEventSinkHelpers.Add(_eventSinkHelper);
                 }
-                _IAttributeDataEvents_SinkHelper _eventSinkHelper = new _IAttributeDataEvents_SinkHelper();
-                int cookie = 0;
-                // Each handler gets its own sink and its own Advise connection. The cookie
-                // returned here is the only handle for calling Unadvise on that sink later.
-                this.m_ConnectionPoint.Advise(_eventSinkHelper, out cookie);
-                _eventSinkHelper.m_dwCookie = cookie;
-                _eventSinkHelper.m_OnValueChangedDelegate = value;
-                this.m_aEventSinkHelpers.Add(_eventSinkHelper);
             }
-        }
-        
-        public void remove_OnValueChanged(_IAttributeDataEvents_OnValueChangedEventHandler value) {
-            lock(this) {
-                if ((this.m_aEventSinkHelpers != null)) {
-                    int cnt = this.m_aEventSinkHelpers.Count;
-                    int index = 0;
-                    if ((0 < cnt)) {
-                        do {
-                            _IAttributeDataEvents_SinkHelper _eventSinkHelper = ((_IAttributeDataEvents_SinkHelper)(this.m_aEventSinkHelpers[index]));
-                            // Matching uses delegate equality, and each call removes only the
-                            // first match. A handler added twice must be removed twice. An unknown
-                            // handler, or a removal after the last sink is gone, changes nothing.
-                            if (((_eventSinkHelper.m_OnValueChangedDelegate != null) 
-                                        && _eventSinkHelper.m_OnValueChangedDelegate.Equals(value))) {
-                                this.m_aEventSinkHelpers.RemoveAt(index);
-                                this.m_ConnectionPoint.Unadvise(_eventSinkHelper.m_dwCookie);
-                                // cnt is the count before RemoveAt, so 1 means the last sink is
-                                // now gone. The connection point is then released and both fields
-                                // are nulled, so the next add_OnValueChanged runs Init again.
-                                if ((cnt == 1)) {
-                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
-                                    this.m_ConnectionPoint = null;
-                                    this.m_aEventSinkHelpers = null;
+            remove {
+                lock(this) {
+                    if ((this.m_aEventSinkHelpers != null)) {
+                        int cnt = this.m_aEventSinkHelpers.Count;
+                        int index = 0;
+                        if ((0 < cnt)) {
+                            do {
+                                _IAttributeDataEvents_SinkHelper _eventSinkHelper = ((_IAttributeDataEvents_SinkHelper)(this.m_aEventSinkHelpers[index]));
+                                // Matching uses delegate equality, and each call removes only the
+                                // first match. A handler added twice must be removed twice. An unknown
+                                // handler, or a removal after the last sink is gone, changes nothing.
+                                if (((_eventSinkHelper.m_OnValueChangedDelegate != null) 
+                                            && _eventSinkHelper.m_OnValueChangedDelegate.Equals(value))) {
+                                    this.m_aEventSinkHelpers.RemoveAt(index);
+                                    this.m_ConnectionPoint.Unadvise(_eventSinkHelper.m_dwCookie);
+                                    // cnt is the count before RemoveAt, so 1 means the last sink is
+                                    // now gone. The connection point is then released and both fields
+                                    // are nulled, so the next add_OnValueChanged runs Init again.
+                                    if ((cnt == 1)) {
+                                        System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                        this.m_ConnectionPoint = null;
+                                        this.m_aEventSinkHelpers = null;
+                                    }
+                                    break;
                                 }
-                                break;
+                                index = (index + 1);
                             }
-                            index = (index + 1);
+                            while ((index < cnt));
                         }
-                        while ((index < cnt));
                     }
                 }
             }
@@ -107,7 +108,7 @@ namespace EspritProperties {
         }
         
         public void Dispose() {
-            this.Finalize();
+            this.RemoveAllEventSinks();
             System.GC.SuppressFinalize(this);
         }
     }
@@ -187,7 +188,7 @@ namespace EspritProperties {
     /// Each source interface name ends with a null character, and an extra null ends the list.
     /// </summary>
     [ClassInterface(ClassInterfaceType.None), ComSourceInterfaces("EspritProperties._IAttributeDataEvents\0\0"), Guid("A4221D5D-43A7-43D4-97D6-3FFC008BBD8E"), ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate)]
-    public class CustomPropertyClass : ICustomProperty, CustomProperty, _IAttributeDataEvents_Event, EspritConstants.IClone, EspritProperties.IEnumerations, EspritProperties.ICustomPropertyUI {
+    public partial class CustomPropertyClass : ICustomProperty, CustomProperty, _IAttributeDataEvents_Event, EspritConstants.IClone, EspritProperties.IEnumerations, EspritProperties.ICustomPropertyUI {
         
         [DispId(10)]
         [return: MarshalAs(UnmanagedType.Interface)]
