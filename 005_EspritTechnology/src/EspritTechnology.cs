@@ -5,6 +5,8 @@ namespace EspritTechnology
     using System.Runtime.CompilerServices;
     using System.Runtime.InteropServices;
 
+    // Left out of the build: ParamStruct and NameValuePair are built from the fuller copies in Interop.EspritTechnology.9.cs.
+#if DUPLICATE_LEFT_OUT
     /// <summary>
     /// Fields are marshaled in declaration order as a VT_RECORD, so their order and types must
     /// match the record that GetParameters returns and SetParameters takes. Reordering them or
@@ -27,6 +29,7 @@ namespace EspritTechnology
         public string Name;
         public object Value;
     }
+#endif
 
     /// <summary>
     /// A dual interface is called through its vtable as well as through IDispatch. Member order

@@ -27,124 +27,128 @@ namespace EspritTechnology
         /// Every subscription gets its own sink helper and Advise cookie. Adding the same handler
         /// twice gives two advised helpers, each forwarding the event.
         /// </summary>
-        public void add_OnModify(_IParameterEvents_OnModifyEventHandler h)
+        public event _IParameterEvents_OnModifyEventHandler OnModify
         {
-            lock(this)
+            add
             {
-                if (m_ConnectionPoint == null)
+                lock(this)
                 {
-                   Init();
-                }
-
-              _IParameterEvents_SinkHelper helper = new _IParameterEvents_SinkHelper();
-	              int cookie = 0;
-	              // Advise runs before the delegate is stored, so an event arriving in between
-	              // meets a null delegate and is skipped. If Advise throws, the helper is never
-	              // listed.
-	              m_ConnectionPoint.Advise(helper, out cookie);
-	              helper.m_dwCookie = cookie;
-	              helper.m_OnModifyDelegate = h;
-	              m_aEventSinkHelpers.Add(helper);
-            }
-        }
-        
-        /// <summary>
-        /// Detaches only the first helper whose delegate equals h. An unknown h, or a call after
-        /// everything was released, changes nothing.
-        /// </summary>
-        public void remove_OnModify(_IParameterEvents_OnModifyEventHandler h)
-        {
-            lock(this)
-            {
-                if (m_aEventSinkHelpers != null)
-                {
-                    int helperCount = m_aEventSinkHelpers.Count;
-                    int i = 0;
-                    
-                    if (0 < helperCount)
+                    if (m_ConnectionPoint == null)
                     {
-                        do
+                       Init();
+                    }
+
+                  _IParameterEvents_SinkHelper helper = new _IParameterEvents_SinkHelper();
+    	              int cookie = 0;
+    	              // Advise runs before the delegate is stored, so an event arriving in between
+    	              // meets a null delegate and is skipped. If Advise throws, the helper is never
+    	              // listed.
+    	              m_ConnectionPoint.Advise(helper, out cookie);
+    	              helper.m_dwCookie = cookie;
+    	              helper.m_OnModifyDelegate = value;
+    	              m_aEventSinkHelpers.Add(helper);
+                }
+            }
+            /// <summary>
+            /// Detaches only the first helper whose delegate equals value. An unknown value, or a call after
+            /// everything was released, changes nothing.
+            /// </summary>
+            remove
+            {
+                lock(this)
+                {
+                    if (m_aEventSinkHelpers != null)
+                    {
+                        int helperCount = m_aEventSinkHelpers.Count;
+                        int i = 0;
+                    
+                        if (0 < helperCount)
                         {
-                            _IParameterEvents_SinkHelper helper = (_IParameterEvents_SinkHelper)m_aEventSinkHelpers[i];
-
-                            if ((helper.m_OnModifyDelegate != null) && (helper.m_OnModifyDelegate.Equals(h)))
+                            do
                             {
-                              m_aEventSinkHelpers.RemoveAt(i);
-                              m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+                                _IParameterEvents_SinkHelper helper = (_IParameterEvents_SinkHelper)m_aEventSinkHelpers[i];
 
-                              // helperCount was read before RemoveAt, so 1 means the list just
-                              // became empty. The connection point is then released, and the next
-                              // add calls Init again.
-                              if (1 >= helperCount)
-                              {
-                                Marshal.ReleaseComObject(m_ConnectionPoint);
-                                m_ConnectionPoint = null;
-                                m_aEventSinkHelpers = null;
-                              }
-                              break;
-                            }
+                                if ((helper.m_OnModifyDelegate != null) && (helper.m_OnModifyDelegate.Equals(value)))
+                                {
+                                  m_aEventSinkHelpers.RemoveAt(i);
+                                  m_ConnectionPoint.Unadvise(helper.m_dwCookie);
 
-                            i++;
-                        } while(i < helperCount);
+                                  // helperCount was read before RemoveAt, so 1 means the list just
+                                  // became empty. The connection point is then released, and the next
+                                  // add calls Init again.
+                                  if (1 >= helperCount)
+                                  {
+                                    Marshal.ReleaseComObject(m_ConnectionPoint);
+                                    m_ConnectionPoint = null;
+                                    m_aEventSinkHelpers = null;
+                                  }
+                                  break;
+                                }
+
+                                i++;
+                            } while(i < helperCount);
+                        }
                     }
                 }
             }
         }
-
-        public void add_OnUpdate(_IParameterEvents_OnUpdateEventHandler h)
-        {
-            lock(this)
-            {
-                if (m_ConnectionPoint == null)
-                {
-                   Init();
-                }
-
-              _IParameterEvents_SinkHelper helper = new _IParameterEvents_SinkHelper();
-	              int cookie = 0;
-	              m_ConnectionPoint.Advise(helper, out cookie);
-	              helper.m_dwCookie = cookie;
-	              helper.m_OnUpdateDelegate = h;
-	              m_aEventSinkHelpers.Add(helper);
-            }
-        }
         
-        public void remove_OnUpdate(_IParameterEvents_OnUpdateEventHandler h)
+        public event _IParameterEvents_OnUpdateEventHandler OnUpdate
         {
-            lock(this)
+            add
             {
-                if (m_aEventSinkHelpers != null)
+                lock(this)
                 {
-                    int helperCount = m_aEventSinkHelpers.Count;
-                    int i = 0;
-                    
-                    if (0 < helperCount)
+                    if (m_ConnectionPoint == null)
                     {
-                        do
+                       Init();
+                    }
+
+                  _IParameterEvents_SinkHelper helper = new _IParameterEvents_SinkHelper();
+    	              int cookie = 0;
+    	              m_ConnectionPoint.Advise(helper, out cookie);
+    	              helper.m_dwCookie = cookie;
+    	              helper.m_OnUpdateDelegate = value;
+    	              m_aEventSinkHelpers.Add(helper);
+                }
+            }
+            remove
+            {
+                lock(this)
+                {
+                    if (m_aEventSinkHelpers != null)
+                    {
+                        int helperCount = m_aEventSinkHelpers.Count;
+                        int i = 0;
+                    
+                        if (0 < helperCount)
                         {
-                            _IParameterEvents_SinkHelper helper = (_IParameterEvents_SinkHelper)m_aEventSinkHelpers[i];
-
-                            if ((helper.m_OnUpdateDelegate != null) && (helper.m_OnUpdateDelegate.Equals(h)))
+                            do
                             {
-                              m_aEventSinkHelpers.RemoveAt(i);
-                              m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+                                _IParameterEvents_SinkHelper helper = (_IParameterEvents_SinkHelper)m_aEventSinkHelpers[i];
 
-                              if (1 >= helperCount)
-                              {
-                                Marshal.ReleaseComObject(m_ConnectionPoint);
-                                m_ConnectionPoint = null;
-                                m_aEventSinkHelpers = null;
-                              }
-                              break;
-                            }
+                                if ((helper.m_OnUpdateDelegate != null) && (helper.m_OnUpdateDelegate.Equals(value)))
+                                {
+                                  m_aEventSinkHelpers.RemoveAt(i);
+                                  m_ConnectionPoint.Unadvise(helper.m_dwCookie);
 
-                            i++;
-                        } while(i < helperCount);
+                                  if (1 >= helperCount)
+                                  {
+                                    Marshal.ReleaseComObject(m_ConnectionPoint);
+                                    m_ConnectionPoint = null;
+                                    m_aEventSinkHelpers = null;
+                                  }
+                                  break;
+                                }
+
+                                i++;
+                            } while(i < helperCount);
+                        }
                     }
                 }
             }
         }
-
+        
         /// <summary>
         /// Only stores the container. Nothing is advised until the first add, and the cast throws
         /// when the object lacks IConnectionPointContainer.
@@ -157,12 +161,12 @@ namespace EspritTechnology
         }
 
         /// <summary>
-        /// Calls Finalize now, then suppresses finalization so the garbage collector does not call
-        /// it again.
+        /// Runs the teardown now, then suppresses finalization so the destructor does not run it
+        /// again.
         /// </summary>
         public void Dispose()
         {
-            Finalize();
+            RemoveAllEventSinks();
             GC.SuppressFinalize(this);
         }
     }

@@ -37,88 +37,91 @@ namespace EspritTechnology
 		/// Subscribes one handler to OnGetTools. Each call gets its own sink helper and its own
 		/// host connection, even for a handler already added.
 		/// </summary>
-		public void add_OnGetTools(_ITechnologyUtilityEvents_OnGetToolsEventHandler eventHandler)
+		public event _ITechnologyUtilityEvents_OnGetToolsEventHandler OnGetTools
 		{
-			// Every add and remove locks this instance, so changes to the list and to the
-			// connection point are serialized, and the lock is held across the COM calls. Enter
-			// sits outside the try so Exit runs only once the lock is taken.
-			Monitor.Enter(this);
-			try
+			add
 			{
-				// The connection point is looked up lazily on the first add, and again after the
-				// last remove has released it.
-				if (m_ConnectionPoint == null)
-					Init();
-				//Now hook the callback interface to the connection point.
-				_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
-				int cookie = 0;
-				// Advise runs before the helper is stored. If it throws, the list is unchanged and
-				// there is nothing to undo.
-				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
-				// Kept so the matching remove can hand it to Unadvise.
-				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_OnGetToolsDelegate = eventHandler;
-				// Only helpers whose Advise succeeded reach the list, so every entry holds a live
-				// cookie.
-				m_aEventSinkHelpers.Add(eventSinkHelper);
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
-		}
-		/// <summary>
-		/// Unsubscribes one OnGetTools handler. When it was the last helper for any event, the
-		/// connection point is released too.
-		/// </summary>
-		public void remove_OnGetTools(_ITechnologyUtilityEvents_OnGetToolsEventHandler eventHandler)
-		{
-			Monitor.Enter(this);
-			try
-			{
-				// The list is null before the first add and after the last handler is removed.
-				// Removing then does nothing, as does removing a handler that was never added.
-				if (m_aEventSinkHelpers != null)
+				// Every add and remove locks this instance, so changes to the list and to the
+				// connection point are serialized, and the lock is held across the COM calls. Enter
+				// sits outside the try so Exit runs only once the lock is taken.
+				Monitor.Enter(this);
+				try
 				{
-					int cEventSinkHelpers = m_aEventSinkHelpers.Count;
-					// The loop is bounded by the count taken before any removal. It stops at the
-					// break right after RemoveAt, so no shifted index is ever read.
-					for (int index = 0; index < cEventSinkHelpers; index++)
+					// The connection point is looked up lazily on the first add, and again after the
+					// last remove has released it.
+					if (m_ConnectionPoint == null)
+						Init();
+					//Now hook the callback interface to the connection point.
+					_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
+					int cookie = 0;
+					// Advise runs before the helper is stored. If it throws, the list is unchanged and
+					// there is nothing to undo.
+					m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
+					// Kept so the matching remove can hand it to Unadvise.
+					eventSinkHelper.m_dwCookie = cookie;
+					eventSinkHelper.m_OnGetToolsDelegate = value;
+					// Only helpers whose Advise succeeded reach the list, so every entry holds a live
+					// cookie.
+					m_aEventSinkHelpers.Add(eventSinkHelper);
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+			/// <summary>
+			/// Unsubscribes one OnGetTools handler. When it was the last helper for any event, the
+			/// connection point is released too.
+			/// </summary>
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					// The list is null before the first add and after the last handler is removed.
+					// Removing then does nothing, as does removing a handler that was never added.
+					if (m_aEventSinkHelpers != null)
 					{
-						_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
-						// The null check skips helpers made for other events, because each helper
-						// gets only the one delegate its add method set. Delegate.Equals also
-						// matches a separate delegate built for the same method and target.
-						if ((eventSinkHelper.m_OnGetToolsDelegate != null) && (eventSinkHelper.m_OnGetToolsDelegate.Equals(eventHandler)))
+						int cEventSinkHelpers = m_aEventSinkHelpers.Count;
+						// The loop is bounded by the count taken before any removal. It stops at the
+						// break right after RemoveAt, so no shifted index is ever read.
+						for (int index = 0; index < cEventSinkHelpers; index++)
 						{
-							m_aEventSinkHelpers.RemoveAt(index);
-							// The cookie saved at Advise identifies this one helper's connection
-							// to the host.
-							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
-							//We are not using m_aEventSinkHelpers.Count because 
-							//m_aEventSinkHelpers could be set to null by another thread
-							if (cEventSinkHelpers <= 1)
+							_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
+							// The null check skips helpers made for other events, because each helper
+							// gets only the one delegate its add method set. Delegate.Equals also
+							// matches a separate delegate built for the same method and target.
+							if ((eventSinkHelper.m_OnGetToolsDelegate != null) && (eventSinkHelper.m_OnGetToolsDelegate.Equals(value)))
 							{
-								// cEventSinkHelpers is the count taken before RemoveAt, so a value
-								// of 1 means the list is now empty. With 3 helpers, removing one
-								// leaves 2 and the connection point is kept. With 1, it is
-								// released.
-								Marshal.ReleaseComObject(m_ConnectionPoint);
-								// Nulling both fields sends the next add back through Init, which
-								// finds the connection point again and starts a fresh list.
-								m_ConnectionPoint = null;
-								m_aEventSinkHelpers = null;
+								m_aEventSinkHelpers.RemoveAt(index);
+								// The cookie saved at Advise identifies this one helper's connection
+								// to the host.
+								m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+								//We are not using m_aEventSinkHelpers.Count because 
+								//m_aEventSinkHelpers could be set to null by another thread
+								if (cEventSinkHelpers <= 1)
+								{
+									// cEventSinkHelpers is the count taken before RemoveAt, so a value
+									// of 1 means the list is now empty. With 3 helpers, removing one
+									// leaves 2 and the connection point is kept. With 1, it is
+									// released.
+									Marshal.ReleaseComObject(m_ConnectionPoint);
+									// Nulling both fields sends the next add back through Init, which
+									// finds the connection point again and starts a fresh list.
+									m_ConnectionPoint = null;
+									m_aEventSinkHelpers = null;
+								}
+								// Only the first matching helper is removed. A handler added twice has
+								// two helpers and two connections, so it must be removed twice.
+								break;
 							}
-							// Only the first matching helper is removed. A handler added twice has
-							// two helpers and two connections, so it must be removed twice.
-							break;
 						}
 					}
 				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
+				finally
+				{
+					Monitor.Exit(this);
+				}
 			}
 		}
 
@@ -127,61 +130,64 @@ namespace EspritTechnology
 		/// Subscribes to OnGetMaterials by the same steps as add_OnGetTools, storing the handler in
 		/// m_OnGetMaterialsDelegate.
 		/// </summary>
-		public void add_OnGetMaterials(_ITechnologyUtilityEvents_OnGetMaterialsEventHandler eventHandler)
+		public event _ITechnologyUtilityEvents_OnGetMaterialsEventHandler OnGetMaterials
 		{
-			Monitor.Enter(this);
-			try
+			add
 			{
-				if (m_ConnectionPoint == null)
-					Init();
-				//Now hook the callback interface to the connection point.
-				_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
-				int cookie = 0;
-				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
-				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_OnGetMaterialsDelegate = eventHandler;
-				m_aEventSinkHelpers.Add(eventSinkHelper);
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
-		}
-		/// <summary>
-		/// Removes the first helper whose m_OnGetMaterialsDelegate equals the handler, and releases
-		/// the connection point if it was the last helper.
-		/// </summary>
-		public void remove_OnGetMaterials(_ITechnologyUtilityEvents_OnGetMaterialsEventHandler eventHandler)
-		{
-			Monitor.Enter(this);
-			try
-			{
-				if (m_aEventSinkHelpers != null)
+				Monitor.Enter(this);
+				try
 				{
-					int cEventSinkHelpers = m_aEventSinkHelpers.Count;
-					for (int index = 0; index < cEventSinkHelpers; index++)
+					if (m_ConnectionPoint == null)
+						Init();
+					//Now hook the callback interface to the connection point.
+					_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
+					int cookie = 0;
+					m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
+					eventSinkHelper.m_dwCookie = cookie;
+					eventSinkHelper.m_OnGetMaterialsDelegate = value;
+					m_aEventSinkHelpers.Add(eventSinkHelper);
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+			/// <summary>
+			/// Removes the first helper whose m_OnGetMaterialsDelegate equals the handler, and releases
+			/// the connection point if it was the last helper.
+			/// </summary>
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					if (m_aEventSinkHelpers != null)
 					{
-						_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
-						if ((eventSinkHelper.m_OnGetMaterialsDelegate != null) && (eventSinkHelper.m_OnGetMaterialsDelegate.Equals(eventHandler)))
+						int cEventSinkHelpers = m_aEventSinkHelpers.Count;
+						for (int index = 0; index < cEventSinkHelpers; index++)
 						{
-							m_aEventSinkHelpers.RemoveAt(index);
-							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
-							//We are not using m_aEventSinkHelpers.Count because 
-							//m_aEventSinkHelpers could be set to null by another thread
-							if (cEventSinkHelpers <= 1)
+							_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
+							if ((eventSinkHelper.m_OnGetMaterialsDelegate != null) && (eventSinkHelper.m_OnGetMaterialsDelegate.Equals(value)))
 							{
-								Marshal.ReleaseComObject(m_ConnectionPoint);
-								m_ConnectionPoint = null;
-								m_aEventSinkHelpers = null;
+								m_aEventSinkHelpers.RemoveAt(index);
+								m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+								//We are not using m_aEventSinkHelpers.Count because 
+								//m_aEventSinkHelpers could be set to null by another thread
+								if (cEventSinkHelpers <= 1)
+								{
+									Marshal.ReleaseComObject(m_ConnectionPoint);
+									m_ConnectionPoint = null;
+									m_aEventSinkHelpers = null;
+								}
+								break;
 							}
-							break;
 						}
 					}
 				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
+				finally
+				{
+					Monitor.Exit(this);
+				}
 			}
 		}
 
@@ -190,61 +196,64 @@ namespace EspritTechnology
 		/// Subscribes to OnGetTurrets by the same steps as add_OnGetTools, storing the handler in
 		/// m_OnGetTurretsDelegate.
 		/// </summary>
-		public void add_OnGetTurrets(_ITechnologyUtilityEvents_OnGetTurretsEventHandler eventHandler)
+		public event _ITechnologyUtilityEvents_OnGetTurretsEventHandler OnGetTurrets
 		{
-			Monitor.Enter(this);
-			try
+			add
 			{
-				if (m_ConnectionPoint == null)
-					Init();
-				//Now hook the callback interface to the connection point.
-				_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
-				int cookie = 0;
-				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
-				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_OnGetTurretsDelegate = eventHandler;
-				m_aEventSinkHelpers.Add(eventSinkHelper);
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
-		}
-		/// <summary>
-		/// Removes the first helper whose m_OnGetTurretsDelegate equals the handler, and releases
-		/// the connection point if it was the last helper.
-		/// </summary>
-		public void remove_OnGetTurrets(_ITechnologyUtilityEvents_OnGetTurretsEventHandler eventHandler)
-		{
-			Monitor.Enter(this);
-			try
-			{
-				if (m_aEventSinkHelpers != null)
+				Monitor.Enter(this);
+				try
 				{
-					int cEventSinkHelpers = m_aEventSinkHelpers.Count;
-					for (int index = 0; index < cEventSinkHelpers; index++)
+					if (m_ConnectionPoint == null)
+						Init();
+					//Now hook the callback interface to the connection point.
+					_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
+					int cookie = 0;
+					m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
+					eventSinkHelper.m_dwCookie = cookie;
+					eventSinkHelper.m_OnGetTurretsDelegate = value;
+					m_aEventSinkHelpers.Add(eventSinkHelper);
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+			/// <summary>
+			/// Removes the first helper whose m_OnGetTurretsDelegate equals the handler, and releases
+			/// the connection point if it was the last helper.
+			/// </summary>
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					if (m_aEventSinkHelpers != null)
 					{
-						_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
-						if ((eventSinkHelper.m_OnGetTurretsDelegate != null) && (eventSinkHelper.m_OnGetTurretsDelegate.Equals(eventHandler)))
+						int cEventSinkHelpers = m_aEventSinkHelpers.Count;
+						for (int index = 0; index < cEventSinkHelpers; index++)
 						{
-							m_aEventSinkHelpers.RemoveAt(index);
-							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
-							//We are not using m_aEventSinkHelpers.Count because 
-							//m_aEventSinkHelpers could be set to null by another thread
-							if (cEventSinkHelpers <= 1)
+							_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
+							if ((eventSinkHelper.m_OnGetTurretsDelegate != null) && (eventSinkHelper.m_OnGetTurretsDelegate.Equals(value)))
 							{
-								Marshal.ReleaseComObject(m_ConnectionPoint);
-								m_ConnectionPoint = null;
-								m_aEventSinkHelpers = null;
+								m_aEventSinkHelpers.RemoveAt(index);
+								m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+								//We are not using m_aEventSinkHelpers.Count because 
+								//m_aEventSinkHelpers could be set to null by another thread
+								if (cEventSinkHelpers <= 1)
+								{
+									Marshal.ReleaseComObject(m_ConnectionPoint);
+									m_ConnectionPoint = null;
+									m_aEventSinkHelpers = null;
+								}
+								break;
 							}
-							break;
 						}
 					}
 				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
+				finally
+				{
+					Monitor.Exit(this);
+				}
 			}
 		}
 
@@ -253,61 +262,64 @@ namespace EspritTechnology
 		/// Subscribes to OnGetStations by the same steps as add_OnGetTools, storing the handler in
 		/// m_OnGetStationsDelegate.
 		/// </summary>
-		public void add_OnGetStations(_ITechnologyUtilityEvents_OnGetStationsEventHandler eventHandler)
+		public event _ITechnologyUtilityEvents_OnGetStationsEventHandler OnGetStations
 		{
-			Monitor.Enter(this);
-			try
+			add
 			{
-				if (m_ConnectionPoint == null)
-					Init();
-				//Now hook the callback interface to the connection point.
-				_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
-				int cookie = 0;
-				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
-				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_OnGetStationsDelegate = eventHandler;
-				m_aEventSinkHelpers.Add(eventSinkHelper);
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
-		}
-		/// <summary>
-		/// Removes the first helper whose m_OnGetStationsDelegate equals the handler, and releases
-		/// the connection point if it was the last helper.
-		/// </summary>
-		public void remove_OnGetStations(_ITechnologyUtilityEvents_OnGetStationsEventHandler eventHandler)
-		{
-			Monitor.Enter(this);
-			try
-			{
-				if (m_aEventSinkHelpers != null)
+				Monitor.Enter(this);
+				try
 				{
-					int cEventSinkHelpers = m_aEventSinkHelpers.Count;
-					for (int index = 0; index < cEventSinkHelpers; index++)
+					if (m_ConnectionPoint == null)
+						Init();
+					//Now hook the callback interface to the connection point.
+					_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
+					int cookie = 0;
+					m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
+					eventSinkHelper.m_dwCookie = cookie;
+					eventSinkHelper.m_OnGetStationsDelegate = value;
+					m_aEventSinkHelpers.Add(eventSinkHelper);
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+			/// <summary>
+			/// Removes the first helper whose m_OnGetStationsDelegate equals the handler, and releases
+			/// the connection point if it was the last helper.
+			/// </summary>
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					if (m_aEventSinkHelpers != null)
 					{
-						_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
-						if ((eventSinkHelper.m_OnGetStationsDelegate != null) && (eventSinkHelper.m_OnGetStationsDelegate.Equals(eventHandler)))
+						int cEventSinkHelpers = m_aEventSinkHelpers.Count;
+						for (int index = 0; index < cEventSinkHelpers; index++)
 						{
-							m_aEventSinkHelpers.RemoveAt(index);
-							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
-							//We are not using m_aEventSinkHelpers.Count because 
-							//m_aEventSinkHelpers could be set to null by another thread
-							if (cEventSinkHelpers <= 1)
+							_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
+							if ((eventSinkHelper.m_OnGetStationsDelegate != null) && (eventSinkHelper.m_OnGetStationsDelegate.Equals(value)))
 							{
-								Marshal.ReleaseComObject(m_ConnectionPoint);
-								m_ConnectionPoint = null;
-								m_aEventSinkHelpers = null;
+								m_aEventSinkHelpers.RemoveAt(index);
+								m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+								//We are not using m_aEventSinkHelpers.Count because 
+								//m_aEventSinkHelpers could be set to null by another thread
+								if (cEventSinkHelpers <= 1)
+								{
+									Marshal.ReleaseComObject(m_ConnectionPoint);
+									m_ConnectionPoint = null;
+									m_aEventSinkHelpers = null;
+								}
+								break;
 							}
-							break;
 						}
 					}
 				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
+				finally
+				{
+					Monitor.Exit(this);
+				}
 			}
 		}
 
@@ -316,61 +328,64 @@ namespace EspritTechnology
 		/// Subscribes to OnGetSpindles by the same steps as add_OnGetTools, storing the handler in
 		/// m_OnGetSpindlesDelegate.
 		/// </summary>
-		public void add_OnGetSpindles(_ITechnologyUtilityEvents_OnGetSpindlesEventHandler eventHandler)
+		public event _ITechnologyUtilityEvents_OnGetSpindlesEventHandler OnGetSpindles
 		{
-			Monitor.Enter(this);
-			try
+			add
 			{
-				if (m_ConnectionPoint == null)
-					Init();
-				//Now hook the callback interface to the connection point.
-				_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
-				int cookie = 0;
-				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
-				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_OnGetSpindlesDelegate = eventHandler;
-				m_aEventSinkHelpers.Add(eventSinkHelper);
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
-		}
-		/// <summary>
-		/// Removes the first helper whose m_OnGetSpindlesDelegate equals the handler, and releases
-		/// the connection point if it was the last helper.
-		/// </summary>
-		public void remove_OnGetSpindles(_ITechnologyUtilityEvents_OnGetSpindlesEventHandler eventHandler)
-		{
-			Monitor.Enter(this);
-			try
-			{
-				if (m_aEventSinkHelpers != null)
+				Monitor.Enter(this);
+				try
 				{
-					int cEventSinkHelpers = m_aEventSinkHelpers.Count;
-					for (int index = 0; index < cEventSinkHelpers; index++)
+					if (m_ConnectionPoint == null)
+						Init();
+					//Now hook the callback interface to the connection point.
+					_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
+					int cookie = 0;
+					m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
+					eventSinkHelper.m_dwCookie = cookie;
+					eventSinkHelper.m_OnGetSpindlesDelegate = value;
+					m_aEventSinkHelpers.Add(eventSinkHelper);
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+			/// <summary>
+			/// Removes the first helper whose m_OnGetSpindlesDelegate equals the handler, and releases
+			/// the connection point if it was the last helper.
+			/// </summary>
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					if (m_aEventSinkHelpers != null)
 					{
-						_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
-						if ((eventSinkHelper.m_OnGetSpindlesDelegate != null) && (eventSinkHelper.m_OnGetSpindlesDelegate.Equals(eventHandler)))
+						int cEventSinkHelpers = m_aEventSinkHelpers.Count;
+						for (int index = 0; index < cEventSinkHelpers; index++)
 						{
-							m_aEventSinkHelpers.RemoveAt(index);
-							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
-							//We are not using m_aEventSinkHelpers.Count because 
-							//m_aEventSinkHelpers could be set to null by another thread
-							if (cEventSinkHelpers <= 1)
+							_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
+							if ((eventSinkHelper.m_OnGetSpindlesDelegate != null) && (eventSinkHelper.m_OnGetSpindlesDelegate.Equals(value)))
 							{
-								Marshal.ReleaseComObject(m_ConnectionPoint);
-								m_ConnectionPoint = null;
-								m_aEventSinkHelpers = null;
+								m_aEventSinkHelpers.RemoveAt(index);
+								m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+								//We are not using m_aEventSinkHelpers.Count because 
+								//m_aEventSinkHelpers could be set to null by another thread
+								if (cEventSinkHelpers <= 1)
+								{
+									Marshal.ReleaseComObject(m_ConnectionPoint);
+									m_ConnectionPoint = null;
+									m_aEventSinkHelpers = null;
+								}
+								break;
 							}
-							break;
 						}
 					}
 				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
+				finally
+				{
+					Monitor.Exit(this);
+				}
 			}
 		}
 
@@ -379,61 +394,64 @@ namespace EspritTechnology
 		/// Subscribes to OnGetNumberOfHead by the same steps as add_OnGetTools, storing the handler
 		/// in m_OnGetNumberOfHeadDelegate.
 		/// </summary>
-		public void add_OnGetNumberOfHead(_ITechnologyUtilityEvents_OnGetNumberOfHeadEventHandler eventHandler)
+		public event _ITechnologyUtilityEvents_OnGetNumberOfHeadEventHandler OnGetNumberOfHead
 		{
-			Monitor.Enter(this);
-			try
+			add
 			{
-				if (m_ConnectionPoint == null)
-					Init();
-				//Now hook the callback interface to the connection point.
-				_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
-				int cookie = 0;
-				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
-				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_OnGetNumberOfHeadDelegate = eventHandler;
-				m_aEventSinkHelpers.Add(eventSinkHelper);
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
-		}
-		/// <summary>
-		/// Removes the first helper whose m_OnGetNumberOfHeadDelegate equals the handler, and
-		/// releases the connection point if it was the last helper.
-		/// </summary>
-		public void remove_OnGetNumberOfHead(_ITechnologyUtilityEvents_OnGetNumberOfHeadEventHandler eventHandler)
-		{
-			Monitor.Enter(this);
-			try
-			{
-				if (m_aEventSinkHelpers != null)
+				Monitor.Enter(this);
+				try
 				{
-					int cEventSinkHelpers = m_aEventSinkHelpers.Count;
-					for (int index = 0; index < cEventSinkHelpers; index++)
+					if (m_ConnectionPoint == null)
+						Init();
+					//Now hook the callback interface to the connection point.
+					_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
+					int cookie = 0;
+					m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
+					eventSinkHelper.m_dwCookie = cookie;
+					eventSinkHelper.m_OnGetNumberOfHeadDelegate = value;
+					m_aEventSinkHelpers.Add(eventSinkHelper);
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+			/// <summary>
+			/// Removes the first helper whose m_OnGetNumberOfHeadDelegate equals the handler, and
+			/// releases the connection point if it was the last helper.
+			/// </summary>
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					if (m_aEventSinkHelpers != null)
 					{
-						_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
-						if ((eventSinkHelper.m_OnGetNumberOfHeadDelegate != null) && (eventSinkHelper.m_OnGetNumberOfHeadDelegate.Equals(eventHandler)))
+						int cEventSinkHelpers = m_aEventSinkHelpers.Count;
+						for (int index = 0; index < cEventSinkHelpers; index++)
 						{
-							m_aEventSinkHelpers.RemoveAt(index);
-							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
-							//We are not using m_aEventSinkHelpers.Count because 
-							//m_aEventSinkHelpers could be set to null by another thread
-							if (cEventSinkHelpers <= 1)
+							_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
+							if ((eventSinkHelper.m_OnGetNumberOfHeadDelegate != null) && (eventSinkHelper.m_OnGetNumberOfHeadDelegate.Equals(value)))
 							{
-								Marshal.ReleaseComObject(m_ConnectionPoint);
-								m_ConnectionPoint = null;
-								m_aEventSinkHelpers = null;
+								m_aEventSinkHelpers.RemoveAt(index);
+								m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+								//We are not using m_aEventSinkHelpers.Count because 
+								//m_aEventSinkHelpers could be set to null by another thread
+								if (cEventSinkHelpers <= 1)
+								{
+									Marshal.ReleaseComObject(m_ConnectionPoint);
+									m_ConnectionPoint = null;
+									m_aEventSinkHelpers = null;
+								}
+								break;
 							}
-							break;
 						}
 					}
 				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
+				finally
+				{
+					Monitor.Exit(this);
+				}
 			}
 		}
 
@@ -442,61 +460,64 @@ namespace EspritTechnology
 		/// Subscribes to OnPageMenu by the same steps as add_OnGetTools, storing the handler in
 		/// m_OnPageMenuDelegate.
 		/// </summary>
-		public void add_OnPageMenu(_ITechnologyUtilityEvents_OnPageMenuEventHandler eventHandler)
+		public event _ITechnologyUtilityEvents_OnPageMenuEventHandler OnPageMenu
 		{
-			Monitor.Enter(this);
-			try
+			add
 			{
-				if (m_ConnectionPoint == null)
-					Init();
-				//Now hook the callback interface to the connection point.
-				_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
-				int cookie = 0;
-				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
-				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_OnPageMenuDelegate = eventHandler;
-				m_aEventSinkHelpers.Add(eventSinkHelper);
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
-		}
-		/// <summary>
-		/// Removes the first helper whose m_OnPageMenuDelegate equals the handler, and releases the
-		/// connection point if it was the last helper.
-		/// </summary>
-		public void remove_OnPageMenu(_ITechnologyUtilityEvents_OnPageMenuEventHandler eventHandler)
-		{
-			Monitor.Enter(this);
-			try
-			{
-				if (m_aEventSinkHelpers != null)
+				Monitor.Enter(this);
+				try
 				{
-					int cEventSinkHelpers = m_aEventSinkHelpers.Count;
-					for (int index = 0; index < cEventSinkHelpers; index++)
+					if (m_ConnectionPoint == null)
+						Init();
+					//Now hook the callback interface to the connection point.
+					_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
+					int cookie = 0;
+					m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
+					eventSinkHelper.m_dwCookie = cookie;
+					eventSinkHelper.m_OnPageMenuDelegate = value;
+					m_aEventSinkHelpers.Add(eventSinkHelper);
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+			/// <summary>
+			/// Removes the first helper whose m_OnPageMenuDelegate equals the handler, and releases the
+			/// connection point if it was the last helper.
+			/// </summary>
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					if (m_aEventSinkHelpers != null)
 					{
-						_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
-						if ((eventSinkHelper.m_OnPageMenuDelegate != null) && (eventSinkHelper.m_OnPageMenuDelegate.Equals(eventHandler)))
+						int cEventSinkHelpers = m_aEventSinkHelpers.Count;
+						for (int index = 0; index < cEventSinkHelpers; index++)
 						{
-							m_aEventSinkHelpers.RemoveAt(index);
-							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
-							//We are not using m_aEventSinkHelpers.Count because 
-							//m_aEventSinkHelpers could be set to null by another thread
-							if (cEventSinkHelpers <= 1)
+							_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
+							if ((eventSinkHelper.m_OnPageMenuDelegate != null) && (eventSinkHelper.m_OnPageMenuDelegate.Equals(value)))
 							{
-								Marshal.ReleaseComObject(m_ConnectionPoint);
-								m_ConnectionPoint = null;
-								m_aEventSinkHelpers = null;
+								m_aEventSinkHelpers.RemoveAt(index);
+								m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+								//We are not using m_aEventSinkHelpers.Count because 
+								//m_aEventSinkHelpers could be set to null by another thread
+								if (cEventSinkHelpers <= 1)
+								{
+									Marshal.ReleaseComObject(m_ConnectionPoint);
+									m_ConnectionPoint = null;
+									m_aEventSinkHelpers = null;
+								}
+								break;
 							}
-							break;
 						}
 					}
 				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
+				finally
+				{
+					Monitor.Exit(this);
+				}
 			}
 		}
 
@@ -505,61 +526,64 @@ namespace EspritTechnology
 		/// Subscribes to OnGetUnit by the same steps as add_OnGetTools, storing the handler in
 		/// m_OnGetUnitDelegate.
 		/// </summary>
-		public void add_OnGetUnit(_ITechnologyUtilityEvents_OnGetUnitEventHandler eventHandler)
+		public event _ITechnologyUtilityEvents_OnGetUnitEventHandler OnGetUnit
 		{
-			Monitor.Enter(this);
-			try
+			add
 			{
-				if (m_ConnectionPoint == null)
-					Init();
-				//Now hook the callback interface to the connection point.
-				_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
-				int cookie = 0;
-				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
-				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_OnGetUnitDelegate = eventHandler;
-				m_aEventSinkHelpers.Add(eventSinkHelper);
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
-		}
-		/// <summary>
-		/// Removes the first helper whose m_OnGetUnitDelegate equals the handler, and releases the
-		/// connection point if it was the last helper.
-		/// </summary>
-		public void remove_OnGetUnit(_ITechnologyUtilityEvents_OnGetUnitEventHandler eventHandler)
-		{
-			Monitor.Enter(this);
-			try
-			{
-				if (m_aEventSinkHelpers != null)
+				Monitor.Enter(this);
+				try
 				{
-					int cEventSinkHelpers = m_aEventSinkHelpers.Count;
-					for (int index = 0; index < cEventSinkHelpers; index++)
+					if (m_ConnectionPoint == null)
+						Init();
+					//Now hook the callback interface to the connection point.
+					_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
+					int cookie = 0;
+					m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
+					eventSinkHelper.m_dwCookie = cookie;
+					eventSinkHelper.m_OnGetUnitDelegate = value;
+					m_aEventSinkHelpers.Add(eventSinkHelper);
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+			/// <summary>
+			/// Removes the first helper whose m_OnGetUnitDelegate equals the handler, and releases the
+			/// connection point if it was the last helper.
+			/// </summary>
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					if (m_aEventSinkHelpers != null)
 					{
-						_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
-						if ((eventSinkHelper.m_OnGetUnitDelegate != null) && (eventSinkHelper.m_OnGetUnitDelegate.Equals(eventHandler)))
+						int cEventSinkHelpers = m_aEventSinkHelpers.Count;
+						for (int index = 0; index < cEventSinkHelpers; index++)
 						{
-							m_aEventSinkHelpers.RemoveAt(index);
-							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
-							//We are not using m_aEventSinkHelpers.Count because 
-							//m_aEventSinkHelpers could be set to null by another thread
-							if (cEventSinkHelpers <= 1)
+							_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
+							if ((eventSinkHelper.m_OnGetUnitDelegate != null) && (eventSinkHelper.m_OnGetUnitDelegate.Equals(value)))
 							{
-								Marshal.ReleaseComObject(m_ConnectionPoint);
-								m_ConnectionPoint = null;
-								m_aEventSinkHelpers = null;
+								m_aEventSinkHelpers.RemoveAt(index);
+								m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+								//We are not using m_aEventSinkHelpers.Count because 
+								//m_aEventSinkHelpers could be set to null by another thread
+								if (cEventSinkHelpers <= 1)
+								{
+									Marshal.ReleaseComObject(m_ConnectionPoint);
+									m_ConnectionPoint = null;
+									m_aEventSinkHelpers = null;
+								}
+								break;
 							}
-							break;
 						}
 					}
 				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
+				finally
+				{
+					Monitor.Exit(this);
+				}
 			}
 		}
 
@@ -568,61 +592,64 @@ namespace EspritTechnology
 		/// Subscribes to OnItemMenu by the same steps as add_OnGetTools, storing the handler in
 		/// m_OnItemMenuDelegate.
 		/// </summary>
-		public void add_OnItemMenu(_ITechnologyUtilityEvents_OnItemMenuEventHandler eventHandler)
+		public event _ITechnologyUtilityEvents_OnItemMenuEventHandler OnItemMenu
 		{
-			Monitor.Enter(this);
-			try
+			add
 			{
-				if (m_ConnectionPoint == null)
-					Init();
-				//Now hook the callback interface to the connection point.
-				_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
-				int cookie = 0;
-				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
-				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_OnItemMenuDelegate = eventHandler;
-				m_aEventSinkHelpers.Add(eventSinkHelper);
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
-		}
-		/// <summary>
-		/// Removes the first helper whose m_OnItemMenuDelegate equals the handler, and releases the
-		/// connection point if it was the last helper.
-		/// </summary>
-		public void remove_OnItemMenu(_ITechnologyUtilityEvents_OnItemMenuEventHandler eventHandler)
-		{
-			Monitor.Enter(this);
-			try
-			{
-				if (m_aEventSinkHelpers != null)
+				Monitor.Enter(this);
+				try
 				{
-					int cEventSinkHelpers = m_aEventSinkHelpers.Count;
-					for (int index = 0; index < cEventSinkHelpers; index++)
+					if (m_ConnectionPoint == null)
+						Init();
+					//Now hook the callback interface to the connection point.
+					_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
+					int cookie = 0;
+					m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
+					eventSinkHelper.m_dwCookie = cookie;
+					eventSinkHelper.m_OnItemMenuDelegate = value;
+					m_aEventSinkHelpers.Add(eventSinkHelper);
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+			/// <summary>
+			/// Removes the first helper whose m_OnItemMenuDelegate equals the handler, and releases the
+			/// connection point if it was the last helper.
+			/// </summary>
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					if (m_aEventSinkHelpers != null)
 					{
-						_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
-						if ((eventSinkHelper.m_OnItemMenuDelegate != null) && (eventSinkHelper.m_OnItemMenuDelegate.Equals(eventHandler)))
+						int cEventSinkHelpers = m_aEventSinkHelpers.Count;
+						for (int index = 0; index < cEventSinkHelpers; index++)
 						{
-							m_aEventSinkHelpers.RemoveAt(index);
-							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
-							//We are not using m_aEventSinkHelpers.Count because 
-							//m_aEventSinkHelpers could be set to null by another thread
-							if (cEventSinkHelpers <= 1)
+							_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
+							if ((eventSinkHelper.m_OnItemMenuDelegate != null) && (eventSinkHelper.m_OnItemMenuDelegate.Equals(value)))
 							{
-								Marshal.ReleaseComObject(m_ConnectionPoint);
-								m_ConnectionPoint = null;
-								m_aEventSinkHelpers = null;
+								m_aEventSinkHelpers.RemoveAt(index);
+								m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+								//We are not using m_aEventSinkHelpers.Count because 
+								//m_aEventSinkHelpers could be set to null by another thread
+								if (cEventSinkHelpers <= 1)
+								{
+									Marshal.ReleaseComObject(m_ConnectionPoint);
+									m_ConnectionPoint = null;
+									m_aEventSinkHelpers = null;
+								}
+								break;
 							}
-							break;
 						}
 					}
 				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
+				finally
+				{
+					Monitor.Exit(this);
+				}
 			}
 		}
 
@@ -631,61 +658,64 @@ namespace EspritTechnology
 		/// Subscribes to OnGetTypeOfCuts by the same steps as add_OnGetTools, storing the handler
 		/// in m_OnGetTypeOfCutsDelegate.
 		/// </summary>
-		public void add_OnGetTypeOfCuts(_ITechnologyUtilityEvents_OnGetTypeOfCutsEventHandler eventHandler)
+		public event _ITechnologyUtilityEvents_OnGetTypeOfCutsEventHandler OnGetTypeOfCuts
 		{
-			Monitor.Enter(this);
-			try
+			add
 			{
-				if (m_ConnectionPoint == null)
-					Init();
-				//Now hook the callback interface to the connection point.
-				_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
-				int cookie = 0;
-				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
-				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_OnGetTypeOfCutsDelegate = eventHandler;
-				m_aEventSinkHelpers.Add(eventSinkHelper);
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
-		}
-		/// <summary>
-		/// Removes the first helper whose m_OnGetTypeOfCutsDelegate equals the handler, and
-		/// releases the connection point if it was the last helper.
-		/// </summary>
-		public void remove_OnGetTypeOfCuts(_ITechnologyUtilityEvents_OnGetTypeOfCutsEventHandler eventHandler)
-		{
-			Monitor.Enter(this);
-			try
-			{
-				if (m_aEventSinkHelpers != null)
+				Monitor.Enter(this);
+				try
 				{
-					int cEventSinkHelpers = m_aEventSinkHelpers.Count;
-					for (int index = 0; index < cEventSinkHelpers; index++)
+					if (m_ConnectionPoint == null)
+						Init();
+					//Now hook the callback interface to the connection point.
+					_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
+					int cookie = 0;
+					m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
+					eventSinkHelper.m_dwCookie = cookie;
+					eventSinkHelper.m_OnGetTypeOfCutsDelegate = value;
+					m_aEventSinkHelpers.Add(eventSinkHelper);
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+			/// <summary>
+			/// Removes the first helper whose m_OnGetTypeOfCutsDelegate equals the handler, and
+			/// releases the connection point if it was the last helper.
+			/// </summary>
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					if (m_aEventSinkHelpers != null)
 					{
-						_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
-						if ((eventSinkHelper.m_OnGetTypeOfCutsDelegate != null) && (eventSinkHelper.m_OnGetTypeOfCutsDelegate.Equals(eventHandler)))
+						int cEventSinkHelpers = m_aEventSinkHelpers.Count;
+						for (int index = 0; index < cEventSinkHelpers; index++)
 						{
-							m_aEventSinkHelpers.RemoveAt(index);
-							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
-							//We are not using m_aEventSinkHelpers.Count because 
-							//m_aEventSinkHelpers could be set to null by another thread
-							if (cEventSinkHelpers <= 1)
+							_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
+							if ((eventSinkHelper.m_OnGetTypeOfCutsDelegate != null) && (eventSinkHelper.m_OnGetTypeOfCutsDelegate.Equals(value)))
 							{
-								Marshal.ReleaseComObject(m_ConnectionPoint);
-								m_ConnectionPoint = null;
-								m_aEventSinkHelpers = null;
+								m_aEventSinkHelpers.RemoveAt(index);
+								m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+								//We are not using m_aEventSinkHelpers.Count because 
+								//m_aEventSinkHelpers could be set to null by another thread
+								if (cEventSinkHelpers <= 1)
+								{
+									Marshal.ReleaseComObject(m_ConnectionPoint);
+									m_ConnectionPoint = null;
+									m_aEventSinkHelpers = null;
+								}
+								break;
 							}
-							break;
 						}
 					}
 				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
+				finally
+				{
+					Monitor.Exit(this);
+				}
 			}
 		}
 
@@ -694,61 +724,64 @@ namespace EspritTechnology
 		/// Subscribes to OnGetDefaults by the same steps as add_OnGetTools, storing the handler in
 		/// m_OnGetDefaultsDelegate.
 		/// </summary>
-		public void add_OnGetDefaults(_ITechnologyUtilityEvents_OnGetDefaultsEventHandler eventHandler)
+		public event _ITechnologyUtilityEvents_OnGetDefaultsEventHandler OnGetDefaults
 		{
-			Monitor.Enter(this);
-			try
+			add
 			{
-				if (m_ConnectionPoint == null)
-					Init();
-				//Now hook the callback interface to the connection point.
-				_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
-				int cookie = 0;
-				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
-				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_OnGetDefaultsDelegate = eventHandler;
-				m_aEventSinkHelpers.Add(eventSinkHelper);
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
-		}
-		/// <summary>
-		/// Removes the first helper whose m_OnGetDefaultsDelegate equals the handler, and releases
-		/// the connection point if it was the last helper.
-		/// </summary>
-		public void remove_OnGetDefaults(_ITechnologyUtilityEvents_OnGetDefaultsEventHandler eventHandler)
-		{
-			Monitor.Enter(this);
-			try
-			{
-				if (m_aEventSinkHelpers != null)
+				Monitor.Enter(this);
+				try
 				{
-					int cEventSinkHelpers = m_aEventSinkHelpers.Count;
-					for (int index = 0; index < cEventSinkHelpers; index++)
+					if (m_ConnectionPoint == null)
+						Init();
+					//Now hook the callback interface to the connection point.
+					_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
+					int cookie = 0;
+					m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
+					eventSinkHelper.m_dwCookie = cookie;
+					eventSinkHelper.m_OnGetDefaultsDelegate = value;
+					m_aEventSinkHelpers.Add(eventSinkHelper);
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+			/// <summary>
+			/// Removes the first helper whose m_OnGetDefaultsDelegate equals the handler, and releases
+			/// the connection point if it was the last helper.
+			/// </summary>
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					if (m_aEventSinkHelpers != null)
 					{
-						_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
-						if ((eventSinkHelper.m_OnGetDefaultsDelegate != null) && (eventSinkHelper.m_OnGetDefaultsDelegate.Equals(eventHandler)))
+						int cEventSinkHelpers = m_aEventSinkHelpers.Count;
+						for (int index = 0; index < cEventSinkHelpers; index++)
 						{
-							m_aEventSinkHelpers.RemoveAt(index);
-							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
-							//We are not using m_aEventSinkHelpers.Count because 
-							//m_aEventSinkHelpers could be set to null by another thread
-							if (cEventSinkHelpers <= 1)
+							_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
+							if ((eventSinkHelper.m_OnGetDefaultsDelegate != null) && (eventSinkHelper.m_OnGetDefaultsDelegate.Equals(value)))
 							{
-								Marshal.ReleaseComObject(m_ConnectionPoint);
-								m_ConnectionPoint = null;
-								m_aEventSinkHelpers = null;
+								m_aEventSinkHelpers.RemoveAt(index);
+								m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+								//We are not using m_aEventSinkHelpers.Count because 
+								//m_aEventSinkHelpers could be set to null by another thread
+								if (cEventSinkHelpers <= 1)
+								{
+									Marshal.ReleaseComObject(m_ConnectionPoint);
+									m_ConnectionPoint = null;
+									m_aEventSinkHelpers = null;
+								}
+								break;
 							}
-							break;
 						}
 					}
 				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
+				finally
+				{
+					Monitor.Exit(this);
+				}
 			}
 		}
 
@@ -757,61 +790,64 @@ namespace EspritTechnology
 		/// Subscribes to OnEdit by the same steps as add_OnGetTools, storing the handler in
 		/// m_OnEditDelegate.
 		/// </summary>
-		public void add_OnEdit(_ITechnologyUtilityEvents_OnEditEventHandler eventHandler)
+		public event _ITechnologyUtilityEvents_OnEditEventHandler OnEdit
 		{
-			Monitor.Enter(this);
-			try
+			add
 			{
-				if (m_ConnectionPoint == null)
-					Init();
-				//Now hook the callback interface to the connection point.
-				_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
-				int cookie = 0;
-				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
-				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_OnEditDelegate = eventHandler;
-				m_aEventSinkHelpers.Add(eventSinkHelper);
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
-		}
-		/// <summary>
-		/// Removes the first helper whose m_OnEditDelegate equals the handler, and releases the
-		/// connection point if it was the last helper.
-		/// </summary>
-		public void remove_OnEdit(_ITechnologyUtilityEvents_OnEditEventHandler eventHandler)
-		{
-			Monitor.Enter(this);
-			try
-			{
-				if (m_aEventSinkHelpers != null)
+				Monitor.Enter(this);
+				try
 				{
-					int cEventSinkHelpers = m_aEventSinkHelpers.Count;
-					for (int index = 0; index < cEventSinkHelpers; index++)
+					if (m_ConnectionPoint == null)
+						Init();
+					//Now hook the callback interface to the connection point.
+					_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
+					int cookie = 0;
+					m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
+					eventSinkHelper.m_dwCookie = cookie;
+					eventSinkHelper.m_OnEditDelegate = value;
+					m_aEventSinkHelpers.Add(eventSinkHelper);
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+			/// <summary>
+			/// Removes the first helper whose m_OnEditDelegate equals the handler, and releases the
+			/// connection point if it was the last helper.
+			/// </summary>
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					if (m_aEventSinkHelpers != null)
 					{
-						_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
-						if ((eventSinkHelper.m_OnEditDelegate != null) && (eventSinkHelper.m_OnEditDelegate.Equals(eventHandler)))
+						int cEventSinkHelpers = m_aEventSinkHelpers.Count;
+						for (int index = 0; index < cEventSinkHelpers; index++)
 						{
-							m_aEventSinkHelpers.RemoveAt(index);
-							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
-							//We are not using m_aEventSinkHelpers.Count because 
-							//m_aEventSinkHelpers could be set to null by another thread
-							if (cEventSinkHelpers <= 1)
+							_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
+							if ((eventSinkHelper.m_OnEditDelegate != null) && (eventSinkHelper.m_OnEditDelegate.Equals(value)))
 							{
-								Marshal.ReleaseComObject(m_ConnectionPoint);
-								m_ConnectionPoint = null;
-								m_aEventSinkHelpers = null;
+								m_aEventSinkHelpers.RemoveAt(index);
+								m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+								//We are not using m_aEventSinkHelpers.Count because 
+								//m_aEventSinkHelpers could be set to null by another thread
+								if (cEventSinkHelpers <= 1)
+								{
+									Marshal.ReleaseComObject(m_ConnectionPoint);
+									m_ConnectionPoint = null;
+									m_aEventSinkHelpers = null;
+								}
+								break;
 							}
-							break;
 						}
 					}
 				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
+				finally
+				{
+					Monitor.Exit(this);
+				}
 			}
 		}
 
@@ -820,61 +856,64 @@ namespace EspritTechnology
 		/// Subscribes to OnShutdown by the same steps as add_OnGetTools, storing the handler in
 		/// m_OnShutdownDelegate.
 		/// </summary>
-		public void add_OnShutdown(_ITechnologyUtilityEvents_OnShutdownEventHandler eventHandler)
+		public event _ITechnologyUtilityEvents_OnShutdownEventHandler OnShutdown
 		{
-			Monitor.Enter(this);
-			try
+			add
 			{
-				if (m_ConnectionPoint == null)
-					Init();
-				//Now hook the callback interface to the connection point.
-				_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
-				int cookie = 0;
-				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
-				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_OnShutdownDelegate = eventHandler;
-				m_aEventSinkHelpers.Add(eventSinkHelper);
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
-		}
-		/// <summary>
-		/// Removes the first helper whose m_OnShutdownDelegate equals the handler, and releases the
-		/// connection point if it was the last helper.
-		/// </summary>
-		public void remove_OnShutdown(_ITechnologyUtilityEvents_OnShutdownEventHandler eventHandler)
-		{
-			Monitor.Enter(this);
-			try
-			{
-				if (m_aEventSinkHelpers != null)
+				Monitor.Enter(this);
+				try
 				{
-					int cEventSinkHelpers = m_aEventSinkHelpers.Count;
-					for (int index = 0; index < cEventSinkHelpers; index++)
+					if (m_ConnectionPoint == null)
+						Init();
+					//Now hook the callback interface to the connection point.
+					_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
+					int cookie = 0;
+					m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
+					eventSinkHelper.m_dwCookie = cookie;
+					eventSinkHelper.m_OnShutdownDelegate = value;
+					m_aEventSinkHelpers.Add(eventSinkHelper);
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+			/// <summary>
+			/// Removes the first helper whose m_OnShutdownDelegate equals the handler, and releases the
+			/// connection point if it was the last helper.
+			/// </summary>
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					if (m_aEventSinkHelpers != null)
 					{
-						_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
-						if ((eventSinkHelper.m_OnShutdownDelegate != null) && (eventSinkHelper.m_OnShutdownDelegate.Equals(eventHandler)))
+						int cEventSinkHelpers = m_aEventSinkHelpers.Count;
+						for (int index = 0; index < cEventSinkHelpers; index++)
 						{
-							m_aEventSinkHelpers.RemoveAt(index);
-							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
-							//We are not using m_aEventSinkHelpers.Count because 
-							//m_aEventSinkHelpers could be set to null by another thread
-							if (cEventSinkHelpers <= 1)
+							_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
+							if ((eventSinkHelper.m_OnShutdownDelegate != null) && (eventSinkHelper.m_OnShutdownDelegate.Equals(value)))
 							{
-								Marshal.ReleaseComObject(m_ConnectionPoint);
-								m_ConnectionPoint = null;
-								m_aEventSinkHelpers = null;
+								m_aEventSinkHelpers.RemoveAt(index);
+								m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+								//We are not using m_aEventSinkHelpers.Count because 
+								//m_aEventSinkHelpers could be set to null by another thread
+								if (cEventSinkHelpers <= 1)
+								{
+									Marshal.ReleaseComObject(m_ConnectionPoint);
+									m_ConnectionPoint = null;
+									m_aEventSinkHelpers = null;
+								}
+								break;
 							}
-							break;
 						}
 					}
 				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
+				finally
+				{
+					Monitor.Exit(this);
+				}
 			}
 		}
 
@@ -883,61 +922,64 @@ namespace EspritTechnology
 		/// Subscribes to OnConfig by the same steps as add_OnGetTools, storing the handler in
 		/// m_OnConfigDelegate.
 		/// </summary>
-		public void add_OnConfig(_ITechnologyUtilityEvents_OnConfigEventHandler eventHandler)
+		public event _ITechnologyUtilityEvents_OnConfigEventHandler OnConfig
 		{
-			Monitor.Enter(this);
-			try
+			add
 			{
-				if (m_ConnectionPoint == null)
-					Init();
-				//Now hook the callback interface to the connection point.
-				_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
-				int cookie = 0;
-				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
-				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_OnConfigDelegate = eventHandler;
-				m_aEventSinkHelpers.Add(eventSinkHelper);
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
-		}
-		/// <summary>
-		/// Removes the first helper whose m_OnConfigDelegate equals the handler, and releases the
-		/// connection point if it was the last helper.
-		/// </summary>
-		public void remove_OnConfig(_ITechnologyUtilityEvents_OnConfigEventHandler eventHandler)
-		{
-			Monitor.Enter(this);
-			try
-			{
-				if (m_aEventSinkHelpers != null)
+				Monitor.Enter(this);
+				try
 				{
-					int cEventSinkHelpers = m_aEventSinkHelpers.Count;
-					for (int index = 0; index < cEventSinkHelpers; index++)
+					if (m_ConnectionPoint == null)
+						Init();
+					//Now hook the callback interface to the connection point.
+					_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
+					int cookie = 0;
+					m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
+					eventSinkHelper.m_dwCookie = cookie;
+					eventSinkHelper.m_OnConfigDelegate = value;
+					m_aEventSinkHelpers.Add(eventSinkHelper);
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+			/// <summary>
+			/// Removes the first helper whose m_OnConfigDelegate equals the handler, and releases the
+			/// connection point if it was the last helper.
+			/// </summary>
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					if (m_aEventSinkHelpers != null)
 					{
-						_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
-						if ((eventSinkHelper.m_OnConfigDelegate != null) && (eventSinkHelper.m_OnConfigDelegate.Equals(eventHandler)))
+						int cEventSinkHelpers = m_aEventSinkHelpers.Count;
+						for (int index = 0; index < cEventSinkHelpers; index++)
 						{
-							m_aEventSinkHelpers.RemoveAt(index);
-							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
-							//We are not using m_aEventSinkHelpers.Count because 
-							//m_aEventSinkHelpers could be set to null by another thread
-							if (cEventSinkHelpers <= 1)
+							_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
+							if ((eventSinkHelper.m_OnConfigDelegate != null) && (eventSinkHelper.m_OnConfigDelegate.Equals(value)))
 							{
-								Marshal.ReleaseComObject(m_ConnectionPoint);
-								m_ConnectionPoint = null;
-								m_aEventSinkHelpers = null;
+								m_aEventSinkHelpers.RemoveAt(index);
+								m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+								//We are not using m_aEventSinkHelpers.Count because 
+								//m_aEventSinkHelpers could be set to null by another thread
+								if (cEventSinkHelpers <= 1)
+								{
+									Marshal.ReleaseComObject(m_ConnectionPoint);
+									m_ConnectionPoint = null;
+									m_aEventSinkHelpers = null;
+								}
+								break;
 							}
-							break;
 						}
 					}
 				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
+				finally
+				{
+					Monitor.Exit(this);
+				}
 			}
 		}
 
@@ -946,61 +988,64 @@ namespace EspritTechnology
 		/// Subscribes to OnExpressionBuilder by the same steps as add_OnGetTools, storing the
 		/// handler in m_OnExpressionBuilderDelegate.
 		/// </summary>
-		public void add_OnExpressionBuilder(_ITechnologyUtilityEvents_OnExpressionBuilderEventHandler eventHandler)
+		public event _ITechnologyUtilityEvents_OnExpressionBuilderEventHandler OnExpressionBuilder
 		{
-			Monitor.Enter(this);
-			try
+			add
 			{
-				if (m_ConnectionPoint == null)
-					Init();
-				//Now hook the callback interface to the connection point.
-				_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
-				int cookie = 0;
-				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
-				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_OnExpressionBuilderDelegate = eventHandler;
-				m_aEventSinkHelpers.Add(eventSinkHelper);
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
-		}
-		/// <summary>
-		/// Removes the first helper whose m_OnExpressionBuilderDelegate equals the handler, and
-		/// releases the connection point if it was the last helper.
-		/// </summary>
-		public void remove_OnExpressionBuilder(_ITechnologyUtilityEvents_OnExpressionBuilderEventHandler eventHandler)
-		{
-			Monitor.Enter(this);
-			try
-			{
-				if (m_aEventSinkHelpers != null)
+				Monitor.Enter(this);
+				try
 				{
-					int cEventSinkHelpers = m_aEventSinkHelpers.Count;
-					for (int index = 0; index < cEventSinkHelpers; index++)
+					if (m_ConnectionPoint == null)
+						Init();
+					//Now hook the callback interface to the connection point.
+					_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
+					int cookie = 0;
+					m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
+					eventSinkHelper.m_dwCookie = cookie;
+					eventSinkHelper.m_OnExpressionBuilderDelegate = value;
+					m_aEventSinkHelpers.Add(eventSinkHelper);
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+			/// <summary>
+			/// Removes the first helper whose m_OnExpressionBuilderDelegate equals the handler, and
+			/// releases the connection point if it was the last helper.
+			/// </summary>
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					if (m_aEventSinkHelpers != null)
 					{
-						_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
-						if ((eventSinkHelper.m_OnExpressionBuilderDelegate != null) && (eventSinkHelper.m_OnExpressionBuilderDelegate.Equals(eventHandler)))
+						int cEventSinkHelpers = m_aEventSinkHelpers.Count;
+						for (int index = 0; index < cEventSinkHelpers; index++)
 						{
-							m_aEventSinkHelpers.RemoveAt(index);
-							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
-							//We are not using m_aEventSinkHelpers.Count because 
-							//m_aEventSinkHelpers could be set to null by another thread
-							if (cEventSinkHelpers <= 1)
+							_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
+							if ((eventSinkHelper.m_OnExpressionBuilderDelegate != null) && (eventSinkHelper.m_OnExpressionBuilderDelegate.Equals(value)))
 							{
-								Marshal.ReleaseComObject(m_ConnectionPoint);
-								m_ConnectionPoint = null;
-								m_aEventSinkHelpers = null;
+								m_aEventSinkHelpers.RemoveAt(index);
+								m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+								//We are not using m_aEventSinkHelpers.Count because 
+								//m_aEventSinkHelpers could be set to null by another thread
+								if (cEventSinkHelpers <= 1)
+								{
+									Marshal.ReleaseComObject(m_ConnectionPoint);
+									m_ConnectionPoint = null;
+									m_aEventSinkHelpers = null;
+								}
+								break;
 							}
-							break;
 						}
 					}
 				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
+				finally
+				{
+					Monitor.Exit(this);
+				}
 			}
 		}
 
@@ -1009,61 +1054,64 @@ namespace EspritTechnology
 		/// Subscribes to OnFileDirectory by the same steps as add_OnGetTools, storing the handler
 		/// in m_OnFileDirectoryDelegate.
 		/// </summary>
-		public void add_OnFileDirectory(_ITechnologyUtilityEvents_OnFileDirectoryEventHandler eventHandler)
+		public event _ITechnologyUtilityEvents_OnFileDirectoryEventHandler OnFileDirectory
 		{
-			Monitor.Enter(this);
-			try
+			add
 			{
-				if (m_ConnectionPoint == null)
-					Init();
-				//Now hook the callback interface to the connection point.
-				_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
-				int cookie = 0;
-				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
-				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_OnFileDirectoryDelegate = eventHandler;
-				m_aEventSinkHelpers.Add(eventSinkHelper);
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
-		}
-		/// <summary>
-		/// Removes the first helper whose m_OnFileDirectoryDelegate equals the handler, and
-		/// releases the connection point if it was the last helper.
-		/// </summary>
-		public void remove_OnFileDirectory(_ITechnologyUtilityEvents_OnFileDirectoryEventHandler eventHandler)
-		{
-			Monitor.Enter(this);
-			try
-			{
-				if (m_aEventSinkHelpers != null)
+				Monitor.Enter(this);
+				try
 				{
-					int cEventSinkHelpers = m_aEventSinkHelpers.Count;
-					for (int index = 0; index < cEventSinkHelpers; index++)
+					if (m_ConnectionPoint == null)
+						Init();
+					//Now hook the callback interface to the connection point.
+					_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
+					int cookie = 0;
+					m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
+					eventSinkHelper.m_dwCookie = cookie;
+					eventSinkHelper.m_OnFileDirectoryDelegate = value;
+					m_aEventSinkHelpers.Add(eventSinkHelper);
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+			/// <summary>
+			/// Removes the first helper whose m_OnFileDirectoryDelegate equals the handler, and
+			/// releases the connection point if it was the last helper.
+			/// </summary>
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					if (m_aEventSinkHelpers != null)
 					{
-						_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
-						if ((eventSinkHelper.m_OnFileDirectoryDelegate != null) && (eventSinkHelper.m_OnFileDirectoryDelegate.Equals(eventHandler)))
+						int cEventSinkHelpers = m_aEventSinkHelpers.Count;
+						for (int index = 0; index < cEventSinkHelpers; index++)
 						{
-							m_aEventSinkHelpers.RemoveAt(index);
-							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
-							//We are not using m_aEventSinkHelpers.Count because 
-							//m_aEventSinkHelpers could be set to null by another thread
-							if (cEventSinkHelpers <= 1)
+							_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
+							if ((eventSinkHelper.m_OnFileDirectoryDelegate != null) && (eventSinkHelper.m_OnFileDirectoryDelegate.Equals(value)))
 							{
-								Marshal.ReleaseComObject(m_ConnectionPoint);
-								m_ConnectionPoint = null;
-								m_aEventSinkHelpers = null;
+								m_aEventSinkHelpers.RemoveAt(index);
+								m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+								//We are not using m_aEventSinkHelpers.Count because 
+								//m_aEventSinkHelpers could be set to null by another thread
+								if (cEventSinkHelpers <= 1)
+								{
+									Marshal.ReleaseComObject(m_ConnectionPoint);
+									m_ConnectionPoint = null;
+									m_aEventSinkHelpers = null;
+								}
+								break;
 							}
-							break;
 						}
 					}
 				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
+				finally
+				{
+					Monitor.Exit(this);
+				}
 			}
 		}
 
@@ -1072,61 +1120,64 @@ namespace EspritTechnology
 		/// Subscribes to OnExpressionDebug by the same steps as add_OnGetTools, storing the handler
 		/// in m_OnExpressionDebugDelegate.
 		/// </summary>
-		public void add_OnExpressionDebug(_ITechnologyUtilityEvents_OnExpressionDebugEventHandler eventHandler)
+		public event _ITechnologyUtilityEvents_OnExpressionDebugEventHandler OnExpressionDebug
 		{
-			Monitor.Enter(this);
-			try
+			add
 			{
-				if (m_ConnectionPoint == null)
-					Init();
-				//Now hook the callback interface to the connection point.
-				_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
-				int cookie = 0;
-				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
-				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_OnExpressionDebugDelegate = eventHandler;
-				m_aEventSinkHelpers.Add(eventSinkHelper);
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
-		}
-		/// <summary>
-		/// Removes the first helper whose m_OnExpressionDebugDelegate equals the handler, and
-		/// releases the connection point if it was the last helper.
-		/// </summary>
-		public void remove_OnExpressionDebug(_ITechnologyUtilityEvents_OnExpressionDebugEventHandler eventHandler)
-		{
-			Monitor.Enter(this);
-			try
-			{
-				if (m_aEventSinkHelpers != null)
+				Monitor.Enter(this);
+				try
 				{
-					int cEventSinkHelpers = m_aEventSinkHelpers.Count;
-					for (int index = 0; index < cEventSinkHelpers; index++)
+					if (m_ConnectionPoint == null)
+						Init();
+					//Now hook the callback interface to the connection point.
+					_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
+					int cookie = 0;
+					m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
+					eventSinkHelper.m_dwCookie = cookie;
+					eventSinkHelper.m_OnExpressionDebugDelegate = value;
+					m_aEventSinkHelpers.Add(eventSinkHelper);
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+			/// <summary>
+			/// Removes the first helper whose m_OnExpressionDebugDelegate equals the handler, and
+			/// releases the connection point if it was the last helper.
+			/// </summary>
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					if (m_aEventSinkHelpers != null)
 					{
-						_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
-						if ((eventSinkHelper.m_OnExpressionDebugDelegate != null) && (eventSinkHelper.m_OnExpressionDebugDelegate.Equals(eventHandler)))
+						int cEventSinkHelpers = m_aEventSinkHelpers.Count;
+						for (int index = 0; index < cEventSinkHelpers; index++)
 						{
-							m_aEventSinkHelpers.RemoveAt(index);
-							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
-							//We are not using m_aEventSinkHelpers.Count because 
-							//m_aEventSinkHelpers could be set to null by another thread
-							if (cEventSinkHelpers <= 1)
+							_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
+							if ((eventSinkHelper.m_OnExpressionDebugDelegate != null) && (eventSinkHelper.m_OnExpressionDebugDelegate.Equals(value)))
 							{
-								Marshal.ReleaseComObject(m_ConnectionPoint);
-								m_ConnectionPoint = null;
-								m_aEventSinkHelpers = null;
+								m_aEventSinkHelpers.RemoveAt(index);
+								m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+								//We are not using m_aEventSinkHelpers.Count because 
+								//m_aEventSinkHelpers could be set to null by another thread
+								if (cEventSinkHelpers <= 1)
+								{
+									Marshal.ReleaseComObject(m_ConnectionPoint);
+									m_ConnectionPoint = null;
+									m_aEventSinkHelpers = null;
+								}
+								break;
 							}
-							break;
 						}
 					}
 				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
+				finally
+				{
+					Monitor.Exit(this);
+				}
 			}
 		}
 
@@ -1135,61 +1186,64 @@ namespace EspritTechnology
 		/// Subscribes to AfterOpenTechnologyFile by the same steps as add_OnGetTools, storing the
 		/// handler in m_AfterOpenTechnologyFileDelegate.
 		/// </summary>
-		public void add_AfterOpenTechnologyFile(_ITechnologyUtilityEvents_AfterOpenTechnologyFileEventHandler eventHandler)
+		public event _ITechnologyUtilityEvents_AfterOpenTechnologyFileEventHandler AfterOpenTechnologyFile
 		{
-			Monitor.Enter(this);
-			try
+			add
 			{
-				if (m_ConnectionPoint == null)
-					Init();
-				//Now hook the callback interface to the connection point.
-				_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
-				int cookie = 0;
-				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
-				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_AfterOpenTechnologyFileDelegate = eventHandler;
-				m_aEventSinkHelpers.Add(eventSinkHelper);
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
-		}
-		/// <summary>
-		/// Removes the first helper whose m_AfterOpenTechnologyFileDelegate equals the handler, and
-		/// releases the connection point if it was the last helper.
-		/// </summary>
-		public void remove_AfterOpenTechnologyFile(_ITechnologyUtilityEvents_AfterOpenTechnologyFileEventHandler eventHandler)
-		{
-			Monitor.Enter(this);
-			try
-			{
-				if (m_aEventSinkHelpers != null)
+				Monitor.Enter(this);
+				try
 				{
-					int cEventSinkHelpers = m_aEventSinkHelpers.Count;
-					for (int index = 0; index < cEventSinkHelpers; index++)
+					if (m_ConnectionPoint == null)
+						Init();
+					//Now hook the callback interface to the connection point.
+					_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
+					int cookie = 0;
+					m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
+					eventSinkHelper.m_dwCookie = cookie;
+					eventSinkHelper.m_AfterOpenTechnologyFileDelegate = value;
+					m_aEventSinkHelpers.Add(eventSinkHelper);
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+			/// <summary>
+			/// Removes the first helper whose m_AfterOpenTechnologyFileDelegate equals the handler, and
+			/// releases the connection point if it was the last helper.
+			/// </summary>
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					if (m_aEventSinkHelpers != null)
 					{
-						_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
-						if ((eventSinkHelper.m_AfterOpenTechnologyFileDelegate != null) && (eventSinkHelper.m_AfterOpenTechnologyFileDelegate.Equals(eventHandler)))
+						int cEventSinkHelpers = m_aEventSinkHelpers.Count;
+						for (int index = 0; index < cEventSinkHelpers; index++)
 						{
-							m_aEventSinkHelpers.RemoveAt(index);
-							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
-							//We are not using m_aEventSinkHelpers.Count because 
-							//m_aEventSinkHelpers could be set to null by another thread
-							if (cEventSinkHelpers <= 1)
+							_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
+							if ((eventSinkHelper.m_AfterOpenTechnologyFileDelegate != null) && (eventSinkHelper.m_AfterOpenTechnologyFileDelegate.Equals(value)))
 							{
-								Marshal.ReleaseComObject(m_ConnectionPoint);
-								m_ConnectionPoint = null;
-								m_aEventSinkHelpers = null;
+								m_aEventSinkHelpers.RemoveAt(index);
+								m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+								//We are not using m_aEventSinkHelpers.Count because 
+								//m_aEventSinkHelpers could be set to null by another thread
+								if (cEventSinkHelpers <= 1)
+								{
+									Marshal.ReleaseComObject(m_ConnectionPoint);
+									m_ConnectionPoint = null;
+									m_aEventSinkHelpers = null;
+								}
+								break;
 							}
-							break;
 						}
 					}
 				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
+				finally
+				{
+					Monitor.Exit(this);
+				}
 			}
 		}
 
@@ -1198,61 +1252,64 @@ namespace EspritTechnology
 		/// Subscribes to OnGetSteadyRests by the same steps as add_OnGetTools, storing the handler
 		/// in m_OnGetSteadyRestsDelegate.
 		/// </summary>
-		public void add_OnGetSteadyRests(_ITechnologyUtilityEvents_OnGetSteadyRestsEventHandler eventHandler)
+		public event _ITechnologyUtilityEvents_OnGetSteadyRestsEventHandler OnGetSteadyRests
 		{
-			Monitor.Enter(this);
-			try
+			add
 			{
-				if (m_ConnectionPoint == null)
-					Init();
-				//Now hook the callback interface to the connection point.
-				_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
-				int cookie = 0;
-				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
-				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_OnGetSteadyRestsDelegate = eventHandler;
-				m_aEventSinkHelpers.Add(eventSinkHelper);
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
-		}
-		/// <summary>
-		/// Removes the first helper whose m_OnGetSteadyRestsDelegate equals the handler, and
-		/// releases the connection point if it was the last helper.
-		/// </summary>
-		public void remove_OnGetSteadyRests(_ITechnologyUtilityEvents_OnGetSteadyRestsEventHandler eventHandler)
-		{
-			Monitor.Enter(this);
-			try
-			{
-				if (m_aEventSinkHelpers != null)
+				Monitor.Enter(this);
+				try
 				{
-					int cEventSinkHelpers = m_aEventSinkHelpers.Count;
-					for (int index = 0; index < cEventSinkHelpers; index++)
+					if (m_ConnectionPoint == null)
+						Init();
+					//Now hook the callback interface to the connection point.
+					_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
+					int cookie = 0;
+					m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
+					eventSinkHelper.m_dwCookie = cookie;
+					eventSinkHelper.m_OnGetSteadyRestsDelegate = value;
+					m_aEventSinkHelpers.Add(eventSinkHelper);
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+			/// <summary>
+			/// Removes the first helper whose m_OnGetSteadyRestsDelegate equals the handler, and
+			/// releases the connection point if it was the last helper.
+			/// </summary>
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					if (m_aEventSinkHelpers != null)
 					{
-						_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
-						if ((eventSinkHelper.m_OnGetSteadyRestsDelegate != null) && (eventSinkHelper.m_OnGetSteadyRestsDelegate.Equals(eventHandler)))
+						int cEventSinkHelpers = m_aEventSinkHelpers.Count;
+						for (int index = 0; index < cEventSinkHelpers; index++)
 						{
-							m_aEventSinkHelpers.RemoveAt(index);
-							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
-							//We are not using m_aEventSinkHelpers.Count because 
-							//m_aEventSinkHelpers could be set to null by another thread
-							if (cEventSinkHelpers <= 1)
+							_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
+							if ((eventSinkHelper.m_OnGetSteadyRestsDelegate != null) && (eventSinkHelper.m_OnGetSteadyRestsDelegate.Equals(value)))
 							{
-								Marshal.ReleaseComObject(m_ConnectionPoint);
-								m_ConnectionPoint = null;
-								m_aEventSinkHelpers = null;
+								m_aEventSinkHelpers.RemoveAt(index);
+								m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+								//We are not using m_aEventSinkHelpers.Count because 
+								//m_aEventSinkHelpers could be set to null by another thread
+								if (cEventSinkHelpers <= 1)
+								{
+									Marshal.ReleaseComObject(m_ConnectionPoint);
+									m_ConnectionPoint = null;
+									m_aEventSinkHelpers = null;
+								}
+								break;
 							}
-							break;
 						}
 					}
 				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
+				finally
+				{
+					Monitor.Exit(this);
+				}
 			}
 		}
 
@@ -1261,61 +1318,64 @@ namespace EspritTechnology
 		/// Subscribes to OnGetDefaultCaptions by the same steps as add_OnGetTools, storing the
 		/// handler in m_OnGetDefaultCaptionsDelegate.
 		/// </summary>
-		public void add_OnGetDefaultCaptions(_ITechnologyUtilityEvents_OnGetDefaultCaptionsEventHandler eventHandler)
+		public event _ITechnologyUtilityEvents_OnGetDefaultCaptionsEventHandler OnGetDefaultCaptions
 		{
-			Monitor.Enter(this);
-			try
+			add
 			{
-				if (m_ConnectionPoint == null)
-					Init();
-				//Now hook the callback interface to the connection point.
-				_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
-				int cookie = 0;
-				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
-				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_OnGetDefaultCaptionsDelegate = eventHandler;
-				m_aEventSinkHelpers.Add(eventSinkHelper);
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
-		}
-		/// <summary>
-		/// Removes the first helper whose m_OnGetDefaultCaptionsDelegate equals the handler, and
-		/// releases the connection point if it was the last helper.
-		/// </summary>
-		public void remove_OnGetDefaultCaptions(_ITechnologyUtilityEvents_OnGetDefaultCaptionsEventHandler eventHandler)
-		{
-			Monitor.Enter(this);
-			try
-			{
-				if (m_aEventSinkHelpers != null)
+				Monitor.Enter(this);
+				try
 				{
-					int cEventSinkHelpers = m_aEventSinkHelpers.Count;
-					for (int index = 0; index < cEventSinkHelpers; index++)
+					if (m_ConnectionPoint == null)
+						Init();
+					//Now hook the callback interface to the connection point.
+					_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
+					int cookie = 0;
+					m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
+					eventSinkHelper.m_dwCookie = cookie;
+					eventSinkHelper.m_OnGetDefaultCaptionsDelegate = value;
+					m_aEventSinkHelpers.Add(eventSinkHelper);
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+			/// <summary>
+			/// Removes the first helper whose m_OnGetDefaultCaptionsDelegate equals the handler, and
+			/// releases the connection point if it was the last helper.
+			/// </summary>
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					if (m_aEventSinkHelpers != null)
 					{
-						_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
-						if ((eventSinkHelper.m_OnGetDefaultCaptionsDelegate != null) && (eventSinkHelper.m_OnGetDefaultCaptionsDelegate.Equals(eventHandler)))
+						int cEventSinkHelpers = m_aEventSinkHelpers.Count;
+						for (int index = 0; index < cEventSinkHelpers; index++)
 						{
-							m_aEventSinkHelpers.RemoveAt(index);
-							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
-							//We are not using m_aEventSinkHelpers.Count because 
-							//m_aEventSinkHelpers could be set to null by another thread
-							if (cEventSinkHelpers <= 1)
+							_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
+							if ((eventSinkHelper.m_OnGetDefaultCaptionsDelegate != null) && (eventSinkHelper.m_OnGetDefaultCaptionsDelegate.Equals(value)))
 							{
-								Marshal.ReleaseComObject(m_ConnectionPoint);
-								m_ConnectionPoint = null;
-								m_aEventSinkHelpers = null;
+								m_aEventSinkHelpers.RemoveAt(index);
+								m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+								//We are not using m_aEventSinkHelpers.Count because 
+								//m_aEventSinkHelpers could be set to null by another thread
+								if (cEventSinkHelpers <= 1)
+								{
+									Marshal.ReleaseComObject(m_ConnectionPoint);
+									m_ConnectionPoint = null;
+									m_aEventSinkHelpers = null;
+								}
+								break;
 							}
-							break;
 						}
 					}
 				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
+				finally
+				{
+					Monitor.Exit(this);
+				}
 			}
 		}
 
@@ -1324,61 +1384,64 @@ namespace EspritTechnology
 		/// Subscribes to OnGetMachineMode by the same steps as add_OnGetTools, storing the handler
 		/// in m_OnGetMachineModeDelegate.
 		/// </summary>
-		public void add_OnGetMachineMode(_ITechnologyUtilityEvents_OnGetMachineModeEventHandler eventHandler)
+		public event _ITechnologyUtilityEvents_OnGetMachineModeEventHandler OnGetMachineMode
 		{
-			Monitor.Enter(this);
-			try
+			add
 			{
-				if (m_ConnectionPoint == null)
-					Init();
-				//Now hook the callback interface to the connection point.
-				_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
-				int cookie = 0;
-				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
-				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_OnGetMachineModeDelegate = eventHandler;
-				m_aEventSinkHelpers.Add(eventSinkHelper);
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
-		}
-		/// <summary>
-		/// Removes the first helper whose m_OnGetMachineModeDelegate equals the handler, and
-		/// releases the connection point if it was the last helper.
-		/// </summary>
-		public void remove_OnGetMachineMode(_ITechnologyUtilityEvents_OnGetMachineModeEventHandler eventHandler)
-		{
-			Monitor.Enter(this);
-			try
-			{
-				if (m_aEventSinkHelpers != null)
+				Monitor.Enter(this);
+				try
 				{
-					int cEventSinkHelpers = m_aEventSinkHelpers.Count;
-					for (int index = 0; index < cEventSinkHelpers; index++)
+					if (m_ConnectionPoint == null)
+						Init();
+					//Now hook the callback interface to the connection point.
+					_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
+					int cookie = 0;
+					m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
+					eventSinkHelper.m_dwCookie = cookie;
+					eventSinkHelper.m_OnGetMachineModeDelegate = value;
+					m_aEventSinkHelpers.Add(eventSinkHelper);
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+			/// <summary>
+			/// Removes the first helper whose m_OnGetMachineModeDelegate equals the handler, and
+			/// releases the connection point if it was the last helper.
+			/// </summary>
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					if (m_aEventSinkHelpers != null)
 					{
-						_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
-						if ((eventSinkHelper.m_OnGetMachineModeDelegate != null) && (eventSinkHelper.m_OnGetMachineModeDelegate.Equals(eventHandler)))
+						int cEventSinkHelpers = m_aEventSinkHelpers.Count;
+						for (int index = 0; index < cEventSinkHelpers; index++)
 						{
-							m_aEventSinkHelpers.RemoveAt(index);
-							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
-							//We are not using m_aEventSinkHelpers.Count because 
-							//m_aEventSinkHelpers could be set to null by another thread
-							if (cEventSinkHelpers <= 1)
+							_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
+							if ((eventSinkHelper.m_OnGetMachineModeDelegate != null) && (eventSinkHelper.m_OnGetMachineModeDelegate.Equals(value)))
 							{
-								Marshal.ReleaseComObject(m_ConnectionPoint);
-								m_ConnectionPoint = null;
-								m_aEventSinkHelpers = null;
+								m_aEventSinkHelpers.RemoveAt(index);
+								m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+								//We are not using m_aEventSinkHelpers.Count because 
+								//m_aEventSinkHelpers could be set to null by another thread
+								if (cEventSinkHelpers <= 1)
+								{
+									Marshal.ReleaseComObject(m_ConnectionPoint);
+									m_ConnectionPoint = null;
+									m_aEventSinkHelpers = null;
+								}
+								break;
 							}
-							break;
 						}
 					}
 				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
+				finally
+				{
+					Monitor.Exit(this);
+				}
 			}
 		}
 
@@ -1387,61 +1450,64 @@ namespace EspritTechnology
 		/// Subscribes to OnBeforeRebuild by the same steps as add_OnGetTools, storing the handler
 		/// in m_OnBeforeRebuildDelegate.
 		/// </summary>
-		public void add_OnBeforeRebuild(_ITechnologyUtilityEvents_OnBeforeRebuildEventHandler eventHandler)
+		public event _ITechnologyUtilityEvents_OnBeforeRebuildEventHandler OnBeforeRebuild
 		{
-			Monitor.Enter(this);
-			try
+			add
 			{
-				if (m_ConnectionPoint == null)
-					Init();
-				//Now hook the callback interface to the connection point.
-				_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
-				int cookie = 0;
-				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
-				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_OnBeforeRebuildDelegate = eventHandler;
-				m_aEventSinkHelpers.Add(eventSinkHelper);
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
-		}
-		/// <summary>
-		/// Removes the first helper whose m_OnBeforeRebuildDelegate equals the handler, and
-		/// releases the connection point if it was the last helper.
-		/// </summary>
-		public void remove_OnBeforeRebuild(_ITechnologyUtilityEvents_OnBeforeRebuildEventHandler eventHandler)
-		{
-			Monitor.Enter(this);
-			try
-			{
-				if (m_aEventSinkHelpers != null)
+				Monitor.Enter(this);
+				try
 				{
-					int cEventSinkHelpers = m_aEventSinkHelpers.Count;
-					for (int index = 0; index < cEventSinkHelpers; index++)
+					if (m_ConnectionPoint == null)
+						Init();
+					//Now hook the callback interface to the connection point.
+					_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
+					int cookie = 0;
+					m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
+					eventSinkHelper.m_dwCookie = cookie;
+					eventSinkHelper.m_OnBeforeRebuildDelegate = value;
+					m_aEventSinkHelpers.Add(eventSinkHelper);
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+			/// <summary>
+			/// Removes the first helper whose m_OnBeforeRebuildDelegate equals the handler, and
+			/// releases the connection point if it was the last helper.
+			/// </summary>
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					if (m_aEventSinkHelpers != null)
 					{
-						_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
-						if ((eventSinkHelper.m_OnBeforeRebuildDelegate != null) && (eventSinkHelper.m_OnBeforeRebuildDelegate.Equals(eventHandler)))
+						int cEventSinkHelpers = m_aEventSinkHelpers.Count;
+						for (int index = 0; index < cEventSinkHelpers; index++)
 						{
-							m_aEventSinkHelpers.RemoveAt(index);
-							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
-							//We are not using m_aEventSinkHelpers.Count because 
-							//m_aEventSinkHelpers could be set to null by another thread
-							if (cEventSinkHelpers <= 1)
+							_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
+							if ((eventSinkHelper.m_OnBeforeRebuildDelegate != null) && (eventSinkHelper.m_OnBeforeRebuildDelegate.Equals(value)))
 							{
-								Marshal.ReleaseComObject(m_ConnectionPoint);
-								m_ConnectionPoint = null;
-								m_aEventSinkHelpers = null;
+								m_aEventSinkHelpers.RemoveAt(index);
+								m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+								//We are not using m_aEventSinkHelpers.Count because 
+								//m_aEventSinkHelpers could be set to null by another thread
+								if (cEventSinkHelpers <= 1)
+								{
+									Marshal.ReleaseComObject(m_ConnectionPoint);
+									m_ConnectionPoint = null;
+									m_aEventSinkHelpers = null;
+								}
+								break;
 							}
-							break;
 						}
 					}
 				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
+				finally
+				{
+					Monitor.Exit(this);
+				}
 			}
 		}
 
@@ -1450,61 +1516,64 @@ namespace EspritTechnology
 		/// Subscribes to OnFeedSpeed by the same steps as add_OnGetTools, storing the handler in
 		/// m_OnFeedSpeedDelegate.
 		/// </summary>
-		public void add_OnFeedSpeed(_ITechnologyUtilityEvents_OnFeedSpeedEventHandler eventHandler)
+		public event _ITechnologyUtilityEvents_OnFeedSpeedEventHandler OnFeedSpeed
 		{
-			Monitor.Enter(this);
-			try
+			add
 			{
-				if (m_ConnectionPoint == null)
-					Init();
-				//Now hook the callback interface to the connection point.
-				_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
-				int cookie = 0;
-				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
-				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_OnFeedSpeedDelegate = eventHandler;
-				m_aEventSinkHelpers.Add(eventSinkHelper);
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
-		}
-		/// <summary>
-		/// Removes the first helper whose m_OnFeedSpeedDelegate equals the handler, and releases
-		/// the connection point if it was the last helper.
-		/// </summary>
-		public void remove_OnFeedSpeed(_ITechnologyUtilityEvents_OnFeedSpeedEventHandler eventHandler)
-		{
-			Monitor.Enter(this);
-			try
-			{
-				if (m_aEventSinkHelpers != null)
+				Monitor.Enter(this);
+				try
 				{
-					int cEventSinkHelpers = m_aEventSinkHelpers.Count;
-					for (int index = 0; index < cEventSinkHelpers; index++)
+					if (m_ConnectionPoint == null)
+						Init();
+					//Now hook the callback interface to the connection point.
+					_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
+					int cookie = 0;
+					m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
+					eventSinkHelper.m_dwCookie = cookie;
+					eventSinkHelper.m_OnFeedSpeedDelegate = value;
+					m_aEventSinkHelpers.Add(eventSinkHelper);
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+			/// <summary>
+			/// Removes the first helper whose m_OnFeedSpeedDelegate equals the handler, and releases
+			/// the connection point if it was the last helper.
+			/// </summary>
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					if (m_aEventSinkHelpers != null)
 					{
-						_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
-						if ((eventSinkHelper.m_OnFeedSpeedDelegate != null) && (eventSinkHelper.m_OnFeedSpeedDelegate.Equals(eventHandler)))
+						int cEventSinkHelpers = m_aEventSinkHelpers.Count;
+						for (int index = 0; index < cEventSinkHelpers; index++)
 						{
-							m_aEventSinkHelpers.RemoveAt(index);
-							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
-							//We are not using m_aEventSinkHelpers.Count because 
-							//m_aEventSinkHelpers could be set to null by another thread
-							if (cEventSinkHelpers <= 1)
+							_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
+							if ((eventSinkHelper.m_OnFeedSpeedDelegate != null) && (eventSinkHelper.m_OnFeedSpeedDelegate.Equals(value)))
 							{
-								Marshal.ReleaseComObject(m_ConnectionPoint);
-								m_ConnectionPoint = null;
-								m_aEventSinkHelpers = null;
+								m_aEventSinkHelpers.RemoveAt(index);
+								m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+								//We are not using m_aEventSinkHelpers.Count because 
+								//m_aEventSinkHelpers could be set to null by another thread
+								if (cEventSinkHelpers <= 1)
+								{
+									Marshal.ReleaseComObject(m_ConnectionPoint);
+									m_ConnectionPoint = null;
+									m_aEventSinkHelpers = null;
+								}
+								break;
 							}
-							break;
 						}
 					}
 				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
+				finally
+				{
+					Monitor.Exit(this);
+				}
 			}
 		}
 
@@ -1513,61 +1582,64 @@ namespace EspritTechnology
 		/// Subscribes to OnFormatValue by the same steps as add_OnGetTools, storing the handler in
 		/// m_OnFormatValueDelegate.
 		/// </summary>
-		public void add_OnFormatValue(_ITechnologyUtilityEvents_OnFormatValueEventHandler eventHandler)
+		public event _ITechnologyUtilityEvents_OnFormatValueEventHandler OnFormatValue
 		{
-			Monitor.Enter(this);
-			try
+			add
 			{
-				if (m_ConnectionPoint == null)
-					Init();
-				//Now hook the callback interface to the connection point.
-				_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
-				int cookie = 0;
-				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
-				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_OnFormatValueDelegate = eventHandler;
-				m_aEventSinkHelpers.Add(eventSinkHelper);
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
-		}
-		/// <summary>
-		/// Removes the first helper whose m_OnFormatValueDelegate equals the handler, and releases
-		/// the connection point if it was the last helper.
-		/// </summary>
-		public void remove_OnFormatValue(_ITechnologyUtilityEvents_OnFormatValueEventHandler eventHandler)
-		{
-			Monitor.Enter(this);
-			try
-			{
-				if (m_aEventSinkHelpers != null)
+				Monitor.Enter(this);
+				try
 				{
-					int cEventSinkHelpers = m_aEventSinkHelpers.Count;
-					for (int index = 0; index < cEventSinkHelpers; index++)
+					if (m_ConnectionPoint == null)
+						Init();
+					//Now hook the callback interface to the connection point.
+					_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
+					int cookie = 0;
+					m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
+					eventSinkHelper.m_dwCookie = cookie;
+					eventSinkHelper.m_OnFormatValueDelegate = value;
+					m_aEventSinkHelpers.Add(eventSinkHelper);
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+			/// <summary>
+			/// Removes the first helper whose m_OnFormatValueDelegate equals the handler, and releases
+			/// the connection point if it was the last helper.
+			/// </summary>
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					if (m_aEventSinkHelpers != null)
 					{
-						_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
-						if ((eventSinkHelper.m_OnFormatValueDelegate != null) && (eventSinkHelper.m_OnFormatValueDelegate.Equals(eventHandler)))
+						int cEventSinkHelpers = m_aEventSinkHelpers.Count;
+						for (int index = 0; index < cEventSinkHelpers; index++)
 						{
-							m_aEventSinkHelpers.RemoveAt(index);
-							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
-							//We are not using m_aEventSinkHelpers.Count because 
-							//m_aEventSinkHelpers could be set to null by another thread
-							if (cEventSinkHelpers <= 1)
+							_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
+							if ((eventSinkHelper.m_OnFormatValueDelegate != null) && (eventSinkHelper.m_OnFormatValueDelegate.Equals(value)))
 							{
-								Marshal.ReleaseComObject(m_ConnectionPoint);
-								m_ConnectionPoint = null;
-								m_aEventSinkHelpers = null;
+								m_aEventSinkHelpers.RemoveAt(index);
+								m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+								//We are not using m_aEventSinkHelpers.Count because 
+								//m_aEventSinkHelpers could be set to null by another thread
+								if (cEventSinkHelpers <= 1)
+								{
+									Marshal.ReleaseComObject(m_ConnectionPoint);
+									m_ConnectionPoint = null;
+									m_aEventSinkHelpers = null;
+								}
+								break;
 							}
-							break;
 						}
 					}
 				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
+				finally
+				{
+					Monitor.Exit(this);
+				}
 			}
 		}
 
@@ -1575,61 +1647,64 @@ namespace EspritTechnology
 		/// Subscribes to OnInitializeComplete by the same steps as add_OnGetTools, storing the
 		/// handler in m_OnInitializeCompleteDelegate.
 		/// </summary>
-		public void add_OnInitializeComplete(_ITechnologyUtilityEvents_OnInitializeCompleteEventHandler eventHandler)
+		public event _ITechnologyUtilityEvents_OnInitializeCompleteEventHandler OnInitializeComplete
 		{
-			Monitor.Enter(this);
-			try
+			add
 			{
-				if (m_ConnectionPoint == null)
-					Init();
-				//Now hook the callback interface to the connection point.
-				_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
-				int cookie = 0;
-				m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
-				eventSinkHelper.m_dwCookie = cookie;
-				eventSinkHelper.m_OnInitializeCompleteDelegate = eventHandler;
-				m_aEventSinkHelpers.Add(eventSinkHelper);
-			}
-			finally
-			{
-				Monitor.Exit(this);
-			}
-		}
-		/// <summary>
-		/// Removes the first helper whose m_OnInitializeCompleteDelegate equals the handler, and
-		/// releases the connection point if it was the last helper.
-		/// </summary>
-		public void remove_OnInitializeComplete(_ITechnologyUtilityEvents_OnInitializeCompleteEventHandler eventHandler)
-		{
-			Monitor.Enter(this);
-			try
-			{
-				if (m_aEventSinkHelpers != null)
+				Monitor.Enter(this);
+				try
 				{
-					int cEventSinkHelpers = m_aEventSinkHelpers.Count;
-					for (int index = 0; index < cEventSinkHelpers; index++)
+					if (m_ConnectionPoint == null)
+						Init();
+					//Now hook the callback interface to the connection point.
+					_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = new _ITechnologyUtilityEvents_SinkHelper();
+					int cookie = 0;
+					m_ConnectionPoint.Advise(eventSinkHelper, out cookie);
+					eventSinkHelper.m_dwCookie = cookie;
+					eventSinkHelper.m_OnInitializeCompleteDelegate = value;
+					m_aEventSinkHelpers.Add(eventSinkHelper);
+				}
+				finally
+				{
+					Monitor.Exit(this);
+				}
+			}
+			/// <summary>
+			/// Removes the first helper whose m_OnInitializeCompleteDelegate equals the handler, and
+			/// releases the connection point if it was the last helper.
+			/// </summary>
+			remove
+			{
+				Monitor.Enter(this);
+				try
+				{
+					if (m_aEventSinkHelpers != null)
 					{
-						_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
-						if ((eventSinkHelper.m_OnInitializeCompleteDelegate != null) && (eventSinkHelper.m_OnInitializeCompleteDelegate.Equals(eventHandler)))
+						int cEventSinkHelpers = m_aEventSinkHelpers.Count;
+						for (int index = 0; index < cEventSinkHelpers; index++)
 						{
-							m_aEventSinkHelpers.RemoveAt(index);
-							m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
-							//We are not using m_aEventSinkHelpers.Count because 
-							//m_aEventSinkHelpers could be set to null by another thread
-							if (cEventSinkHelpers <= 1)
+							_ITechnologyUtilityEvents_SinkHelper eventSinkHelper = (_ITechnologyUtilityEvents_SinkHelper)(m_aEventSinkHelpers[index]);
+							if ((eventSinkHelper.m_OnInitializeCompleteDelegate != null) && (eventSinkHelper.m_OnInitializeCompleteDelegate.Equals(value)))
 							{
-								Marshal.ReleaseComObject(m_ConnectionPoint);
-								m_ConnectionPoint = null;
-								m_aEventSinkHelpers = null;
+								m_aEventSinkHelpers.RemoveAt(index);
+								m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
+								//We are not using m_aEventSinkHelpers.Count because 
+								//m_aEventSinkHelpers could be set to null by another thread
+								if (cEventSinkHelpers <= 1)
+								{
+									Marshal.ReleaseComObject(m_ConnectionPoint);
+									m_ConnectionPoint = null;
+									m_aEventSinkHelpers = null;
+								}
+								break;
 							}
-							break;
 						}
 					}
 				}
-			}
-			finally
-			{
-				Monitor.Exit(this);
+				finally
+				{
+					Monitor.Exit(this);
+				}
 			}
 		}
 		/// <summary>
@@ -1642,9 +1717,9 @@ namespace EspritTechnology
 		}
 		public void Dispose()
 		{
-			// Runs this class's Finalize directly.
-			Finalize();
-			// Since Finalize has already run, the GC is told not to finalize this object.
+			// Runs this class's teardown directly.
+			RemoveAllEventSinks();
+			// Since the teardown has already run, the GC is told not to finalize this object.
 			GC.SuppressFinalize(this);
 		}
 	} // end of sealed class _ITechnologyUtilityEvents_EventProvider
