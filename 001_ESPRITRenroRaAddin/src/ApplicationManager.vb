@@ -1,6 +1,5 @@
 Imports System.Runtime.InteropServices
 Imports System.Reflection
-Imports Esprit = ESPRIT
 
 Module ApplicationManager
 

@@ -31,6 +31,12 @@ Partial Public Class Connect
     Public UseAppManager As Boolean = True
     Private Sub GetSettings()
     End Sub
+    ''' <summary>
+    ''' Licence check of the add-in. No licence can be granted here, so the check refuses.
+    ''' </summary>
+    Private Function HasValidLicense() As Boolean
+        Return False
+    End Function
     Private Sub ReleaseComObjects()
         ' ReleaseComObject returns the remaining count, so the loop repeats until the wrapper
         ' holds no references at all.
@@ -309,7 +315,7 @@ Partial Public Class Connect
                 ' MyTechnology is never assigned on this path, so Nothing is passed and the form
                 ' starts without an existing technology.
                 Dim Ap As New frm2dMillPocket(Me)
-                Ap.Process(ProcessType:=EspritConstants.espTechnologyType.espTechMillPocket2, Technology:=MyTechnology, Override:=False, InEdit:=False)
+                Ap.Process(TechType:=EspritConstants.espTechnologyType.espTechMillPocket2, VMTechnology:=MyTechnology, EditMode:=False, InEdit:=False)
             ElseIf (UserId = 2) Then
                 Dim MyMillOperation As Esprit.Operation
                 MyMillOperation = Utilities_API.GetOperationByType(EspritApp.Document, EspritConstants.espTechnologyType.espTechMillPocket2)
@@ -320,7 +326,7 @@ Partial Public Class Connect
                         Tech = TryCast(MyTechnology, EspritTechnology.TechMillPocket2)
                         If Not (Tech Is Nothing) Then
                             Dim Ap As New frm2dMillPocket(Me)
-                            Ap.Process(ProcessType:=EspritConstants.espTechnologyType.espTechMill2DRestMaterial, Technology:=Tech, Override:=False, InEdit:=False)
+                            Ap.Process(TechType:=EspritConstants.espTechnologyType.espTechMill2DRestMaterial, VMTechnology:=Tech, EditMode:=False, InEdit:=False)
                         End If
                     End If
                 Else
@@ -332,7 +338,7 @@ Partial Public Class Connect
                             RestMachining = TryCast(MyTechnology, EspritTechnology.TechMill2DRestMaterial)
                             If Not (RestMachining Is Nothing) Then
                                 Dim Ap As New frm2dMillPocket(Me)
-                                Ap.Process(ProcessType:=EspritConstants.espTechnologyType.espTechMill2DRestMaterial, Technology:=RestMachining, Override:=False, InEdit:=False)
+                                Ap.Process(TechType:=EspritConstants.espTechnologyType.espTechMill2DRestMaterial, VMTechnology:=RestMachining, EditMode:=False, InEdit:=False)
                             End If
                         End If
                     End If
@@ -340,10 +346,10 @@ Partial Public Class Connect
                 End If
             ElseIf (UserId = 3) Then
                 Dim Ap As New frm2dMillPocket(Me)
-                Ap.Process(ProcessType:=EspritConstants.espTechnologyType.espTechMillWrapPocket, Technology:=MyTechnology, Override:=False, InEdit:=False)
+                Ap.Process(TechType:=EspritConstants.espTechnologyType.espTechMillWrapPocket, VMTechnology:=MyTechnology, EditMode:=False, InEdit:=False)
             ElseIf (UserId = 4) Then
                 Dim Ap As New frm2dMillPocket(Me)
-                Ap.Process(ProcessType:=EspritConstants.espTechnologyType.espTechMillWrapFacePocket, Technology:=MyTechnology, Override:=False, InEdit:=False)
+                Ap.Process(TechType:=EspritConstants.espTechnologyType.espTechMillWrapFacePocket, VMTechnology:=MyTechnology, EditMode:=False, InEdit:=False)
             ElseIf (UserId = 5) Then
                 Dim myGeometry As Esprit.SelectionSet = Nothing
                 Dim MyOperation As Esprit.Operation = Nothing
@@ -360,7 +366,7 @@ Partial Public Class Connect
                     Exit Sub
                 End If
                 Dim Ap As New frm3AxisMillRough(Me)
-                Ap.Process(ProcessType:=EspritConstants.espTechnologyType.espTechMill3DRough, Technology:=MyTechnology, Override:=False, InEdit:=False)
+                Ap.Process(TechType:=EspritConstants.espTechnologyType.espTechMill3DRough, VMTechnology:=MyTechnology, EditMode:=False, InEdit:=False)
             ElseIf (UserId = 6) Then
                 Dim touroperation As Esprit.Operation
                 Dim TSelect As Esprit.SelectionSet = Nothing
@@ -377,10 +383,10 @@ Partial Public Class Connect
                 Dim Ap As New frm3AxisMillRough(Me)
                 ' A 3D rough technology is passed with the rest-material process type.
                 ' TechnologyUtility_OnEdit relies on this pairing when it is edited later.
-                Ap.Process(ProcessType:=EspritConstants.espTechnologyType.espTechMill2DRestMaterial, Technology:=varMill3dRough, Override:=False, InEdit:=False)
+                Ap.Process(TechType:=EspritConstants.espTechnologyType.espTechMill2DRestMaterial, VMTechnology:=varMill3dRough, EditMode:=False, InEdit:=False)
             ElseIf (UserId = 7) Then
                 Dim Ap As New frm2dMillPocket(Me)
-                Ap.Process(ProcessType:=EspritConstants.espTechnologyType.espTechLatheMillPocket2, Technology:=MyTechnology, Override:=False, InEdit:=False)
+                Ap.Process(TechType:=EspritConstants.espTechnologyType.espTechLatheMillPocket2, VMTechnology:=MyTechnology, EditMode:=False, InEdit:=False)
             ElseIf (UserId = 8) Then
                 ' Command 8 tries lathe-mill pocket, then lathe-mill rest material, then wrap-face
                 ' pocket. Whichever is found first opens in lathe-mill rest-material mode.
@@ -393,7 +399,7 @@ Partial Public Class Connect
                         PocketTech = TryCast(MyTechnology, EspritTechnology.TechLatheMillPocket2)
                         If Not (PocketTech Is Nothing) Then
                             Dim Ap As New frm2dMillPocket(Me)
-                            Ap.Process(ProcessType:=EspritConstants.espTechnologyType.espTechLatheMillRestMaterial, Technology:=PocketTech, Override:=False, InEdit:=False)
+                            Ap.Process(TechType:=EspritConstants.espTechnologyType.espTechLatheMillRestMaterial, VMTechnology:=PocketTech, EditMode:=False, InEdit:=False)
                         End If
                     End If
                 Else
@@ -405,7 +411,7 @@ Partial Public Class Connect
                             LatheRestTech = TryCast(MyTechnology, EspritTechnology.TechLatheMillRestMaterial)
                             If Not (LatheRestTech Is Nothing) Then
                                 Dim Ap As New frm2dMillPocket(Me)
-                                Ap.Process(ProcessType:=EspritConstants.espTechnologyType.espTechLatheMillRestMaterial, Technology:=LatheRestTech, Override:=False, InEdit:=False)
+                                Ap.Process(TechType:=EspritConstants.espTechnologyType.espTechLatheMillRestMaterial, VMTechnology:=LatheRestTech, EditMode:=False, InEdit:=False)
                             End If
                         End If
                     Else
@@ -417,7 +423,7 @@ Partial Public Class Connect
                                 WrapFacePocketTech = TryCast(MyTechnology, EspritTechnology.TechLatheMillWrapFacePocket)
                                 If Not (WrapFacePocketTech Is Nothing) Then
                                     Dim Ap As New frm2dMillPocket(Me)
-                                    Ap.Process(ProcessType:=EspritConstants.espTechnologyType.espTechLatheMillRestMaterial, Technology:=WrapFacePocketTech, Override:=False, InEdit:=False)
+                                    Ap.Process(TechType:=EspritConstants.espTechnologyType.espTechLatheMillRestMaterial, VMTechnology:=WrapFacePocketTech, EditMode:=False, InEdit:=False)
                                 End If
                             End If
 
@@ -439,7 +445,7 @@ Partial Public Class Connect
                     Exit Sub
                 End If
                 Dim Ap As New frm3AxisMillRough(Me)
-                Ap.Process(ProcessType:=EspritConstants.espTechnologyType.espTechLatheMill3DRough, Technology:=MyTechnology, Override:=False, InEdit:=False)
+                Ap.Process(TechType:=EspritConstants.espTechnologyType.espTechLatheMill3DRough, VMTechnology:=MyTechnology, EditMode:=False, InEdit:=False)
             ElseIf (UserId = 10) Then
                 ' Command 10 tries lathe-mill 3D rough first, then lathe-mill rest material. Both
                 ' open in rest-material mode.
@@ -452,7 +458,7 @@ Partial Public Class Connect
                         varLatheMill3dRough = TryCast(MyTechnology, EspritTechnology.TechLatheMill3DRough)
                         If Not (varLatheMill3dRough Is Nothing) Then
                             Dim Ap As New frm3AxisMillRough(Me)
-                            Ap.Process(ProcessType:=EspritConstants.espTechnologyType.espTechLatheMillRestMaterial, Technology:=varLatheMill3dRough, Override:=False, InEdit:=False)
+                            Ap.Process(TechType:=EspritConstants.espTechnologyType.espTechLatheMillRestMaterial, VMTechnology:=varLatheMill3dRough, EditMode:=False, InEdit:=False)
                         End If
                     End If
                 Else
@@ -464,7 +470,7 @@ Partial Public Class Connect
                             LatheRestTech = TryCast(MyTechnology, EspritTechnology.TechLatheMillRestMaterial)
                             If Not (LatheRestTech Is Nothing) Then
                                 Dim Ap As New frm3AxisMillRough(Me)
-                                Ap.Process(ProcessType:=EspritConstants.espTechnologyType.espTechLatheMillRestMaterial, Technology:=LatheRestTech, Override:=False, InEdit:=False)
+                                Ap.Process(TechType:=EspritConstants.espTechnologyType.espTechLatheMillRestMaterial, VMTechnology:=LatheRestTech, EditMode:=False, InEdit:=False)
                             End If
                         End If
                     End If
@@ -502,19 +508,19 @@ Partial Public Class Connect
             Dim Ap As frm2dMillPocket
             Tech = Technology
             Ap = New frm2dMillPocket(Me)
-            Ap.Process(ProcessType:=EspritConstants.espTechnologyType.espTechMillPocket2, Technology:=Tech, Override:=True, InEdit:=m_InEdit)
+            Ap.Process(TechType:=EspritConstants.espTechnologyType.espTechMillPocket2, VMTechnology:=Tech, EditMode:=True, InEdit:=m_InEdit)
         ElseIf (MyProcessType = EspritConstants.espTechnologyType.espTechMill2DRestMaterial) Then
             Dim Tech As EspritTechnology.TechMill2DRestMaterial
             Dim Ap As frm2dMillPocket
             Tech = Technology
             Ap = New frm2dMillPocket(Me)
-            Ap.Process(ProcessType:=EspritConstants.espTechnologyType.espTechMill2DRestMaterial, Technology:=Tech, Override:=True, InEdit:=m_InEdit)
+            Ap.Process(TechType:=EspritConstants.espTechnologyType.espTechMill2DRestMaterial, VMTechnology:=Tech, EditMode:=True, InEdit:=m_InEdit)
         ElseIf (MyProcessType = EspritConstants.espTechnologyType.espTechLatheMillPocket2) Then
             Dim Ap As New frm2dMillPocket(Me)
-            Ap.Process(ProcessType:=EspritConstants.espTechnologyType.espTechLatheMillPocket2, Technology:=MyTechnology, Override:=True, InEdit:=m_InEdit)
+            Ap.Process(TechType:=EspritConstants.espTechnologyType.espTechLatheMillPocket2, VMTechnology:=MyTechnology, EditMode:=True, InEdit:=m_InEdit)
         ElseIf (MyProcessType = EspritConstants.espTechnologyType.espTechLatheMillRestMaterial) Then
             Dim Ap As New frm2dMillPocket(Me)
-            Ap.Process(ProcessType:=EspritConstants.espTechnologyType.espTechLatheMillRestMaterial, Technology:=MyTechnology, Override:=True, InEdit:=m_InEdit)
+            Ap.Process(TechType:=EspritConstants.espTechnologyType.espTechLatheMillRestMaterial, VMTechnology:=MyTechnology, EditMode:=True, InEdit:=m_InEdit)
         ElseIf (MyProcessType = EspritConstants.espTechnologyType.espTechMill3DRough) Then
             Dim Tech As EspritTechnology.TechMill3DRough
             Dim Ap As frm3AxisMillRough
@@ -526,7 +532,7 @@ Partial Public Class Connect
                 MyProcessType = EspritConstants.espTechnologyType.espTechMill2DRestMaterial
             End If
 
-            Ap.Process(ProcessType:=MyProcessType, Technology:=Tech, Override:=True, InEdit:=m_InEdit)
+            Ap.Process(TechType:=MyProcessType, VMTechnology:=Tech, EditMode:=True, InEdit:=m_InEdit)
         ElseIf (MyProcessType = EspritConstants.espTechnologyType.espTechLatheMill3DRough) Then
             Dim Tech As EspritTechnology.TechLatheMill3DRough
             Dim Ap As frm3AxisMillRough
@@ -537,19 +543,19 @@ Partial Public Class Connect
             If (Utilities_API.IsCustomTechnology(MyTechnology, EspritConstants.espTechnologyType.espTechLatheMillRestMaterial)) Then
                 MyProcessType = EspritConstants.espTechnologyType.espTechLatheMillRestMaterial
             End If
-            Ap.Process(ProcessType:=MyProcessType, Technology:=Tech, Override:=True, InEdit:=m_InEdit)
+            Ap.Process(TechType:=MyProcessType, VMTechnology:=Tech, EditMode:=True, InEdit:=m_InEdit)
         ElseIf (MyProcessType = EspritConstants.espTechnologyType.espTechMillWrapPocket) Then
             Dim Tech As EspritTechnology.TechMillWrapPocket
             Dim Ap As frm2dMillPocket
             Tech = Technology
             Ap = New frm2dMillPocket(Me)
-            Ap.Process(ProcessType:=EspritConstants.espTechnologyType.espTechMillWrapPocket, Technology:=Tech, Override:=True, InEdit:=m_InEdit)
+            Ap.Process(TechType:=EspritConstants.espTechnologyType.espTechMillWrapPocket, VMTechnology:=Tech, EditMode:=True, InEdit:=m_InEdit)
         ElseIf (MyProcessType = EspritConstants.espTechnologyType.espTechMillWrapFacePocket) Then
             Dim Tech As EspritTechnology.TechMillWrapFacePocket
             Dim Ap As frm2dMillPocket
             Tech = Technology
             Ap = New frm2dMillPocket(Me)
-            Ap.Process(ProcessType:=EspritConstants.espTechnologyType.espTechMillWrapFacePocket, Technology:=Tech, Override:=True, InEdit:=m_InEdit)
+            Ap.Process(TechType:=EspritConstants.espTechnologyType.espTechMillWrapFacePocket, VMTechnology:=Tech, EditMode:=True, InEdit:=m_InEdit)
         End If
         Override = True
 
@@ -831,7 +837,7 @@ Partial Public Class Connect
             mySimSolid.Tolerance = 0.01
             Document.Simulation.Stop()
             Document.Simulation.Pause()
-            Application.DoEvents()
+            Windows.Forms.Application.DoEvents()
             Document.Simulation.Remove(Document.Simulation.Count)
             Document.Simulation.Stop()
         Next
@@ -860,7 +866,7 @@ Partial Public Class Connect
             Document.Simulation.Pause()
             ' Lets queued window messages run so the stopped and paused simulation settles before
             ' saving.
-            Application.DoEvents()
+            Windows.Forms.Application.DoEvents()
             ' The file name is the fixed prefix, then the simulation body's own name, then ".stl".
             mySavedName = FilePathString & mySimSolid.Name & ".stl"
             mySimSolid.SaveToStlFile(mySavedName, True)

@@ -145,6 +145,39 @@ Friend Module Utilities_General
         Private _SelectionSet As Esprit.SelectionSet
         Private _Doc As Esprit.Document
 
+        ''' <summary>
+        ''' Starts a pick in Document: a new selection set with the given prompt and digitize mask
+        ''' becomes the active one, and its events come to the handlers below.
+        ''' </summary>
+        Public Sub New(ByVal Document As Esprit.Document, ByVal Prompt As String, ByVal Mask() As EspritConstants.espDigitizeType)
+            _Doc = Document
+            _SelectionSet = _Doc.SelectionSets.Add(Guid.NewGuid.ToString)
+            _SelectionSet.DigitizeMask = Mask
+            _SelectionSet.DigitizePrompt = Prompt
+            AddHandler _SelectionSet.OnAdd, AddressOf SelectionSet_OnAdd
+            AddHandler _SelectionSet.OnRemove, AddressOf SelectionSet_OnRemove
+            AddHandler _SelectionSet.OnAbort, AddressOf SelectionSet_OnAbort
+            AddHandler _Doc.OnActiveSelectionSetChanged, AddressOf Document_OnActiveSelectionSetChanged
+            _Doc.ActiveSelectionSet = _SelectionSet
+        End Sub
+
+        ''' <summary>
+        ''' Ends the pick: the handlers are detached, and the selection set is deactivated and
+        ''' removed. Later calls do nothing.
+        ''' </summary>
+        Private Sub SelectionSet_OnAbort()
+            If _SelectionSet Is Nothing Then Exit Sub
+            RemoveHandler _Doc.OnActiveSelectionSetChanged, AddressOf Document_OnActiveSelectionSetChanged
+            RemoveHandler _SelectionSet.OnAdd, AddressOf SelectionSet_OnAdd
+            RemoveHandler _SelectionSet.OnRemove, AddressOf SelectionSet_OnRemove
+            RemoveHandler _SelectionSet.OnAbort, AddressOf SelectionSet_OnAbort
+            If _Doc.ActiveSelectionSet IsNot Nothing AndAlso _Doc.ActiveSelectionSet.Name = _SelectionSet.Name Then
+                _Doc.ActiveSelectionSet = Nothing
+            End If
+            _Doc.SelectionSets.Remove(_SelectionSet.Name)
+            _SelectionSet = Nothing
+        End Sub
+
 
         ''' <summary>
         ''' Aborts the pick when an added object is a circle, feature chain or point; GetObjectName
@@ -2944,7 +2977,7 @@ Friend Module Utilities_General
 
                     ' Lets pending window messages run after the simulation is stopped and paused,
                     ' before the file is written.
-                    Application.DoEvents()
+                    Windows.Forms.Application.DoEvents()
                     If Files Is Nothing Then
                         ReDim Files(0)
                     Else

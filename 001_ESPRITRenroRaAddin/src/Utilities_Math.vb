@@ -1252,6 +1252,15 @@ Module Utilities_Math
 
     End Function
 
+    ''' <summary>
+    ''' Makes the feature's plane agree with the plane of its work coordinate: when
+    ''' EqualFeaturePlanes finds them apart, the work plane is copied onto the feature's plane.
+    ''' </summary>
+    Public Sub SynchronizeFeaturePlanes(ByRef aFeature As ESPRIT.FeatureChain)
+        If EqualFeaturePlanes(aFeature) Then Exit Sub
+        ConvertESPToPlane(aFeature.WorkCoordinate.WorkPlane, aFeature.Plane)
+    End Sub
+
 
     ''' <summary>
     ''' Moves every document solid to a hidden temporary layer, saves each one as a simulation
