@@ -404,6 +404,87 @@ Partial Public Class frm3AxisMillRough
 
     End Sub
 
+    ''' <summary>
+    ''' The old set is removed by its name and a new unmasked set with a unique GUID name becomes
+    ''' active, with no handler attached, so later picks no longer write into the form.
+    ''' </summary>
+    Private Sub DisableSelects()
+        Dim DigitizeMask() As EspritConstants.espDigitizeType = Nothing
+        ' No set is active once the form has closed (FormClosed), nor on a rebuild.
+        If m_SelectionSet Is Nothing Then Exit Sub
+        m_Document.SelectionSets.Remove(m_SelectionSet.Name)
+        m_SelectionSet = m_Document.SelectionSets.Add(Guid.NewGuid().ToString)
+        m_SelectionSet.DigitizeMask = DigitizeMask
+        m_SelectionSet.DigitizePrompt = ""
+        m_Document.ActiveSelectionSet = m_SelectionSet
+    End Sub
+
+    ''' <summary>
+    ''' Starts a pick in the graphics: a fresh active set whose OnAdd goes to the given routine and
+    ''' whose OnAbort, raised when the user ends the pick, to the given abort routine.
+    ''' </summary>
+    Private Sub EnableSelects(ByVal OnAdd As Esprit._ISelectionSetEvents_OnAddEventHandler, ByVal OnAbort As Esprit._ISelectionSetEvents_OnAbortEventHandler, ByVal Prompt As String)
+        If m_SelectionSet Is Nothing Then Exit Sub
+        DisableSelects()
+        m_SelectionSet.DigitizePrompt = Prompt
+        AddHandler m_SelectionSet.OnAdd, OnAdd
+        AddHandler m_SelectionSet.OnAbort, OnAbort
+    End Sub
+
+    Private Sub SelectionSet_IslandSelects_OnAbort()
+        RemoveHandler m_SelectionSet.OnAdd, AddressOf SelectionSet_IslandSelects_OnAdd
+    End Sub
+
+    Private Sub SelectionSet_BoundaryFeature_OnAbort()
+        RemoveHandler m_SelectionSet.OnAdd, AddressOf SelectionSet_BoundaryFeature_OnAdd
+    End Sub
+
+    Private Sub lbxBoundaryIslandFeatures_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbxBoundaryIslandFeatures.Click
+        EnableSelects(AddressOf SelectionSet_IslandSelects_OnAdd, AddressOf SelectionSet_IslandSelects_OnAbort, "Select the island features")
+    End Sub
+
+    Private Sub btnBoundaryFeature_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBoundaryFeature.Click
+        EnableSelects(AddressOf SelectionSet_BoundaryFeature_OnAdd, AddressOf SelectionSet_BoundaryFeature_OnAbort, "Select the boundary feature")
+    End Sub
+
+    Private Sub lbxPreviousOperations_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbxPreviousOperations.Click
+        EnableSelects(AddressOf SelectionSet_OperationSelects_OnAdd, AddressOf DisableSelects, "Select the previous operations")
+    End Sub
+
+    ' The field that the running Z pick fills.
+    Private m_PickZ As TextBox
+
+    ''' <summary>
+    ''' The pick buttons of the Top Z Limit, Bottom Z Limit and Full Clearance rows: the Z of the
+    ''' picked point, vertex or feature goes into that row's field as an absolute value.
+    ''' </summary>
+    Private Sub btnPickZ_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMillPocket_19.Click, Button1.Click, btnMillPocket_17.Click
+        If sender Is btnMillPocket_19 Then
+            m_PickZ = Top_Z_Limit
+        ElseIf sender Is Button1 Then
+            m_PickZ = Bottom_Z_Limit
+        Else
+            m_PickZ = Rapid_Plane_Z
+        End If
+        EnableSelects(AddressOf SelectionSet_PickZ_OnAdd, AddressOf DisableSelects, "Select a point, vertex or feature")
+    End Sub
+
+    ''' <summary>
+    ''' Takes the first picked object whose Z can be read; if none has one, the field is unchanged
+    ''' and the pick goes on.
+    ''' </summary>
+    Private Sub SelectionSet_PickZ_OnAdd(ByRef Objects As System.Array, ByVal DigitizedInfo As Object)
+        Dim newZ As Double
+        For Each pointObject As Object In Objects
+            If GetObjectZ(pointObject, newZ) Then
+                m_PickZ.Text = FormatDouble(newZ)
+                m_PickZ.BackColor = Technology_User
+                DisableSelects()
+                Exit Sub
+            End If
+        Next
+    End Sub
+
 
 #Region "ToolName Update"
 #Region " Update Toolname "

@@ -12,6 +12,69 @@ Imports ESPRIT.Utilities.UI
 Partial Public Class frm3AxisMillRough
     Inherits System.Windows.Forms.Form
 
+#Region "frm3AxisMillRough Form Appearance"
+
+    ''' <summary>
+    ''' Lays out every group box through its _Appearance routine, page by page in the order that
+    ''' ConfigureTabPages stacks them, as frm2dMillPocket does for its own form. The tab control's
+    ''' own tabs are the page strip of this form, so no MenuPanel is built.
+    ''' </summary>
+    Private Sub InitializeFormAppearance()
+
+        ' While m_FirstTime is True, the LocationChanged handlers skip their resizing and
+        ' ConfigureTabPages does nothing, so the layout below moves controls undisturbed.
+        m_FirstTime = True
+
+        Me.BackColor = Utilities_General.vmlBigBox
+        boxMillPocket_5.BackColor = Utilities_General.vmlGroupBox
+        FillerPanel.BackColor = boxMillPocket_5.BackColor
+        ' Like the other picture panels, the Ramp/Helix panel shows only when its combo is clicked.
+        pnlRampHelix_Image.Visible = False
+
+        ' Every box spans the page less a margin on each side.
+        m_Appearance.FormWidth = tabPocket_General.Width - 12
+
+        'General
+        tabPocket_General.BackColor = Utilities_General.vmlBigBox
+        boxMillPocket_1_Appearance()
+        boxMillPocket_2_Appearance()
+        boxWorkSetup_Appearance()
+        boxMillPocket_3_Appearance()
+        boxMillPocket_4_Appearance()
+
+        'Strategy
+        tabPocket_Strategy.BackColor = Utilities_General.vmlBigBox
+        boxMillPocket_6_Appearance()
+        boxMillPocket_8_Appearance()
+        boxMillPocket_9_Appearance()
+        boxMillPocket_10_Appearance()
+        AccuracyBox_Appearance()
+        boxMillPocket_7_Appearance()
+
+        'Limits
+        tab_Limits.BackColor = Utilities_General.vmlBigBox
+        boxMillPocket_11_Appearance()
+        boxToolPathBoundary_Appearance()
+        boxIslandFeatures_Appearance()
+        boxStockAutomation_Appearance()
+
+        'Links
+        tabPocket_Links.BackColor = Utilities_General.vmlBigBox
+        boxMillPocket_12_Appearance()
+        boxMillPocket_13_Appearance()
+
+        ' boxStockAutomation_Appearance hides the previous-operation rows; they show again where
+        ' the type or the loaded choice needs them.
+        InitializeRestAppearance()
+
+        StatusStrip.BringToFront()
+
+        m_FirstTime = False
+
+    End Sub
+
+#End Region
+
 #Region "Mill_Pocket sub-window"
     ''' <summary>
     ''' This lays out the speeds and feeds group: three two-value rows, the chip thickness button

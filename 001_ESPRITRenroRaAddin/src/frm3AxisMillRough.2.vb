@@ -9,7 +9,10 @@ Partial Public Class frm3AxisMillRough
     Private m_PictureWidth As Integer = 60
 
     Private m_FirstTime As Boolean = True
+    ' Left out: m_Document is the WithEvents field of frm3AxisMillRough.vb, which the code assigns.
+#If False Then
     Private ReadOnly Property m_Document() As Esprit.Document
+#End If
 
     Public Sub New(ByRef c As Connect)
 
@@ -20,6 +23,8 @@ Partial Public Class frm3AxisMillRough
         MyConnect = c
         m_Application = c.EspritApp
         m_Document = m_Application.Document
+        ' The job's parameters for the engine, with the defaults for this document's units.
+        m_VMUParameters = New RenroraParameters(m_Document.SystemUnit, VMU_OperationType.MillRough_3X)
 
         '*********************************************************
         '*    New RenroRa form open - set default State
@@ -52,7 +57,7 @@ Partial Public Class frm3AxisMillRough
 
     End Sub
 
-    Private Sub BeforeClose()
+    Private Sub BeforeClose() Handles ExitToolStripMenuItem.Click
         Call ExitForm()
     End Sub
 

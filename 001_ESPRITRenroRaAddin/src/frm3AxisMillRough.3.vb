@@ -3,6 +3,8 @@ Partial Public Class frm3AxisMillRough
     Inherits System.Windows.Forms.Form
 
 #Region "Variables"
+    ' The designer's texts of m_FormControls, kept by InitializeFormWithDefaults.
+    Private m_FormControls_Defaults() As String
 #End Region
 
 #Region "Controls"
@@ -181,6 +183,95 @@ Partial Public Class frm3AxisMillRough
 
     End Sub
     '-------------------------------------------------------------------------------------------------------------------
+    Private Function InitializeFormWithDefaults() As Boolean
+        '-------------------------------------------------------------------------------------------------------------------
+        ' Puts the default values into the form: the designer's texts, kept from the first call
+        ' (the constructor, before anything is loaded), and the engine's defaults for the
+        ' document's units where they differ by unit. Returns False when the form has no controls.
+        '-------------------------------------------------------------------------------------------------------------------
+        If m_FormControls Is Nothing Then Return False
+        If m_FormControls_Defaults Is Nothing Then InitializeFormControls_Save(m_FormControls, m_FormControls_Defaults)
+
+        For i As Integer = 0 To UBound(m_FormControls)
+            If BasicControl(m_FormControls(i)) Then
+                m_FormControls(i).Text = m_FormControls_Defaults(i)
+                If Not TypeOf m_FormControls(i) Is Label Then m_FormControls(i).BackColor = Technology_Defaults
+            End If
+        Next
+
+        ' InitializeValues sets the defaults of this operation type for the document's units.
+        m_VMUParameters.InitializeValues(m_Document.SystemUnit)
+        Accuracy_Tolerance.Text = m_VMUParameters.getParameter(VMU_Parameter.Cut_Tolerance)
+        Rapid_Plane_Z.Text = m_VMUParameters.getParameter(VMU_Parameter.Rapid_Plane_Z)
+        Plunge_Clearance.Text = m_VMUParameters.getParameter(VMU_Parameter.Plunge_Clearance)
+        Reposition_Clearance.Text = m_VMUParameters.getParameter(VMU_Parameter.Reposition_Clearance)
+        CheckClearance.Text = m_VMUParameters.getParameter(VMU_Parameter.Check_Clearance)
+        StockToLeave.Text = m_VMUParameters.getParameter(VMU_Parameter.StockToLeave)
+        FinalStepHeight.Text = m_VMUParameters.getParameter(VMU_Parameter.Final_Step_Height)
+
+        Return True
+    End Function
+    '-------------------------------------------------------------------------------------------------------------------
+    Private Sub InitializeOverrideBox()
+        '-------------------------------------------------------------------------------------------------------------------
+        ' Applies the rules of the override choices (the SideMillOnly pictures and the
+        ' SelectedIndexChanged handlers of the override combos) to the values just loaded, without
+        ' marking them as the user's.
+        '-------------------------------------------------------------------------------------------------------------------
+        Dim slots As Boolean = (SideMillOnly.Text <> "Yes")
+        lblMillPocket_29.Visible = slots : OverrideMaxSlotDepth.Visible = slots
+        lblMillPocket_30.Visible = slots : OverrideSlotFeedrate.Visible = slots
+        lblMillPocket_17.Visible = slots : Slot_Depth_of_Cut.Visible = slots
+        lblMillPocket_18.Visible = slots : Slot_Feedrate_PM.Visible = slots : Slot_Feedrate_PT.Visible = slots
+
+        Slot_Depth_of_Cut.Enabled = (OverrideMaxSlotDepth.Text <> "No")
+        lblMillPocket_17.ForeColor = If(Slot_Depth_of_Cut.Enabled, Color.Black, Color.Gray)
+        Slot_Feedrate_PM.Enabled = (OverrideSlotFeedrate.Text <> "No")
+        Slot_Feedrate_PT.Enabled = Slot_Feedrate_PM.Enabled
+        lblMillPocket_18.ForeColor = If(Slot_Feedrate_PM.Enabled, Color.Black, Color.Gray)
+
+        Dim sideMill As Boolean = (SideMillStepOver_Override.Text <> "No")
+        lblMillPocket_16.Visible = sideMill : Side_mill_Stepover.Visible = sideMill
+        Side_mill_Stepover_PCT.Visible = sideMill : Label1.Visible = sideMill
+
+        Dim ramp As Boolean = (Override_Ramp.Text <> "No")
+        lblMillPocket_31.Visible = ramp : lblMillPocket_32.Visible = ramp
+        Ramp_Spindle_Speed_RPM.Visible = ramp : Ramp_Spindle_Speed_SPM.Visible = ramp : Dwell_After_Plunge.Visible = ramp
+
+        Dim finalStep As Boolean = (cbxFinalStepHeight.Text <> "No")
+        Label8.Visible = finalStep : FinalStepHeight.Visible = finalStep
+    End Sub
+    '-------------------------------------------------------------------------------------------------------------------
+    Private Sub InitializeToolPathBoundaryBox()
+        '-------------------------------------------------------------------------------------------------------------------
+        ' The boundary-feature row and the island box show only for "Feature", as the choice does
+        ' in cbxToolPathBoundary_SelectedIndexChanged, without marking it as the user's.
+        '-------------------------------------------------------------------------------------------------------------------
+        Dim isFeature As Boolean = (cbxToolPathBoundary.Text = "Feature")
+        lblBoundaryFeature.Visible = isFeature
+        txtBoundaryFeature.Visible = isFeature
+        btnBoundaryFeature.Visible = isFeature
+        boxIslandFeatures.Visible = isFeature
+        boxToolPathBoundary_size.Text = boxToolPathBoundary_HSize()
+    End Sub
+    '-------------------------------------------------------------------------------------------------------------------
+    Private Sub InitializeRestAppearance()
+        '-------------------------------------------------------------------------------------------------------------------
+        ' A rest operation works from its previous operations (ValidateInput), so their rows show
+        ' for rest types, and otherwise when stock automation is on, as in
+        ' cbxStockAutomation_SelectedIndexChanged.
+        '-------------------------------------------------------------------------------------------------------------------
+        Dim showPrevious As Boolean = IsRest(m_TechType) Or cbxStockAutomation.Text = "Yes"
+        lblAllPreviousOperations.Visible = showPrevious
+        cbxAllPreviousOperations.Visible = showPrevious
+        lblPreviousOperations.Visible = showPrevious
+        lbxPreviousOperations.Visible = showPrevious
+        If showPrevious Then
+            boxStockAutomation.Height = lbxPreviousOperations.Top + lbxPreviousOperations.Height + m_Appearance.TopSpace
+            boxStockAutomation_size.Text = CStr(boxStockAutomation.Height)
+        End If
+    End Sub
+    '-------------------------------------------------------------------------------------------------------------------
     Private Sub InitializePreviousOperations()
         '-------------------------------------------------------------------------------------------------------------------
         ' Initializes all the subordnat operations
@@ -286,7 +377,6 @@ Partial Public Class frm3AxisMillRough
             m_MinPoint_StockPartCheck, m_MaxPoint_StockPartCheck)) Then
                 MsgBox("RenroRa only works on solids...there is no valid part solid present", MsgBoxStyle.OkOnly, "RenroRa error")
                 RemoveTab()
-                m_Document = Nothing
                 m_Document.Group.Clear()
                 Exit Function
             End If

@@ -20,6 +20,95 @@ Partial Class frm3AxisMillRough
         AdvanceFocus(Plunge_Type, m_FormControls)
     End Sub
 
+    Private Sub PictureBox_Ramp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox_Ramp.Click
+        Me.Plunge_Type.Text = "Ramp"
+        Me.Plunge_Type.BackColor = Technology_User
+        Me.pnlRampHelix_Image.Visible = False
+        ' These labels take the ramp wording when Ramp is chosen.
+        lblMillPocket_19.Text = "Override Ramp RPM, SPM"
+        lblMillPocket_21.Text = "Ramp Angle"
+        lblMillPocket_31.Text = "Ramp RPM SPM"
+        lblMillPocket_32.Text = "Dwell Time after Ramp"
+        boxMillPocket_8.Height = boxMillPocket_8_size.Text
+        ConfigureTabPages()
+        AdvanceFocus(Plunge_Type, m_FormControls)
+    End Sub
+
+    ''' <summary>
+    ''' Opens the Ramp/Helix pictures under the combo. boxMillPocket_8 grows to hold them and the
+    ''' boxes below are restacked in the order Plunge_Type_KeyDown uses: 9, 10, AccuracyBox, 7.
+    ''' </summary>
+    Private Sub Plunge_Type_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Plunge_Type.Click
+        Call InitializePicturePanel(pnlRampHelix_Image, PictureBox_Ramp, PictureBox_Helix, Plunge_Type.Top + Plunge_Type.Height, Plunge_Type.Left, m_PictureWidth, m_PictureHeight, m_PictureBorder, vmlGroupBox)
+        boxMillPocket_8.Height = System.Math.Max(boxMillPocket_8.Height, Plunge_Type.Top + Plunge_Type.Height + pnlRampHelix_Image.Height)
+        boxMillPocket_9.Top = boxMillPocket_8.Top + boxMillPocket_8.Height + 5
+        boxMillPocket_10.Top = boxMillPocket_9.Top + boxMillPocket_9.Height + 5
+        AccuracyBox.Top = boxMillPocket_10.Top + boxMillPocket_10.Height + 5
+        boxMillPocket_7.Top = AccuracyBox.Top + AccuracyBox.Height + 5
+        Plunge_Type.Focus()
+    End Sub
+
+    Private Sub PictureBox_Ramp_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox_Ramp.MouseEnter
+        GrowPictureBox(PictureBox_Ramp, m_PictureBorder)
+        GrowPictureBox(PictureBox_Helix, -m_PictureBorder)
+    End Sub
+    Private Sub PictureBox_Ramp_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox_Ramp.MouseLeave
+        GrowPictureBox(PictureBox_Ramp, -m_PictureBorder)
+        GrowPictureBox(PictureBox_Helix, m_PictureBorder)
+    End Sub
+    Private Sub PictureBox_Helix_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox_Helix.MouseEnter
+        GrowPictureBox(PictureBox_Helix, m_PictureBorder)
+        GrowPictureBox(PictureBox_Ramp, -m_PictureBorder)
+    End Sub
+    Private Sub PictureBox_Helix_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox_Helix.MouseLeave
+        GrowPictureBox(PictureBox_Helix, -m_PictureBorder)
+        GrowPictureBox(PictureBox_Ramp, m_PictureBorder)
+    End Sub
+
+    Private Sub btnMillPocket_8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMillPocket_8.Click
+        Dim tl As EspritTechnology.Tool = Nothing
+        ToolStripStatusLabel2.Text = "Retrieving Tool Library..."
+        tl = ShowToolDialog(m_Document)
+        ' When the tool library returns no tool, the name, feeds and colour stay as they were.
+        If Not (tl Is Nothing) Then
+            ToolName.Text = tl.ToolID
+            ComputeFeedsAndSpeeds(Nothing, "PM")
+            ToolName.BackColor = Technology_User
+        End If
+        ToolStripStatusLabel2.Text = ""
+    End Sub
+
+    ' Once laid out, ToolName ends 5 pixels left of the tool button, and each pair of text boxes
+    ' shares its row again when its right box moves (ReConfigureTextBoxes).
+    Private Sub btnMillPocket_8_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMillPocket_8.LocationChanged
+        If Not m_FirstTime Then ToolName.Width = btnMillPocket_8.Left - ToolName.Left - 5
+    End Sub
+    Private Sub Spindle_Speed_SPM_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Spindle_Speed_SPM.LocationChanged
+        If Not m_FirstTime Then ReConfigureTextBoxes(Spindle_Speed_RPM, Spindle_Speed_SPM, 0)
+    End Sub
+    Private Sub Feedrate_PT_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Feedrate_PT.LocationChanged
+        If Not m_FirstTime Then ReConfigureTextBoxes(Feedrate_PM, Feedrate_PT, 0)
+    End Sub
+    Private Sub Ramp_Feedrate_PT_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Ramp_Feedrate_PT.LocationChanged
+        If Not m_FirstTime Then ReConfigureTextBoxes(Ramp_Feedrate_PM, Ramp_Feedrate_PT, 0)
+    End Sub
+    Private Sub High_Feedrate_PT_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles High_Feedrate_PT.LocationChanged
+        ' High_Feedrate_PT is hidden and High_Feedrate_PM fills its row alone, so nothing is
+        ' resized, as in frm2dMillPocket.
+    End Sub
+    Private Sub Slot_Feedrate_PT_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Slot_Feedrate_PT.LocationChanged
+        If Not m_FirstTime Then ReConfigureTextBoxes(Slot_Feedrate_PM, Slot_Feedrate_PT, 0)
+    End Sub
+    Private Sub Ramp_Spindle_Speed_SPM_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Ramp_Spindle_Speed_SPM.LocationChanged
+        If Not m_FirstTime Then ReConfigureTextBoxes(Ramp_Spindle_Speed_RPM, Ramp_Spindle_Speed_SPM, 0)
+    End Sub
+    Private Sub Stepover_PCT_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Stepover_PCT.LocationChanged
+        If Not m_FirstTime Then ReConfigureTextBoxes(Stepover, Stepover_PCT, 0)
+    End Sub
+    Private Sub Side_mill_Stepover_PCT_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Side_mill_Stepover_PCT.LocationChanged
+        If Not m_FirstTime Then ReConfigureTextBoxes(Side_mill_Stepover, Side_mill_Stepover_PCT, 0)
+    End Sub
+
     Private Sub Machining_Priority_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Machining_Priority.Click
         ' Grow the group box only while the picker is hidden, so clicking again with the panel
         ' open does not add the height twice.
