@@ -372,7 +372,7 @@ Goodbye:
         ' Nothing, as the feed and spindle routines also rely on.
         Slot_Depth_of_Cut_KeyDown(sender, Nothing)
     End Sub
-    Private Sub SelectionSet_IslandSelects_OnAdd(ByRef Objects As Array, ByVal DigitizedInfo As Object)
+    Private Sub SelectionSet_IslandSelects_OnAdd(ByRef Objects As Array, ByVal DigitizedInfo As Object) Handles SelectionSet_IslandSelects.OnAdd
         Dim obj_Chain As Esprit.FeatureChain, Elements() As Esprit.FeatureChain = Nothing
         Dim obj_Set As Esprit.FeatureSet
         Dim i As Integer, FeatureName As String = Nothing

@@ -316,7 +316,7 @@ Partial Public Class frm2dMillPocket
                lToolType, _
                lSpindleDirection, _
                "-666") = True Then
-           Dim eUnit As EspritConstants.espUnitType
+           Dim eUnit As EspritConstants.espUnitType = m_Document.SystemUnit
            m_ChipControl.InitializeParameterValues( _
                ccCutSpeedRPM.Text, _
                ccCutSpeedSPM.Text, _

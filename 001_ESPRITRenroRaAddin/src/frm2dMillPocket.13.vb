@@ -383,7 +383,7 @@ Partial Public Class frm2dMillPocket
         cutterDirection = Convert.ToInt32(cutSpeedSFM)
         ' Results come back through the ByRef arguments and overwrite the values read from the
         ' fields above.
-        calculateMachiningParameters_dummy(toolDiameter, apDepth, numberOfFlutes, isMetric, _
+        calculateMachiningParameters(toolDiameter, apDepth, numberOfFlutes, isMetric, _
                                            cutSpeedRPM, cutSpeedSFM, feedPM, feedPT, _
                                            stepover, chipThickness, materialRemovalRate)
         ' Stepover percent is derived from the calculated stepover, never read back from its own

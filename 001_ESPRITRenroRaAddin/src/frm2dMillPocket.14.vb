@@ -3,12 +3,207 @@ Partial Public Class frm2dMillPocket
 
 #Region "MEMBER VARIABLES"
 
+    ''' <summary>
+    ''' Which field of a pair was edited, as AdjustFeedrates and AdjustSpindles read their whh argument:
+    ''' 1 is the per-minute (or RPM) field, anything else the per-tooth (or SPM) field.
+    ''' </summary>
+    Private Enum eFeedsType
+        ePM = 1
+        ePT = 2
+    End Enum
+
+    ''' <summary>
+    ''' Technology types compared with m_TechType; rotary machining is the wrap pocket, 389.
+    ''' </summary>
+    Private Enum eTechn
+        eRotaryMachining = 389
+    End Enum
+
+    '' The designer's texts of m_FormControls, kept by the first InitializeFormWithDefaults
+    Private m_FormControls_Default() As String
+
+    '' The graphic picks: the OnAdd of each takes the picked objects into its field
+    Private WithEvents SelectionSet_RapidPlaneZ As Esprit.SelectionSet
+    Private WithEvents SelectionSet_TotalDepth As Esprit.SelectionSet
+    Private WithEvents SelectionSet_TopMaterialZ As Esprit.SelectionSet
+    Private WithEvents SelectionSet_IslandSelects As Esprit.SelectionSet
+
 #End Region
 
 #Region "Controls"
+
+    ''' <summary>
+    ''' Puts the default values into the form: the designer's texts, kept from the first call (the
+    ''' constructor, before anything is loaded), and the engine's defaults for the document's units
+    ''' where they differ by unit. Returns False when the form has no parameter controls.
+    ''' </summary>
+    Private Function InitializeFormWithDefaults() As Boolean
+        If m_FormControls Is Nothing Then Return False
+        If m_FormControls_Default Is Nothing Then InitializeFormControls_Save(m_FormControls, m_FormControls_Default)
+
+        For i As Integer = 0 To UBound(m_FormControls)
+            If BasicControl(m_FormControls(i)) Then
+                m_FormControls(i).Text = m_FormControls_Default(i)
+                If Not TypeOf m_FormControls(i) Is Label Then m_FormControls(i).BackColor = Technology_Defaults
+            End If
+        Next
+
+        Dim Defaults As New RenroraParameters(m_Document.SystemUnit, VMU_OperationType.MillPocket_2X)
+        Rapid_Plane_Z.Text = Defaults.getParameter(VMU_Parameter.Rapid_Plane_Z)
+        Plunge_Clearance.Text = Defaults.getParameter(VMU_Parameter.Plunge_Clearance)
+        Reposition_Clearance.Text = Defaults.getParameter(VMU_Parameter.Reposition_Clearance)
+        XY_StockToLeave.Text = Defaults.getParameter(VMU_Parameter.XY_StockToLeave)
+        Z_StockToLeave.Text = Defaults.getParameter(VMU_Parameter.Z_StockToLeave)
+        RotaryMachineTolerance.Text = Defaults.getParameter(VMU_Parameter.Cut_Tolerance)
+
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Applies the rules of the override choices (the SideMillOnly pictures and the
+    ''' SelectedIndexChanged handlers of the override combos) to the values just loaded, without
+    ''' marking them as the user's.
+    ''' </summary>
+    Private Sub InitializeOverrideBox()
+        Dim slots As Boolean = (SideMillOnly.Text <> "Yes")
+        lblMillPocket_29.Visible = slots : OverrideMaxSlotDepth.Visible = slots
+        lblMillPocket_30.Visible = slots : OverrideSlotFeedrate.Visible = slots
+        lblMillPocket_17.Visible = slots : Slot_Depth_of_Cut.Visible = slots
+        lblMillPocket_18.Visible = slots : Slot_Feedrate_PM.Visible = slots : Slot_Feedrate_PT.Visible = slots
+
+        Slot_Depth_of_Cut.Enabled = (OverrideMaxSlotDepth.Text <> "No")
+        lblMillPocket_17.ForeColor = If(Slot_Depth_of_Cut.Enabled, Color.Black, Color.Gray)
+        Slot_Feedrate_PM.Enabled = (OverrideSlotFeedrate.Text <> "No")
+        Slot_Feedrate_PT.Enabled = Slot_Feedrate_PM.Enabled
+        lblMillPocket_18.ForeColor = If(Slot_Feedrate_PM.Enabled, Color.Black, Color.Gray)
+
+        Dim sideMill As Boolean = (SideMillStepOver_Override.Text <> "No")
+        lblMillPocket_16.Visible = sideMill : Side_mill_Stepover.Visible = sideMill
+        Side_mill_Stepover_PCT.Visible = sideMill : Label1.Visible = sideMill
+
+        Dim ramp As Boolean = (Override_Ramp.Text <> "No")
+        lblMillPocket_31.Visible = ramp : lblMillPocket_32.Visible = ramp
+        Ramp_Spindle_Speed_RPM.Visible = ramp : Ramp_Spindle_Speed_SPM.Visible = ramp : Dwell_After_Plunge.Visible = ramp
+    End Sub
+
+    ''' <summary>
+    ''' Hands every speed, feed, stepover and slot field to the shared helper, which updates them in
+    ''' place together with the colour arrays.
+    ''' </summary>
+    Private Sub ComputeFeedsAndSpeeds(Optional ByVal SuppressRPM As String = Nothing, Optional ByVal whhFeeds As String = "PM")
+        Call Utilities_Form.ComputeMachiningParameters( _
+            m_Document, _
+            Me.ToolName.Text, _
+            Me.Spindle_Speed_RPM, _
+            Me.Spindle_Speed_SPM, _
+            Me.Ramp_Spindle_Speed_RPM, _
+            Me.Ramp_Spindle_Speed_SPM, _
+            Me.Feedrate_PM, _
+            Me.Feedrate_PT, _
+            Me.Ramp_Feedrate_PM, _
+            Me.Ramp_Feedrate_PT, _
+            Me.High_Feedrate_PM, _
+            Me.High_Feedrate_PT, _
+            Me.Slot_Feedrate_PM, _
+            Me.Slot_Feedrate_PT, _
+            Me.Depth_Of_Cut, _
+            Me.Slot_Depth_of_Cut, _
+            Me.OverrideMaxSlotDepth, _
+            Me.OverrideSlotFeedrate, _
+            Me.Stepover, _
+            Me.Stepover_PCT, _
+            Me.Side_mill_Stepover, _
+            Me.Side_mill_Stepover_PCT, _
+            Me.m_FormControls, _
+            Me.m_FormControls_Save _
+        )
+    End Sub
+
+    ''' <summary>
+    ''' Starts a graphic pick: DisableSelects puts a new active selection set in place, which gets the
+    ''' prompt; the caller keeps it in the WithEvents field whose OnAdd takes the picks.
+    ''' </summary>
+    Private Function StartPick(ByVal Prompt As String) As Esprit.SelectionSet
+        DisableSelects()
+        m_SelectionSet.DigitizePrompt = Prompt
+        Return m_SelectionSet
+    End Function
+
+    Private Sub btnMillPocket_17_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnMillPocket_17.Click
+        SelectionSet_RapidPlaneZ = StartPick("Select a point at the full clearance Z")
+    End Sub
+    Private Sub btnMillPocket_18_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnMillPocket_18.Click
+        SelectionSet_TotalDepth = StartPick("Select a point at the bottom of the pocket")
+    End Sub
+    Private Sub btnMillPocket_19_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnMillPocket_19.Click
+        SelectionSet_TopMaterialZ = StartPick("Select a point at the top of the material")
+    End Sub
+    Private Sub lbxIslandFeatures_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lbxIslandFeatures.Click
+        SelectionSet_IslandSelects = StartPick("Select the island features")
+    End Sub
+
+    ''' <summary>
+    ''' Each pick ends by letting go of its selection set, so later picks no longer reach its OnAdd.
+    ''' </summary>
+    Private Sub SelectionSet_RapidPlaneZ_OnAbort() Handles SelectionSet_RapidPlaneZ.OnAbort
+        SelectionSet_RapidPlaneZ = Nothing
+    End Sub
+    Private Sub SelectionSet_TotalDepth_OnAbort() Handles SelectionSet_TotalDepth.OnAbort
+        SelectionSet_TotalDepth = Nothing
+    End Sub
+    Private Sub SelectionSet_TopMaterialZ_OnAbort() Handles SelectionSet_TopMaterialZ.OnAbort
+        SelectionSet_TopMaterialZ = Nothing
+    End Sub
+    Private Sub SelectionSet_IslandSelects_OnAbort() Handles SelectionSet_IslandSelects.OnAbort
+        SelectionSet_IslandSelects = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' Same arguments as calculateMachiningParameters_dummy, computed by m_ChipControl: a value left
+    ''' at zero is derived from its partner (RPM from SPM or SPM from RPM, feed per minute from feed
+    ''' per tooth or the reverse, and the stepover from its percent of the tool diameter or the
+    ''' reverse). The chip thickness and the removal rate go through ChipCalculations.
+    ''' </summary>
+    Private Sub calculateMachiningParameters(ByVal toolDiameter As Double, ByVal stepDown As Double, ByVal numberOfFlutes As Integer, ByVal isMetric As Boolean, ByRef cutSpeedRPM As Double, ByRef cutSpeedSFM As Double, ByRef feedPM As Double, ByRef feedPT As Double, ByRef stepover As Double, ByRef chipThickness As Double, ByRef materialRemovalRate As Double)
+        Dim Units As EspritConstants.espUnitType = If(isMetric, EspritConstants.espUnitType.espMetric, EspritConstants.espUnitType.espInch)
+        Dim sRPM, sSPM, sPM, sPT, sStepover, sPercent As String
+        Dim sChip As String = CStr(chipThickness)
+        Dim sRate As String = CStr(materialRemovalRate)
+
+        m_ChipControl.InitializeParameterValues(CStr(cutSpeedRPM), CStr(cutSpeedSFM), CStr(feedPM), CStr(feedPT), CStr(stepover), ccStepoverPercent.Text, toolDiameter, numberOfFlutes, Units)
+        ' Speeds first, since the feeds are computed from the RPM.
+        If cutSpeedRPM = 0 And cutSpeedSFM <> 0 Then
+            m_ChipControl.ComputeSpeedRPM()
+        ElseIf cutSpeedSFM = 0 And cutSpeedRPM <> 0 Then
+            m_ChipControl.ComputeSpeedSPM()
+        End If
+        If feedPM = 0 Then
+            m_ChipControl.ComputeFeedPM()
+        ElseIf feedPT = 0 Then
+            m_ChipControl.ComputeFeedPT()
+        End If
+        If stepover = 0 Then
+            m_ChipControl.ComputeStepover()
+        Else
+            m_ChipControl.ComputeStepoverPercent()
+        End If
+        m_ChipControl.ChipCalculations(sChip, sRate)
+
+        m_ChipControl.OutputParameter(sRPM, sSPM, sPM, sPT, sStepover, sPercent, toolDiameter, numberOfFlutes, Units)
+        cutSpeedRPM = ForceToDouble(sRPM)
+        cutSpeedSFM = ForceToDouble(sSPM)
+        feedPM = ForceToDouble(sPM)
+        feedPT = ForceToDouble(sPT)
+        stepover = ForceToDouble(sStepover)
+        chipThickness = ForceToDouble(sChip)
+        materialRemovalRate = ForceToDouble(sRate)
+    End Sub
+
 #End Region
 
 #Region "Chip Control"
+    ' Second copy of the Declare in frm2dMillPocket.vb, which is the one built (a class declares it once).
+#If False Then
     ''' <summary>
     ''' The last three ByRef arguments are both inputs and outputs. The return value decides
     ''' whether the caller applies them.
@@ -17,6 +212,7 @@ Partial Public Class frm2dMillPocket
                                                                                          ByVal toolDiametger As Double, ByVal depthOfCut As Double,
                                                                                          ByVal numFlutes As Integer, ByRef spindleSpeed As Integer,
                                                                                          ByRef feedrate As Double, ByRef stepover As Double, ByVal metric As Boolean) As Integer
+#End If
 
     Private Sub btnApplyChipControl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApplyChipControl.Click
         ' recognize RPM or SMP changes

@@ -23,6 +23,7 @@ Partial Public Class frm2dMillPocket
         m_Document = m_Application.Document
         m_GraphicsCollection = m_Document.GraphicsCollection
         m_VMTechnology = Nothing
+        m_ChipControl = New ChipControlCalculator(m_Document.SystemUnit)
 
         Me.TimerForRenroraCall.Enabled = False
 
@@ -81,7 +82,7 @@ Partial Public Class frm2dMillPocket
 
     End Sub
 
-    Private Sub BeforeClose()
+    Private Sub BeforeClose() Handles ExitToolStripMenuItem.Click
         Me.ExitForm()
     End Sub
 

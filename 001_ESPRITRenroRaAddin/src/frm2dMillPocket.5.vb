@@ -29,7 +29,7 @@ Partial Public Class frm2dMillPocket
                 ' comes from the text box. The property is passed as the output argument. If
                 ' getParameter takes it ByRef, VB writes the value back into the property after
                 ' the call returns.
-                m_VMUParameters.getParameter(VMU_Parameter.vm_spindle_speed, CType(Tech, TechMillPocket2).SpindleSpeedRPM)
+                m_VMUParameters.getParameter(VMU_Parameter.spindle_speed, CType(Tech, TechMillPocket2).SpindleSpeedRPM)
                 ' Convert.ToInt32 rejects text with a decimal point, so "1200.5" throws instead of
                 ' rounding.
                 CType(Tech, TechMillPocket2).SpindleSpeedSPM = Convert.ToInt32(Spindle_Speed_SPM.Text)
@@ -63,7 +63,7 @@ Partial Public Class frm2dMillPocket
                     m_Document, ToolName.Text, tboxSpindleName.Text, tboxHeadID.Text,
                     CType(Tech, TechLatheMillPocket2).SpindleID, CType(Tech, TechLatheMillPocket2).HeadID,
                     CType(Tech, TechLatheMillPocket2).TurretID)
-                m_VMUParameters.getParameter(VMU_Parameter.vm_spindle_speed, CType(Tech, TechLatheMillPocket2).SpindleSpeedRPM)
+                m_VMUParameters.getParameter(VMU_Parameter.spindle_speed, CType(Tech, TechLatheMillPocket2).SpindleSpeedRPM)
                 CType(Tech, TechLatheMillPocket2).SpindleSpeedSPM = Convert.ToInt32(Spindle_Speed_SPM.Text)
                 CType(Tech, TechLatheMillPocket2).XYFeedratePM = Convert.ToDouble(Feedrate_PM.Text)
                 CType(Tech, TechLatheMillPocket2).XYFeedratePT = Convert.ToDouble(Feedrate_PT.Text)
@@ -91,7 +91,7 @@ Partial Public Class frm2dMillPocket
                     m_Document, ToolName.Text, tboxSpindleName.Text, tboxHeadID.Text,
                     CType(Tech, TechLatheMillWrapFacePocket).SpindleID, CType(Tech, TechLatheMillWrapFacePocket).HeadID,
                     CType(Tech, TechLatheMillWrapFacePocket).TurretID)
-                m_VMUParameters.getParameter(VMU_Parameter.vm_spindle_speed, CType(Tech, TechLatheMillWrapFacePocket).SpindleSpeedRPM)
+                m_VMUParameters.getParameter(VMU_Parameter.spindle_speed, CType(Tech, TechLatheMillWrapFacePocket).SpindleSpeedRPM)
                 CType(Tech, TechLatheMillWrapFacePocket).SpindleSpeedSPM = Convert.ToInt32(Spindle_Speed_SPM.Text)
                 CType(Tech, TechLatheMillWrapFacePocket).XYFeedratePM = Convert.ToDouble(Feedrate_PM.Text)
                 CType(Tech, TechLatheMillWrapFacePocket).XYFeedratePT = Convert.ToDouble(Feedrate_PT.Text)
@@ -120,7 +120,7 @@ Partial Public Class frm2dMillPocket
                 CType(Tech, TechMill2DRestMaterial).XYFeedratePT = Convert.ToDouble(Feedrate_PT.Text)
                 CType(Tech, TechMill2DRestMaterial).ZFeedratePM = Convert.ToDouble(Ramp_Feedrate_PM.Text)
                 CType(Tech, TechMill2DRestMaterial).ZFeedratePT = Convert.ToDouble(Ramp_Feedrate_PT.Text)
-                m_VMUParameters.getParameter(VMU_Parameter.vm_spindle_speed, CType(Tech, TechMill2DRestMaterial).SpindleSpeedRPM)
+                m_VMUParameters.getParameter(VMU_Parameter.spindle_speed, CType(Tech, TechMill2DRestMaterial).SpindleSpeedRPM)
                 CType(Tech, TechMill2DRestMaterial).SpindleSpeedSPM = Convert.ToInt32(Spindle_Speed_SPM.Text)
                 ' Must follow the feed assignments, because it reads the values just stored on
                 ' Tech. Example: XY 500 and Z 200 per minute give a maximum of 500.
@@ -152,7 +152,7 @@ Partial Public Class frm2dMillPocket
                 CType(Tech, TechMillWrapPocket).XYFeedratePT = Convert.ToDouble(Feedrate_PT.Text)
                 CType(Tech, TechMillWrapPocket).ZFeedratePM = Convert.ToDouble(Ramp_Feedrate_PM.Text)
                 CType(Tech, TechMillWrapPocket).ZFeedratePT = Convert.ToDouble(Ramp_Feedrate_PT.Text)
-                m_VMUParameters.getParameter(VMU_Parameter.vm_spindle_speed, CType(Tech, TechMillWrapPocket).SpindleSpeedRPM)
+                m_VMUParameters.getParameter(VMU_Parameter.spindle_speed, CType(Tech, TechMillWrapPocket).SpindleSpeedRPM)
                 CType(Tech, TechMillWrapPocket).SpindleSpeedSPM = Convert.ToInt32(Spindle_Speed_SPM.Text)
                 ' Only the exact text "ID" selects the inner side. Any other text, including an
                 ' empty box, selects the outer side.
@@ -195,7 +195,7 @@ Partial Public Class frm2dMillPocket
                 CType(Tech, TechMillWrapFacePocket).XYFeedratePT = Convert.ToDouble(Feedrate_PT.Text)
                 CType(Tech, TechMillWrapFacePocket).ZFeedratePM = Convert.ToDouble(Ramp_Feedrate_PM.Text)
                 CType(Tech, TechMillWrapFacePocket).ZFeedratePT = Convert.ToDouble(Ramp_Feedrate_PT.Text)
-                m_VMUParameters.getParameter(VMU_Parameter.vm_spindle_speed, CType(Tech, TechMillWrapFacePocket).SpindleSpeedRPM)
+                m_VMUParameters.getParameter(VMU_Parameter.spindle_speed, CType(Tech, TechMillWrapFacePocket).SpindleSpeedRPM)
                 CType(Tech, TechMillWrapFacePocket).SpindleSpeedSPM = Convert.ToInt32(Spindle_Speed_SPM.Text)
                 CType(Tech, TechMillWrapFacePocket).MaximumFeedratePM = Max(CType(Tech, TechMillWrapFacePocket).XYFeedratePM,
                                                                            CType(Tech, TechMillWrapFacePocket).ZFeedratePM)
@@ -222,7 +222,7 @@ Partial Public Class frm2dMillPocket
                 CType(Tech, TechMillWrapContour).XYFeedratePT = Convert.ToDouble(Feedrate_PT.Text)
                 CType(Tech, TechMillWrapContour).ZFeedratePM = Convert.ToDouble(Ramp_Feedrate_PM.Text)
                 CType(Tech, TechMillWrapContour).ZFeedratePT = Convert.ToDouble(Ramp_Feedrate_PT.Text)
-                m_VMUParameters.getParameter(VMU_Parameter.vm_spindle_speed, CType(Tech, TechMillWrapContour).SpindleSpeedRPM)
+                m_VMUParameters.getParameter(VMU_Parameter.spindle_speed, CType(Tech, TechMillWrapContour).SpindleSpeedRPM)
                 CType(Tech, TechMillWrapContour).SpindleSpeedSPM = Convert.ToInt32(Spindle_Speed_SPM.Text)
                 If CylindricalInterpolation.Text = "No" Then
                     CType(Tech, TechMillWrapContour).CylindricalInterpolation = False
@@ -253,7 +253,7 @@ Partial Public Class frm2dMillPocket
                 CType(Tech, TechLatheMillRestMaterial).XYFeedratePT = Convert.ToDouble(Feedrate_PT.Text)
                 CType(Tech, TechLatheMillRestMaterial).ZFeedratePM = Convert.ToDouble(Ramp_Feedrate_PM.Text)
                 CType(Tech, TechLatheMillRestMaterial).ZFeedratePT = Convert.ToDouble(Ramp_Feedrate_PT.Text)
-                m_VMUParameters.getParameter(VMU_Parameter.vm_spindle_speed, CType(Tech, TechLatheMillRestMaterial).SpindleSpeedRPM)
+                m_VMUParameters.getParameter(VMU_Parameter.spindle_speed, CType(Tech, TechLatheMillRestMaterial).SpindleSpeedRPM)
                 CType(Tech, TechLatheMillRestMaterial).SpindleSpeedSPM = Convert.ToInt32(Spindle_Speed_SPM.Text)
                 ' Example: XY 0.05 and Z 0.08 per tooth give a per-tooth maximum of 0.08. The
                 ' per-minute maximum is chosen on its own from the per-minute pair.

@@ -64,6 +64,7 @@ Partial Public Class frm2dMillPocket
         Dim ZDepth As Double
         Dim ZMaxRapid As Double
 
+        m_VMUParameters = New RenroraParameters(m_Document.SystemUnit, If(IsRest(m_TechType), VMU_OperationType.RestPocket_2X, VMU_OperationType.MillPocket_2X))
         m_VMUParameters.setParameter(VMU_Parameter.Name, OperationName.Text)
         m_VMUParameters.setParameter(VMU_Parameter.Tool_Name, ToolName.Text)
         m_VMUParameters.setParameter(VMU_Parameter.Tool_Number, 0)

@@ -431,7 +431,7 @@ Partial Public Class frm2dMillPocket
     ''' Z, the field stays unchanged and picking stays active. Rapid plane keeps the picked Z as an
     ''' absolute value.
     ''' </summary>
-    Private Sub SelectionSet_RapidPlaneZ_OnAdd(ByRef Objects As System.Array, ByVal DigitizedInfo As Object)
+    Private Sub SelectionSet_RapidPlaneZ_OnAdd(ByRef Objects As System.Array, ByVal DigitizedInfo As Object) Handles SelectionSet_RapidPlaneZ.OnAdd
         Dim newZ As Double
         For Each pointObject As Object In Objects
             If GetObjectZ(pointObject, newZ) Then
@@ -444,7 +444,7 @@ Partial Public Class frm2dMillPocket
         Next
     End Sub
 
-    Private Sub SelectionSet_TotalDepth_OnAdd(ByRef Objects As System.Array, ByVal DigitizedInfo As Object)
+    Private Sub SelectionSet_TotalDepth_OnAdd(ByRef Objects As System.Array, ByVal DigitizedInfo As Object) Handles SelectionSet_TotalDepth.OnAdd
         Dim newZ As Double
         For Each pointObject As Object In Objects
             If GetObjectZ(pointObject, newZ) Then
@@ -459,7 +459,7 @@ Partial Public Class frm2dMillPocket
         Next
     End Sub
 
-    Private Sub SelectionSet_TopMaterialZ_OnAdd(ByRef Objects As System.Array, ByVal DigitizedInfo As Object)
+    Private Sub SelectionSet_TopMaterialZ_OnAdd(ByRef Objects As System.Array, ByVal DigitizedInfo As Object) Handles SelectionSet_TopMaterialZ.OnAdd
         Dim newZ As Double
         For Each pointObject As Object In Objects
             If GetObjectZ(pointObject, newZ) Then

@@ -11,9 +11,9 @@ Partial Public Class frm2dMillPocket
     Private Sub Toolpath_CCW_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Toolpath_CCW.Click
         ' The picture panel is placed directly under the direction combo box, at its Top plus
         ' Height and the same Left.
-        Utilities_Form.InitializePicturePanel(RefreshImage:=pnlClimbConventional_Image, PictureBox_ImageA:=PictureBox_Climb, PictureBox_ImageB:=PictureBox_Conventional, _
+        Utilities_Form.InitializePicturePanel(panel:=pnlClimbConventional_Image, leftPicture:=PictureBox_Climb, rightPicture:=PictureBox_Conventional, _
                                              Top:=Me.Toolpath_CCW.Top + Me.Toolpath_CCW.Height, Left:=Me.Toolpath_CCW.Left, Width:=m_PictureWidth, Height:=m_PictureHeight, _
-                                             sBorder:=m_PictureBorder, GroupBox:=Utilities_General.vmlGroupBox)
+                                             margin:=m_PictureBorder, color:=Utilities_General.vmlGroupBox)
         'Move control to the top
         Me.boxMillPocket_6.Controls.SetChildIndex(Me.Toolpath_CCW, 0)
         ' Focus returns to the combo box so the panel opens without moving the input position.
@@ -25,13 +25,13 @@ Partial Public Class frm2dMillPocket
         Me.Toolpath_CCW.Text = "Climb"
         Me.Toolpath_CCW.BackColor = Technology_User
         Me.pnlClimbConventional_Image.Visible = False
-        Utilities_Form.AdvanceFocus(Control:=Me.Toolpath_CCW, FormControls:=m_FormControls)
+        Utilities_Form.AdvanceFocus(aControl:=Me.Toolpath_CCW, AllControls:=m_FormControls)
     End Sub
     Private Sub PictureBox_Conventional_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox_Conventional.Click
         Me.Toolpath_CCW.Text = "Conventional" 'without clicking on this picture, sometimes text doesn't update and "RANGE ERROR"
         Me.Toolpath_CCW.BackColor = Technology_User
         Me.pnlClimbConventional_Image.Visible = False
-        Utilities_Form.AdvanceFocus(Control:=Me.Toolpath_CCW, FormControls:=m_FormControls)
+        Utilities_Form.AdvanceFocus(aControl:=Me.Toolpath_CCW, AllControls:=m_FormControls)
     End Sub
     Private Sub PictureBox_Climb_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox_Climb.MouseEnter
         ' One picture grows by the border while the other shrinks by the same amount, so the
@@ -216,17 +216,17 @@ Partial Public Class frm2dMillPocket
         Me.Cursor = Cursors.Default
     End Sub
     Private Sub Machining_Priority_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Machining_Priority.SelectedIndexChanged
-        Utilities_Form.UpdateControlColor(m_FormControls, m_FormControls_Save, ControlName:=Machining_Priority.Name, Color:=Technology_User)
+        Utilities_Form.UpdateControlColor(m_FormControls, m_FormControls_Save, Name:=Machining_Priority.Name, Color:=Technology_User)
     End Sub
 
     Private Sub GeneralComment_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles GeneralComment.KeyDown
-        ProcessKeyDown(Control:=Me.GeneralComment, e:=e, Color:=Technology_User)
+        ProcessKeyDown(aControl:=Me.GeneralComment, e:=e, Color:=Technology_User)
     End Sub
     Private Sub OperationName_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles OperationName.KeyDown
-        ProcessKeyDown(Control:=Me.OperationName, e:=e, Color:=Technology_User)
+        ProcessKeyDown(aControl:=Me.OperationName, e:=e, Color:=Technology_User)
     End Sub
     Private Sub OperationName_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles OperationName.Leave
-        Utilities_Form.UpdateControlColor(m_FormControls, m_FormControls_Save, ControlName:=OperationName.Name, Color:=Technology_User)
+        Utilities_Form.UpdateControlColor(m_FormControls, m_FormControls_Save, Name:=OperationName.Name, Color:=Technology_User)
     End Sub
     Private Sub Outer_Wall_Taper_Angle_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Outer_Wall_Taper_Angle.KeyDown
         ' m_UpdateTextBox is set before evaluation so it already names this field.
@@ -235,9 +235,9 @@ Partial Public Class frm2dMillPocket
             ' The taper angle is only accepted after EvaluateInput passes. A typed angle then
             ' switches reading the taper from the feature to "No", so the entered value is the
             ' one used.
-            If EvaluateInput(Control:=Me.Outer_Wall_Taper_Angle) Then
+            If EvaluateInput(aControl:=Me.Outer_Wall_Taper_Angle) Then
                 Me.cbxReadTaperFromFeature.SelectedItem = "No"
-                ProcessKeyDown(Control:=Me.Outer_Wall_Taper_Angle, e:=e, Color:=Technology_User)
+                ProcessKeyDown(aControl:=Me.Outer_Wall_Taper_Angle, e:=e, Color:=Technology_User)
             End If
         End If
     End Sub
@@ -246,25 +246,25 @@ Partial Public Class frm2dMillPocket
         Utilities_Form.UpdateControlColor(m_FormControls, m_FormControls_Save, Outer_Wall_Taper_Angle.Name, Color:=Technology_User)
     End Sub
     Private Sub Rapid_Plane_Z_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Rapid_Plane_Z.KeyDown
-        ProcessKeyDown(Control:=Me.Rapid_Plane_Z, e:=e, Color:=Technology_User)
+        ProcessKeyDown(aControl:=Me.Rapid_Plane_Z, e:=e, Color:=Technology_User)
     End Sub
     Private Sub Rapid_Plane_Z_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Rapid_Plane_Z.Leave
         Utilities_Form.UpdateControlColor(m_FormControls, m_FormControls_Save, Rapid_Plane_Z.Name, Color:=Technology_User)
     End Sub
     Private Sub Plunge_Clearance_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Plunge_Clearance.KeyDown
-        ProcessKeyDown(Control:=Me.Plunge_Clearance, e:=e, Color:=Technology_User)
+        ProcessKeyDown(aControl:=Me.Plunge_Clearance, e:=e, Color:=Technology_User)
     End Sub
     Private Sub Plunge_Clearance_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Plunge_Clearance.Leave
         Utilities_Form.UpdateControlColor(m_FormControls, m_FormControls_Save, Plunge_Clearance.Name, Color:=Technology_User)
     End Sub
     Private Sub Reposition_Clearance_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Reposition_Clearance.KeyDown
-        ProcessKeyDown(Control:=Me.Reposition_Clearance, e:=e, Color:=Technology_User)
+        ProcessKeyDown(aControl:=Me.Reposition_Clearance, e:=e, Color:=Technology_User)
     End Sub
     Private Sub Reposition_Clearance_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Reposition_Clearance.Leave
         Utilities_Form.UpdateControlColor(m_FormControls, m_FormControls_Save, Reposition_Clearance.Name, Color:=Technology_User)
     End Sub
     Private Sub Smoothing_Radius_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Smoothing_Radius.KeyDown
-        ProcessKeyDown(Control:=Me.Smoothing_Radius, e:=e, Color:=Technology_User)
+        ProcessKeyDown(aControl:=Me.Smoothing_Radius, e:=e, Color:=Technology_User)
     End Sub
     Private Sub Smoothing_Radius_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Smoothing_Radius.Leave
         ' The KeyDown handler is called with Nothing as the key event, so everything on that
@@ -273,50 +273,50 @@ Partial Public Class frm2dMillPocket
     End Sub
 
     Private Sub Dwell_After_Plunge_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Dwell_After_Plunge.KeyDown
-        ProcessKeyDown(Control:=Me.Dwell_After_Plunge, e:=e, Color:=Technology_User)
+        ProcessKeyDown(aControl:=Me.Dwell_After_Plunge, e:=e, Color:=Technology_User)
     End Sub
     Private Sub Dwell_After_Plunge_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Dwell_After_Plunge.Leave
         Utilities_Form.UpdateControlColor(m_FormControls, m_FormControls_Save, Dwell_After_Plunge.Name, Color:=Technology_User)
     End Sub
     Private Sub Ramp_Angle_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Ramp_Angle.KeyDown
-        ProcessKeyDown(Control:=Me.Ramp_Angle, e:=e, Color:=Technology_User)
+        ProcessKeyDown(aControl:=Me.Ramp_Angle, e:=e, Color:=Technology_User)
     End Sub
     Private Sub Ramp_Angle_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Ramp_Angle.Leave
         Utilities_Form.UpdateControlColor(m_FormControls, m_FormControls_Save, Ramp_Angle.Name, Color:=Technology_User)
     End Sub
     Private Sub Total_Depth_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Total_Depth.KeyDown
-        ProcessKeyDown(Control:=Me.Total_Depth, e:=e, Color:=Technology_User)
+        ProcessKeyDown(aControl:=Me.Total_Depth, e:=e, Color:=Technology_User)
     End Sub
     Private Sub Total_Depth_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Total_Depth.Leave
         Utilities_Form.UpdateControlColor(m_FormControls, m_FormControls_Save, Total_Depth.Name, Color:=Technology_User)
     End Sub
     Private Sub Depth_Of_Cut_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Depth_Of_Cut.KeyDown
-        ProcessKeyDown(Control:=Me.Depth_Of_Cut, e:=e, Color:=Technology_User)
+        ProcessKeyDown(aControl:=Me.Depth_Of_Cut, e:=e, Color:=Technology_User)
     End Sub
     Private Sub Depth_Of_Cut_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Depth_Of_Cut.Leave
         Depth_Of_Cut_KeyDown(sender, Nothing)
     End Sub
     Private Sub Top_Material_Z_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Top_Material_Z.KeyDown
-        ProcessKeyDown(Control:=Me.Top_Material_Z, e:=e, Color:=Technology_User)
+        ProcessKeyDown(aControl:=Me.Top_Material_Z, e:=e, Color:=Technology_User)
     End Sub
     Private Sub Top_Material_Z_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Top_Material_Z.Leave
         Utilities_Form.UpdateControlColor(m_FormControls, m_FormControls_Save, Top_Material_Z.Name, Color:=Technology_User)
     End Sub
 
     Private Sub Through_Depth_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Through_Depth.KeyDown
-        ProcessKeyDown(Control:=Me.Through_Depth, e:=e, Color:=Technology_User)
+        ProcessKeyDown(aControl:=Me.Through_Depth, e:=e, Color:=Technology_User)
     End Sub
     Private Sub Through_Depth_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Through_Depth.Leave
-        Utilities_Form.UpdateControlColor(m_FormControls, m_FormControls_Save, ControlName:=Through_Depth.Name, Color:=Technology_User)
+        Utilities_Form.UpdateControlColor(m_FormControls, m_FormControls_Save, Name:=Through_Depth.Name, Color:=Technology_User)
     End Sub
     Private Sub Z_StockToLeave_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Z_StockToLeave.KeyDown
-        ProcessKeyDown(Control:=Me.Z_StockToLeave, e:=e, Color:=Technology_User)
+        ProcessKeyDown(aControl:=Me.Z_StockToLeave, e:=e, Color:=Technology_User)
     End Sub
     Private Sub Z_StockToLeave_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Z_StockToLeave.Leave
         Utilities_Form.UpdateControlColor(m_FormControls, m_FormControls_Save, Z_StockToLeave.Name, Color:=Technology_User)
     End Sub
     Private Sub XY_StockToLeave_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles XY_StockToLeave.KeyDown
-        ProcessKeyDown(Control:=Me.XY_StockToLeave, e:=e, Color:=Technology_User)
+        ProcessKeyDown(aControl:=Me.XY_StockToLeave, e:=e, Color:=Technology_User)
     End Sub
     Private Sub XY_StockToLeave_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles XY_StockToLeave.Leave
         Utilities_Form.UpdateControlColor(m_FormControls, m_FormControls_Save, XY_StockToLeave.Name, Color:=Technology_User)
@@ -329,13 +329,13 @@ Partial Public Class frm2dMillPocket
             ' same pairing is used in the Leave handlers and the side-mill handlers, and the
             ' two must stay matched.
             AdjustStepovers("PCT")
-            ProcessKeyDown(Control:=Me.Stepover_PCT, e:=e, Color:=Technology_User)
+            ProcessKeyDown(aControl:=Me.Stepover_PCT, e:=e, Color:=Technology_User)
         End If
     End Sub
     Private Sub Stepover_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Stepover.KeyDown
         If IsTabKey(e) Or IsEnterKey(e) Then
             AdjustStepovers("666")
-            ProcessKeyDown(Control:=Me.Stepover, e:=e, Color:=Technology_User)
+            ProcessKeyDown(aControl:=Me.Stepover, e:=e, Color:=Technology_User)
         End If
     End Sub
     Private Sub Stepover_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Stepover.Leave
@@ -350,13 +350,13 @@ Partial Public Class frm2dMillPocket
             ' Same pairing as the stepover handlers: "PCT" from the percentage field, "666"
             ' from the distance field.
             AdjustSideMillStepovers("PCT")
-            ProcessKeyDown(Control:=Me.Side_mill_Stepover_PCT, e:=e, Color:=Technology_User)
+            ProcessKeyDown(aControl:=Me.Side_mill_Stepover_PCT, e:=e, Color:=Technology_User)
         End If
     End Sub
     Private Sub Side_mill_Stepover_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Side_mill_Stepover.KeyDown
         If IsTabKey(e) Or IsEnterKey(e) Then
             AdjustSideMillStepovers("666")
-            ProcessKeyDown(Control:=Me.Side_mill_Stepover, e:=e, Color:=Technology_User)
+            ProcessKeyDown(aControl:=Me.Side_mill_Stepover, e:=e, Color:=Technology_User)
         End If
     End Sub
     Private Sub Side_mill_Stepover_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Side_mill_Stepover.Leave
@@ -370,7 +370,7 @@ Partial Public Class frm2dMillPocket
         ' If ProcessKey is false, the value is not evaluated, but ProcessKeyDown still runs.
         ' If EvaluateInput fails, the method exits and ProcessKeyDown is skipped.
         If ProcessKey(e) Then
-            isFrPT = EvaluateInput(Control:=Me.Feedrate_PT)
+            isFrPT = EvaluateInput(aControl:=Me.Feedrate_PT)
             If isFrPT Then
                 ' The mode argument is 2 when the per-tooth field is the source and 1 when the
                 ' per-minute field is the source. The spindle speed is passed as raw text.
@@ -379,19 +379,19 @@ Partial Public Class frm2dMillPocket
                 Exit Sub
             End If
         End If
-        ProcessKeyDown(Control:=Me.Feedrate_PT, e:=e, Color:=Technology_User)
+        ProcessKeyDown(aControl:=Me.Feedrate_PT, e:=e, Color:=Technology_User)
     End Sub
     Private Sub Feedrate_PM_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Feedrate_PM.KeyDown
         Dim IsFrPM As Boolean
 
         If ProcessKey(e) Then
-            IsFrPM = EvaluateInput(Control:=Me.Feedrate_PM)
+            IsFrPM = EvaluateInput(aControl:=Me.Feedrate_PM)
             If Not IsFrPM Then Exit Sub
             ' Mode 1 is used here because the per-minute field was edited. Compare mode 2 in
             ' Feedrate_PT_KeyDown.
             AdjustFeedrates(Feedrate_PM, Feedrate_PT, 1, Spindle_Speed_RPM.Text, e)
         End If
-        ProcessKeyDown(Control:=Me.Feedrate_PM, e:=e, Color:=Technology_User)
+        ProcessKeyDown(aControl:=Me.Feedrate_PM, e:=e, Color:=Technology_User)
     End Sub
     Private Sub Feedrate_PM_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Feedrate_PM.Leave
         ' The KeyDown handler is reused with a null key event. If EvaluateInput rejects the
@@ -404,27 +404,27 @@ Partial Public Class frm2dMillPocket
     Private Sub Ramp_Feedrate_PT_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Ramp_Feedrate_PT.KeyDown
         Dim isFrPT As Boolean
         If ProcessKey(e) Then
-            isFrPT = EvaluateInput(Control:=Me.Ramp_Feedrate_PT)
+            isFrPT = EvaluateInput(aControl:=Me.Ramp_Feedrate_PT)
             If Not isFrPT Then Exit Sub
             ' The ramp value is ranged against the main per-tooth feedrate before conversion.
             ' The reference must be in the same unit as the field being checked.
-            Ramp_Feedrate_PT.Text = RangeInput(Control:=Me.Ramp_Feedrate_PT.Name, sInput:=Me.Ramp_Feedrate_PT.Text, ReferenceInput:=Me.Feedrate_PT.Text)
+            Ramp_Feedrate_PT.Text = RangeInput(Name:=Me.Ramp_Feedrate_PT.Name, Text:=Me.Ramp_Feedrate_PT.Text, TextLimit:=Me.Feedrate_PT.Text)
             AdjustFeedrates(Ramp_Feedrate_PM, Ramp_Feedrate_PT, 2, Spindle_Speed_RPM.Text, e)
 
         End If
-        ProcessKeyDown(Control:=Me.Ramp_Feedrate_PT, e:=e, Color:=Technology_User)
+        ProcessKeyDown(aControl:=Me.Ramp_Feedrate_PT, e:=e, Color:=Technology_User)
     End Sub
     Private Sub Ramp_Feedrate_PM_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Ramp_Feedrate_PM.KeyDown
         Dim isRampFrPM As Boolean
         If ProcessKey(e) Then
-            isRampFrPM = EvaluateInput(Control:=Me.Ramp_Feedrate_PM)
+            isRampFrPM = EvaluateInput(aControl:=Me.Ramp_Feedrate_PM)
             If Not isRampFrPM Then Exit Sub
             ' The per-minute ramp value is checked against the per-minute main feedrate, which
             ' matches the per-tooth pairing above.
-            Ramp_Feedrate_PM.Text = RangeInput(Control:=Ramp_Feedrate_PM.Name, sInput:=Me.Ramp_Feedrate_PM.Text, ReferenceInput:=Me.Feedrate_PM.Text)
+            Ramp_Feedrate_PM.Text = RangeInput(Name:=Ramp_Feedrate_PM.Name, Text:=Me.Ramp_Feedrate_PM.Text, TextLimit:=Me.Feedrate_PM.Text)
             AdjustFeedrates(Ramp_Feedrate_PM, Ramp_Feedrate_PT, 1, Spindle_Speed_RPM.Text, e)
         End If
-        ProcessKeyDown(Control:=Me.Ramp_Feedrate_PM, e:=e, Color:=Technology_User)
+        ProcessKeyDown(aControl:=Me.Ramp_Feedrate_PM, e:=e, Color:=Technology_User)
     End Sub
     Private Sub Ramp_Feedrate_PM_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Ramp_Feedrate_PM.Leave
         Ramp_Feedrate_PM_KeyDown(sender, Nothing)
