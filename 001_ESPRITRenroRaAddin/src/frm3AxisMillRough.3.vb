@@ -224,11 +224,12 @@ Partial Public Class frm3AxisMillRough
         lblMillPocket_17.Visible = slots : Slot_Depth_of_Cut.Visible = slots
         lblMillPocket_18.Visible = slots : Slot_Feedrate_PM.Visible = slots : Slot_Feedrate_PT.Visible = slots
 
-        Slot_Depth_of_Cut.Enabled = (OverrideMaxSlotDepth.Text <> "No")
-        lblMillPocket_17.ForeColor = If(Slot_Depth_of_Cut.Enabled, Color.Black, Color.Gray)
-        Slot_Feedrate_PM.Enabled = (OverrideSlotFeedrate.Text <> "No")
-        Slot_Feedrate_PT.Enabled = Slot_Feedrate_PM.Enabled
-        lblMillPocket_18.ForeColor = If(Slot_Feedrate_PM.Enabled, Color.Black, Color.Gray)
+        Dim slotDepth As Boolean = (OverrideMaxSlotDepth.Text <> "No")
+        Slot_Depth_of_Cut.Enabled = slotDepth
+        lblMillPocket_17.ForeColor = If(slotDepth, Color.Black, Color.Gray)
+        Dim slotFeed As Boolean = (OverrideSlotFeedrate.Text <> "No")
+        Slot_Feedrate_PM.Enabled = slotFeed : Slot_Feedrate_PT.Enabled = slotFeed
+        lblMillPocket_18.ForeColor = If(slotFeed, Color.Black, Color.Gray)
 
         Dim sideMill As Boolean = (SideMillStepOver_Override.Text <> "No")
         lblMillPocket_16.Visible = sideMill : Side_mill_Stepover.Visible = sideMill
