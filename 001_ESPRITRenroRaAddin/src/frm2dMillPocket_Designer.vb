@@ -81,7 +81,6 @@ Partial Class frm2dMillPocket
         Me.btnMillPocket_1 = New System.Windows.Forms.Button()
         Me.tabPocket_Strategy = New System.Windows.Forms.TabPage()
         Me.boxPolarInterpolation = New System.Windows.Forms.GroupBox()
-        Me.Label3 = New System.Windows.Forms.Label()
         Me.boxPolarInterpolation_size = New System.Windows.Forms.Label()
         Me.PolarInterpolationText = New System.Windows.Forms.Label()
         Me.PolarInterpolation = New System.Windows.Forms.ComboBox()
@@ -105,6 +104,7 @@ Partial Class frm2dMillPocket
         Me.lblMillPocket_33 = New System.Windows.Forms.Label()
         Me.btnMillPocket_13 = New System.Windows.Forms.Button()
         Me.boxMillPocket_9 = New System.Windows.Forms.GroupBox()
+        Me.Label3 = New System.Windows.Forms.Label()
         Me.boxMillPocket_9_size = New System.Windows.Forms.Label()
         Me.Z_StockToLeave = New System.Windows.Forms.TextBox()
         Me.XY_StockToLeave = New System.Windows.Forms.TextBox()
@@ -767,7 +767,6 @@ Partial Class frm2dMillPocket
         Me.tabPocket_Strategy.TabIndex = 1
         Me.tabPocket_Strategy.Text = "Strategy"
         'boxPolarInterpolation
-        Me.boxPolarInterpolation.Controls.Add(Me.Label3)
         Me.boxPolarInterpolation.Controls.Add(Me.boxPolarInterpolation_size)
         Me.boxPolarInterpolation.Controls.Add(Me.PolarInterpolationText)
         Me.boxPolarInterpolation.Controls.Add(Me.PolarInterpolation)
@@ -775,13 +774,6 @@ Partial Class frm2dMillPocket
         Me.boxPolarInterpolation.Location = New System.Drawing.Point(6, 6)
         Me.boxPolarInterpolation.Name = "boxPolarInterpolation"
         Me.boxPolarInterpolation.Size = New System.Drawing.Size(742, 60)
-        'Label3
-        Me.Label3.AutoSize = True
-        Me.Label3.Location = New System.Drawing.Point(18, 61)
-        Me.Label3.Name = "Label3"
-        Me.Label3.TabIndex = 33
-        Me.Label3.Text = "Check Allowance"
-        Me.Label3.Visible = False
         'boxPolarInterpolation_size
         Me.boxPolarInterpolation_size.AutoSize = True
         Me.boxPolarInterpolation_size.Location = New System.Drawing.Point(15, 46)
@@ -937,6 +929,7 @@ Partial Class frm2dMillPocket
         Me.btnMillPocket_13.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnMillPocket_13.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
         'boxMillPocket_9
+        Me.boxMillPocket_9.Controls.Add(Me.Label3)
         Me.boxMillPocket_9.Controls.Add(Me.boxMillPocket_9_size)
         Me.boxMillPocket_9.Controls.Add(Me.Z_StockToLeave)
         Me.boxMillPocket_9.Controls.Add(Me.XY_StockToLeave)
@@ -946,6 +939,13 @@ Partial Class frm2dMillPocket
         Me.boxMillPocket_9.Location = New System.Drawing.Point(6, 546)
         Me.boxMillPocket_9.Name = "boxMillPocket_9"
         Me.boxMillPocket_9.Size = New System.Drawing.Size(740, 93)
+        'Label3
+        Me.Label3.AutoSize = True
+        Me.Label3.Location = New System.Drawing.Point(18, 61)
+        Me.Label3.Name = "Label3"
+        Me.Label3.TabIndex = 33
+        Me.Label3.Text = "Check Allowance"
+        Me.Label3.Visible = False
         'boxMillPocket_9_size
         Me.boxMillPocket_9_size.AutoSize = True
         Me.boxMillPocket_9_size.Location = New System.Drawing.Point(0, 77)
