@@ -1136,6 +1136,7 @@ Partial Class frm2dMillPocket
         Me.Side_mill_Stepover_PCT.Size = New System.Drawing.Size(51, 20)
         Me.Side_mill_Stepover_PCT.TabIndex = 48
         Me.Side_mill_Stepover_PCT.Tag = "Real"
+        Me.Side_mill_Stepover_PCT.Text = "0"
         'pnlSideMill_Image
         Me.pnlSideMill_Image.Controls.Add(Me.PictureBox_SideMIllNO)
         Me.pnlSideMill_Image.Controls.Add(Me.PictureBox_SideMillYES)
@@ -1163,6 +1164,7 @@ Partial Class frm2dMillPocket
         Me.Slot_Feedrate_PT.Size = New System.Drawing.Size(57, 20)
         Me.Slot_Feedrate_PT.TabIndex = 45
         Me.Slot_Feedrate_PT.Tag = "Real"
+        Me.Slot_Feedrate_PT.Text = "0"
         'boxMillPocket_7_size
         Me.boxMillPocket_7_size.AutoSize = True
         Me.boxMillPocket_7_size.Location = New System.Drawing.Point(20, 284)
@@ -1189,6 +1191,7 @@ Partial Class frm2dMillPocket
         Me.Ramp_Spindle_Speed_SPM.Size = New System.Drawing.Size(57, 20)
         Me.Ramp_Spindle_Speed_SPM.TabIndex = 51
         Me.Ramp_Spindle_Speed_SPM.Tag = "Integer"
+        Me.Ramp_Spindle_Speed_SPM.Text = "0"
         'Ramp_Spindle_Speed_RPM
         Me.Ramp_Spindle_Speed_RPM.Location = New System.Drawing.Point(165, 246)
         Me.Ramp_Spindle_Speed_RPM.Name = "Ramp_Spindle_Speed_RPM"
