@@ -37,7 +37,7 @@ namespace EspritTechnology
     /// reorder, insert or remove members.
     /// </summary>
     [Guid("CD4C0B39-1EAB-4B28-9E17-A937DECE1934"), ComImport, InterfaceType(ComInterfaceType.InterfaceIsDual), TypeLibType(TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
-    public interface ITechnology : IEnumerable
+    public partial interface ITechnology : IEnumerable
     {
         [DispId(2), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void Defaults([In] EspritConstants.espUnitType Unit);
