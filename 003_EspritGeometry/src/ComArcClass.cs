@@ -21,7 +21,7 @@ namespace EspritGeometry
     [ComSourceInterfaces("EspritGeometryBase._IOnModifyEvent, Interop.EspritGeometryBase, Version=2.0.0.0, C" +
         "ulture=neutral, PublicKeyToken=null\0\0")]
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
-    public class ComArcClass : ComArc, _IOnModifyEvent_Event, EspritGeometryBase.IComArc, EspritGeometryBase.IComCircle, ComGeoBase, ComGeoBounded, ComGeoBoundUnbound, IClone, IManipulation, IPersistStream, IDisplay, IDigitize
+    public partial class ComArcClass : ComArc, _IOnModifyEvent_Event, EspritGeometryBase.IComArc, EspritGeometryBase.IComCircle, ComGeoBase, ComGeoBounded, ComGeoBoundUnbound, IClone, IManipulation, IPersistStream, IDisplay, IDigitize
     {
         
         /// <summary>

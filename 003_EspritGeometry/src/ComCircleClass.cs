@@ -17,7 +17,7 @@ namespace EspritGeometry
 	[ComSourceInterfaces("EspritGeometryBase._IOnModifyEvent, Interop.EspritGeometryBase, Version=2.0.0.0, Culture=neutral, PublicKeyToken=null\u0000\u0000")]
 	[Guid("438D6644-5549-40B3-AB87-265F467468A8")]
 	[TypeLibType(TypeLibTypeFlags.FCanCreate)]
-	public class ComCircleClass : IComCircle, ComCircle, _IOnModifyEvent_Event, ComGeoBase, IClone, IManipulation, IPersistStream, IDisplay, IDigitize
+	public partial class ComCircleClass : IComCircle, ComCircle, _IOnModifyEvent_Event, ComGeoBase, IClone, IManipulation, IPersistStream, IDisplay, IDigitize
 	{
 		[DispId(1)]
 		[MethodImpl(MethodImplOptions.InternalCall)]

@@ -17,7 +17,7 @@ namespace EspritGeometry
     [ComSourceInterfaces(typeof(_IOnModifyEvent))]
     [ClassInterface(ClassInterfaceType.None)]
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
-    public class ComCurveClass : IComCurve, ComCurve, _IOnModifyEvent_Event, ComGeoBounded, IClone, IPlot, IManipulation, IPersistStream, IDisplay, IDigitize
+    public partial class ComCurveClass : IComCurve, ComCurve, _IOnModifyEvent_Event, ComGeoBounded, IClone, IPlot, IManipulation, IPersistStream, IDisplay, IDigitize
     {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [DispId(1)]

@@ -16,7 +16,7 @@ namespace EspritGeometry
     [ComSourceInterfaces("EspritGeometryBase._IOnModifyEvent, Interop.EspritGeometryBase, Version=2.0.0.0, Culture=neutral, PublicKeyToken=null\0\0")]
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [ComImport]
-    public class ComEllipseArcClass : IComEllipseArc, ComEllipseArc, _IOnModifyEvent_Event, IComEllipse, ComGeoBase, ComGeoBounded, ComGeoBoundUnbound, IClone, IPlot, IManipulation, IPersistStream, IDisplay, IDigitize
+    public partial class ComEllipseArcClass : IComEllipseArc, ComEllipseArc, _IOnModifyEvent_Event, IComEllipse, ComGeoBase, ComGeoBounded, ComGeoBoundUnbound, IClone, IPlot, IManipulation, IPersistStream, IDisplay, IDigitize
     {
         #region ComEllipse Methods
 

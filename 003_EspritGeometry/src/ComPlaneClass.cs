@@ -14,7 +14,7 @@ namespace EspritGeometry
     [ComSourceInterfaces("EspritGeometryBase._IOnModifyEvent\0\0")]
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [ComImport]
-    public class ComPlaneClass : ComPlane, ComPlane_Event
+    public partial class ComPlaneClass : ComPlane, ComPlane_Event
     {
         /// <summary>
         /// Hex DispIds 0x10 and 0x11 are decimal 16 and 17, and they must match the type library.

@@ -15,7 +15,7 @@ namespace EspritGeometry
 	[ClassInterface(ClassInterfaceType.None)]
 	[ComSourceInterfaces("EspritGeometryBase._IOnModifyEvent, Interop.EspritGeometryBase, Version=2.0.0.0, Culture=neutral, PublicKeyToken=null\0\0")]
 	[ComImport]
-	public class ComSegmentClass : EspritGeometryBase.IComSegment, ComSegment, _IOnModifyEvent_Event, EspritGeometryBase.ComGeoBase, EspritGeometryBase.ComGeoBounded, EspritGeometryBase.ComGeoBoundUnbound, EspritConstants.IClone, EspritGeometryBase.IManipulation, IPersistStream, EspritGraphicsIO.IDisplay, EspritGraphicsIO.IDigitize
+	public partial class ComSegmentClass : EspritGeometryBase.IComSegment, ComSegment, _IOnModifyEvent_Event, EspritGeometryBase.ComGeoBase, EspritGeometryBase.ComGeoBounded, EspritGeometryBase.ComGeoBoundUnbound, EspritConstants.IClone, EspritGeometryBase.IManipulation, IPersistStream, EspritGraphicsIO.IDisplay, EspritGraphicsIO.IDigitize
 	{
 		[DispId(1)]
 		[MethodImpl(MethodImplOptions.InternalCall)]

@@ -14,7 +14,7 @@ namespace EspritGeometry
      TypeLibType(((short) TypeLibTypeFlags.FCanCreate)),
      ClassInterface(ClassInterfaceType.None)]
     [ComSourceInterfaces(typeof (EspritGeometryBase._IOnModifyEvent))]
-    public class ComVectorClass : EspritGeometryBase.IComVector, ComVector, _IOnModifyEvent_Event,
+    public partial class ComVectorClass : EspritGeometryBase.IComVector, ComVector, _IOnModifyEvent_Event,
                                   EspritGeometryBase.ComGeoBase, EspritGeometryBase.IComPoint, EspritConstants.IClone,
                                   EspritGeometryBase.IManipulation, IPersistStream
     {

@@ -15,7 +15,7 @@ namespace EspritGeometry
   [global::System.Runtime.InteropServices.ComSourceInterfacesAttribute("EspritGeometryBase._IOnModifyEvent, Interop.EspritGeometryBase, Version=2.0.0.0" +
     ", Culture=neutral, PublicKeyToken=null\0\0")]
   [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(2)))]
-  public class ComLineClass : EspritGeometryBase.IComLine, ComLine, _IOnModifyEvent_Event, EspritGeometryBase.ComGeoBase, EspritConstants.IClone, EspritGeometryBase.IManipulation, IPersistStream, EspritGraphicsIO.IDisplay, EspritGraphicsIO.IDigitize
+  public partial class ComLineClass : EspritGeometryBase.IComLine, ComLine, _IOnModifyEvent_Event, EspritGeometryBase.ComGeoBase, EspritConstants.IClone, EspritGeometryBase.IManipulation, IPersistStream, EspritGraphicsIO.IDisplay, EspritGraphicsIO.IDigitize
   {
 
     [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
@@ -294,7 +294,7 @@ namespace EspritGeometry
   [global::System.Runtime.InteropServices.ClassInterfaceAttribute(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
   [global::System.Runtime.InteropServices.ComSourceInterfacesAttribute("EspritGeometryBase._IOnModifyEvent, Interop.EspritGeometryBase, Version=2.0.0.0" +
     ", Culture=neutral, PublicKeyToken=null\0\0")]
-  public class ComMatrixClass : EspritGeometryBase.IComMatrix, ComMatrix, _IOnModifyEvent_Event, EspritConstants.IClone, IPersistStream
+  public partial class ComMatrixClass : EspritGeometryBase.IComMatrix, ComMatrix, _IOnModifyEvent_Event, EspritConstants.IClone, IPersistStream
   {
 
     /// <summary>

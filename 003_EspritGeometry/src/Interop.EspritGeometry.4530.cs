@@ -15,7 +15,7 @@ namespace EspritGeometry
     [ClassInterface(ClassInterfaceType.None)]
     [ComSourceInterfaces(typeof(EspritGeometryBase._IOnModifyEvent))]
     [Guid("57A7C6CE-B64D-4EEA-B697-B7FB7F8C470C")]
-    public class ComPointClass : EspritGeometryBase.IComPoint, ComPoint, _IOnModifyEvent_Event, EspritGeometryBase.ComGeoBase, EspritGeometryBase.IComVector, EspritConstants.IClone, EspritGeometryBase.IManipulation, IPersistStream, EspritGraphicsIO.IDisplay, EspritGraphicsIO.IDigitize {
+    public partial class ComPointClass : EspritGeometryBase.IComPoint, ComPoint, _IOnModifyEvent_Event, EspritGeometryBase.ComGeoBase, EspritGeometryBase.IComVector, EspritConstants.IClone, EspritGeometryBase.IManipulation, IPersistStream, EspritGraphicsIO.IDisplay, EspritGraphicsIO.IDigitize {
         /// <summary>
         /// Copies geometry from another element; the source is passed as a COM interface, not as a
         /// managed object.

@@ -14,7 +14,7 @@ namespace EspritGeometry
     [System.Runtime.InteropServices.Guid("2791D0F3-EDD1-4374-BF81-0827D46D9F54")]
     [System.Runtime.InteropServices.ComImport()]
     [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
-    public class ComEllipseClass : EspritGeometryBase.IComEllipse, ComEllipse, _IOnModifyEvent_Event, EspritGeometryBase.ComGeoBase, EspritConstants.IClone, EspritGraphicsIO.IPlot, EspritGeometryBase.IManipulation, IPersistStream, EspritGraphicsIO.IDisplay, EspritGraphicsIO.IDigitize {
+    public partial class ComEllipseClass : EspritGeometryBase.IComEllipse, ComEllipse, _IOnModifyEvent_Event, EspritGeometryBase.ComGeoBase, EspritConstants.IClone, EspritGraphicsIO.IPlot, EspritGeometryBase.IManipulation, IPersistStream, EspritGraphicsIO.IDisplay, EspritGraphicsIO.IDigitize {
         /// <summary>
         /// DispId 1 is what late-bound IDispatch callers use to reach this member; changing a
         /// DispId breaks those callers even when the name stays the same.
