@@ -13,7 +13,7 @@ namespace EspritFeatures
     [Guid("A97A586D-5FE4-4D80-9950-0F357D4B61D3")]
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [ComImport]
-    public class ComFeatureElementClass : IComFeatureElement, ComFeatureElement, _IOnModifyEvent_Event, EspritConstants.IClone, EspritGeometryBase.IManipulation, EspritGraphicsIO.IDisplay, EspritGraphicsIO.IDigitize, EspritGeometryBase.IRelationship, IPersistStream
+    public partial class ComFeatureElementClass : IComFeatureElement, ComFeatureElement, _IOnModifyEvent_Event, EspritConstants.IClone, EspritGeometryBase.IManipulation, EspritGraphicsIO.IDisplay, EspritGraphicsIO.IDigitize, EspritGeometryBase.IRelationship, IPersistStream
     {
         /// <summary>
         /// The copy comes back as a bare IDispatch object, so callers must cast it to the interface

@@ -12,7 +12,7 @@ namespace EspritFeatures
     [Guid("2412BD37-9EA2-4CCF-BB93-70DC90861A1A")]
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [ComImport]
-    public class ComFreeFormFeatureClass : IComFreeFormFeature, ComFreeFormFeature, _IOnModifyEvent_Event, EspritConstants.IClone, EspritGraphicsIO.IDisplay, EspritGraphicsIO.IDigitize, EspritGeometryBase.IRelationship, System.Collections.IEnumerable, IPersistStream
+    public partial class ComFreeFormFeatureClass : IComFreeFormFeature, ComFreeFormFeature, _IOnModifyEvent_Event, EspritConstants.IClone, EspritGraphicsIO.IDisplay, EspritGraphicsIO.IDigitize, EspritGeometryBase.IRelationship, System.Collections.IEnumerable, IPersistStream
     {
         /// <summary>
         /// This DispId is 7 and the hidden DispIds below differ from those of

@@ -79,7 +79,9 @@ namespace EspritFeatures
 		/// Every call adds one sink and one Advise, even for a handler already added, so the same
 		/// handler added twice must be removed twice.
 		/// </summary>
-		public void add_OnBeforeModify(_IOnModifyEvent_OnBeforeModifyEventHandler handler)
+		public event _IOnModifyEvent_OnBeforeModifyEventHandler OnBeforeModify
+		{
+		add
 		{
 			// Adds and removes share this lock, so the lazy Init and the list changes never
 			// interleave.
@@ -94,7 +96,7 @@ namespace EspritFeatures
 				int tempCookie = 0;
 				m_ConnectionPoint.Advise(tempSinkHelper, out tempCookie);
 				tempSinkHelper.m_dwCookie = tempCookie;
-				tempSinkHelper.m_OnBeforeModifyDelegate = handler;
+				tempSinkHelper.m_OnBeforeModifyDelegate = value;
 
 				// The sink is recorded only after Advise succeeded; if Advise throws, nothing is
 				// kept.
@@ -106,7 +108,7 @@ namespace EspritFeatures
 			}
 		}
 
-		public void remove_OnBeforeModify(_IOnModifyEvent_OnBeforeModifyEventHandler handler)
+		remove
 		{
 			Monitor.Enter(this);
 			try
@@ -126,7 +128,7 @@ namespace EspritFeatures
 						// Delegate Equals compares target and method, so a separately created
 						// delegate for the same method and target also matches. Only the first
 						// match is removed.
-						if (tempSinkHelper.m_OnBeforeModifyDelegate != null && tempSinkHelper.m_OnBeforeModifyDelegate.Equals(handler))
+						if (tempSinkHelper.m_OnBeforeModifyDelegate != null && tempSinkHelper.m_OnBeforeModifyDelegate.Equals(value))
 						{
 							// The entry leaves the list before Unadvise, so it is gone even if
 							// Unadvise throws.
@@ -153,8 +155,11 @@ namespace EspritFeatures
 				Monitor.Exit(this);
 			}
 		}
+		}
 
-		public void add_OnModify(_IOnModifyEvent_OnModifyEventHandler handler)
+		public event _IOnModifyEvent_OnModifyEventHandler OnModify
+		{
+		add
 		{
 			Monitor.Enter(this);
 			try
@@ -167,7 +172,7 @@ namespace EspritFeatures
 				int tempCookie = 0;
 				m_ConnectionPoint.Advise(tempSinkHelper, out tempCookie);
 				tempSinkHelper.m_dwCookie = tempCookie;
-				tempSinkHelper.m_OnModifyDelegate = handler;
+				tempSinkHelper.m_OnModifyDelegate = value;
 
 				m_aEventSinkHelpers.Add(tempSinkHelper);
 			}
@@ -177,7 +182,7 @@ namespace EspritFeatures
 			}
 		}
 
-		public void remove_OnModify(_IOnModifyEvent_OnModifyEventHandler handler)
+		remove
 		{
 			Monitor.Enter(this);
 			try
@@ -191,7 +196,7 @@ namespace EspritFeatures
 					{
 						tempSinkHelper = (_IOnModifyEvent_SinkHelper)m_aEventSinkHelpers[tempIndex];
 						// Same matching rule as remove_OnBeforeModify: first equal delegate only.
-						if (tempSinkHelper.m_OnModifyDelegate != null && tempSinkHelper.m_OnModifyDelegate.Equals(handler))
+						if (tempSinkHelper.m_OnModifyDelegate != null && tempSinkHelper.m_OnModifyDelegate.Equals(value))
 						{
 							m_aEventSinkHelpers.RemoveAt(tempIndex);
 
@@ -216,6 +221,7 @@ namespace EspritFeatures
 				Monitor.Exit(this);
 			}
 		}
+		}
 
 		/// <summary>
 		/// Only the container is stored; the connection point is not looked up until the first
@@ -229,7 +235,7 @@ namespace EspritFeatures
 
 		public void Dispose()
 		{
-			Finalize();
+			RemoveAllEventSinks();
 			// Finalize has just been called directly, so the runtime is told not to run it a
 			// second time.
 			GC.SuppressFinalize(this);
@@ -242,7 +248,7 @@ namespace EspritFeatures
 	/// interface behind the _IOnModifyEvent_Event events.
 	/// </summary>
 	[ComImport, ClassInterface(ClassInterfaceType.None), Guid("CD569320-CB9C-46D1-AAE8-C2C6F1562676"), TypeLibType(TypeLibTypeFlags.FCanCreate), ComSourceInterfacesAttribute("EspritGeometryBase._IOnModifyEvent, Interop.EspritGeometryBase, Version=2.0.0.0, Culture=neutral, PublicKeyToken=null\0\0")]
-	public class ComBridgeClass : IComBridge, ComBridge, _IOnModifyEvent_Event, EspritConstants.IClone, EspritGeometryBase.IManipulation, IPersistStream
+	public partial class ComBridgeClass : IComBridge, ComBridge, _IOnModifyEvent_Event, EspritConstants.IClone, EspritGeometryBase.IManipulation, IPersistStream
 	{
 		[DispId(0x60020004), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
 		public virtual extern void SetBeforeModify();
@@ -322,7 +328,7 @@ namespace EspritFeatures
 	/// Same imported pattern as ComBridgeClass, plus the collection members and enumeration.
 	/// </summary>
 	[ComImport, ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("D4B5CF4B-116B-400C-8ABF-C997C4F33D3E"), ComSourceInterfacesAttribute("EspritGeometryBase._IOnModifyEvent, Interop.EspritGeometryBase, Version=2.0.0.0, Culture=neutral, PublicKeyToken=null\0\0")]
-	public class ComBridgesClass : IComBridges, ComBridges, _IOnModifyEvent_Event, EspritConstants.IClone, EspritGeometryBase.IManipulation, IPersistStream, IEnumerable
+	public partial class ComBridgesClass : IComBridges, ComBridges, _IOnModifyEvent_Event, EspritConstants.IClone, EspritGeometryBase.IManipulation, IPersistStream, IEnumerable
 	{
 		/// <summary>
 		/// DispId -4 is the standard new-enum member; the custom marshaler turns the COM enumerator

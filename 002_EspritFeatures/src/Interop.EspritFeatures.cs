@@ -7,7 +7,7 @@ namespace EspritFeatures
     [TypeLibType((short)(2)), ClassInterface((short)(0)), Guid("47E75FFA-0ECC-46D7-9824-B283B76E2E1F"), ComSourceInterfaces("EspritGeometryBase._IOnModifyEvent, Interop.EspritGeometryBase, Version=2.0.0.0, Culture=" +
         "neutral, PublicKeyToken=null\0\0")]
     [ComImport()]
-    public class ComFreeFormFeatureElementClass :
+    public partial class ComFreeFormFeatureElementClass :
         IComFreeFormFeatureElement,
         ComFreeFormFeatureElement,
         _IOnModifyEvent_Event,

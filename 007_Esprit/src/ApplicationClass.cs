@@ -9,7 +9,7 @@ namespace Esprit
     /// handlers need the object kept alive.
     /// </summary>
     [TypeLibType(TypeLibTypeFlags.FAppObject | TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FPreDeclId), ClassInterface(ClassInterfaceType.None), Guid("BAA0D110-9538-45C1-944F-DA8C275B4D8B"), ComSourceInterfaces("Esprit._IApplicationEvents\0\0"), ComImport]
-    public class ApplicationClass : IDualApplication, Application, _IApplicationEvents_Event
+    public partial class ApplicationClass : IDualApplication, Application, _IApplicationEvents_Event
     {
         /// <summary>
         /// Only OptionLicensed is visible in the type library. OptionIsValid is flagged hidden.

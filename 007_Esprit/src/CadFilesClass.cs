@@ -10,7 +10,7 @@ namespace Esprit
     /// object to go on receiving events.
     /// </summary>
     [ClassInterface(ClassInterfaceType.None), Guid("447310F7-74C1-4336-9CFD-01878BA90400"), ComSourceInterfaces("Esprit._ICadFilesEvents\0\0"), ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate)]
-    public class CadFilesClass : ICadFiles, CadFiles, _ICadFilesEvents_Event, IEnumerable
+    public partial class CadFilesClass : ICadFiles, CadFiles, _ICadFilesEvents_Event, IEnumerable
     {
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(-4), TypeLibFunc(TypeLibFuncFlags.FRestricted)]

@@ -17,7 +17,7 @@ namespace Esprit
     [ComSourceInterfaces("Esprit._IDocumentEvents\0\0")]
     [ClassInterface(ClassInterfaceType.None)]
     [ComImport]
-    public class DocumentClass : IDualDocument, Document, _IDocumentEvents_Event
+    public partial class DocumentClass : IDualDocument, Document, _IDocumentEvents_Event
     {
         
         

@@ -238,7 +238,8 @@ namespace Esprit {
         /// The connection point is null both before the first add and after the last remove. Either
         /// case re-runs Init before advising.
         /// </summary>
-        public void add_AfterCommandRun(_IApplicationEvents_AfterCommandRunEventHandler value) {
+        public event _IApplicationEvents_AfterCommandRunEventHandler AfterCommandRun {
+        add {
             lock (this) {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
@@ -262,7 +263,7 @@ namespace Esprit {
         /// Removes at most one sink: the first whose AfterCommandRun handler Equals value. A null
         /// list, a null value or an unmatched handler does nothing.
         /// </summary>
-        public void remove_AfterCommandRun(_IApplicationEvents_AfterCommandRunEventHandler value) {
+        remove {
             _IApplicationEvents_SinkHelper helper;
             int count;
             lock (this) {
@@ -302,11 +303,13 @@ namespace Esprit {
                 }
             }
         }
+        }
         
         /// <summary>
         /// Same add sequence as add_AfterCommandRun, storing the handler in m_BeforeQuitDelegate.
         /// </summary>
-        public void add_BeforeQuit(_IApplicationEvents_BeforeQuitEventHandler value) {
+        public event _IApplicationEvents_BeforeQuitEventHandler BeforeQuit {
+        add {
             lock (this) {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
@@ -324,7 +327,7 @@ namespace Esprit {
         /// Matches only m_BeforeQuitDelegate. Teardown happens only when this was the last sink of
         /// any event.
         /// </summary>
-        public void remove_BeforeQuit(_IApplicationEvents_BeforeQuitEventHandler value) {
+        remove {
             _IApplicationEvents_SinkHelper helper;
             int count;
             lock (this) {
@@ -352,11 +355,13 @@ namespace Esprit {
                 }
             }
         }
+        }
         
         /// <summary>
         /// The handler goes into m_BeforeCommandRunDelegate after Advise, as in the other adds.
         /// </summary>
-        public void add_BeforeCommandRun(_IApplicationEvents_BeforeCommandRunEventHandler value) {
+        public event _IApplicationEvents_BeforeCommandRunEventHandler BeforeCommandRun {
+        add {
             lock (this) {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
@@ -374,7 +379,7 @@ namespace Esprit {
         /// First Equals match on m_BeforeCommandRunDelegate is removed and unadvised. Any further
         /// duplicates stay attached.
         /// </summary>
-        public void remove_BeforeCommandRun(_IApplicationEvents_BeforeCommandRunEventHandler value) {
+        remove {
             _IApplicationEvents_SinkHelper helper;
             int count;
             lock (this) {
@@ -402,11 +407,13 @@ namespace Esprit {
                 }
             }
         }
+        }
         
         /// <summary>
         /// One sink and one cookie per call. The handler is stored in m_AfterDocumentOpenDelegate.
         /// </summary>
-        public void add_AfterDocumentOpen(_IApplicationEvents_AfterDocumentOpenEventHandler value) {
+        public event _IApplicationEvents_AfterDocumentOpenEventHandler AfterDocumentOpen {
+        add {
             lock (this) {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
@@ -423,7 +430,7 @@ namespace Esprit {
         /// <summary>
         /// Only m_AfterDocumentOpenDelegate is compared. A null list returns immediately.
         /// </summary>
-        public void remove_AfterDocumentOpen(_IApplicationEvents_AfterDocumentOpenEventHandler value) {
+        remove {
             _IApplicationEvents_SinkHelper helper;
             int count;
             lock (this) {
@@ -451,11 +458,13 @@ namespace Esprit {
                 }
             }
         }
+        }
         
         /// <summary>
         /// The handler is stored in m_AfterNewDocumentOpenDelegate on a freshly advised sink.
         /// </summary>
-        public void add_AfterNewDocumentOpen(_IApplicationEvents_AfterNewDocumentOpenEventHandler value) {
+        public event _IApplicationEvents_AfterNewDocumentOpenEventHandler AfterNewDocumentOpen {
+        add {
             lock (this) {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
@@ -473,7 +482,7 @@ namespace Esprit {
         /// Removes the first sink whose m_AfterNewDocumentOpenDelegate Equals value, then unadvises
         /// its cookie.
         /// </summary>
-        public void remove_AfterNewDocumentOpen(_IApplicationEvents_AfterNewDocumentOpenEventHandler value) {
+        remove {
             _IApplicationEvents_SinkHelper helper;
             int count;
             lock (this) {
@@ -501,11 +510,13 @@ namespace Esprit {
                 }
             }
         }
+        }
         
         /// <summary>
         /// The handler is stored in m_AfterTemplateOpenDelegate after Advise succeeds.
         /// </summary>
-        public void add_AfterTemplateOpen(_IApplicationEvents_AfterTemplateOpenEventHandler value) {
+        public event _IApplicationEvents_AfterTemplateOpenEventHandler AfterTemplateOpen {
+        add {
             lock (this) {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
@@ -523,7 +534,7 @@ namespace Esprit {
         /// Matches m_AfterTemplateOpenDelegate. The connection point is released only if the list
         /// held a single sink.
         /// </summary>
-        public void remove_AfterTemplateOpen(_IApplicationEvents_AfterTemplateOpenEventHandler value) {
+        remove {
             _IApplicationEvents_SinkHelper helper;
             int count;
             lock (this) {
@@ -551,11 +562,13 @@ namespace Esprit {
                 }
             }
         }
+        }
         
         /// <summary>
         /// The handler is stored in m_AfterDocumentCloseDelegate on a new sink.
         /// </summary>
-        public void add_AfterDocumentClose(_IApplicationEvents_AfterDocumentCloseEventHandler value) {
+        public event _IApplicationEvents_AfterDocumentCloseEventHandler AfterDocumentClose {
+        add {
             lock (this) {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
@@ -573,7 +586,7 @@ namespace Esprit {
         /// First Equals match on m_AfterDocumentCloseDelegate only. Unmatched values leave
         /// everything as it was.
         /// </summary>
-        public void remove_AfterDocumentClose(_IApplicationEvents_AfterDocumentCloseEventHandler value) {
+        remove {
             _IApplicationEvents_SinkHelper helper;
             int count;
             lock (this) {
@@ -601,12 +614,14 @@ namespace Esprit {
                 }
             }
         }
+        }
         
         /// <summary>
         /// The handler is stored in m_OnErrorDelegate. Adding it twice gives two deliveries per
         /// event.
         /// </summary>
-        public void add_OnError(_IApplicationEvents_OnErrorEventHandler value) {
+        public event _IApplicationEvents_OnErrorEventHandler OnError {
+        add {
             lock (this) {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
@@ -623,7 +638,7 @@ namespace Esprit {
         /// <summary>
         /// Removes one sink per call, keyed on m_OnErrorDelegate.
         /// </summary>
-        public void remove_OnError(_IApplicationEvents_OnErrorEventHandler value) {
+        remove {
             _IApplicationEvents_SinkHelper helper;
             int count;
             lock (this) {
@@ -651,11 +666,13 @@ namespace Esprit {
                 }
             }
         }
+        }
         
         /// <summary>
         /// The handler is stored in m_OnMessageBoxDelegate on a newly advised sink.
         /// </summary>
-        public void add_OnMessageBox(_IApplicationEvents_OnMessageBoxEventHandler value) {
+        public event _IApplicationEvents_OnMessageBoxEventHandler OnMessageBox {
+        add {
             lock (this) {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
@@ -673,7 +690,7 @@ namespace Esprit {
         /// Matches m_OnMessageBoxDelegate. The shared connection point stays alive while other
         /// sinks remain.
         /// </summary>
-        public void remove_OnMessageBox(_IApplicationEvents_OnMessageBoxEventHandler value) {
+        remove {
             _IApplicationEvents_SinkHelper helper;
             int count;
             lock (this) {
@@ -701,11 +718,13 @@ namespace Esprit {
                 }
             }
         }
+        }
         
         /// <summary>
         /// The handler is stored in m_BeforePromptDisplayedDelegate after Advise.
         /// </summary>
-        public void add_BeforePromptDisplayed(_IApplicationEvents_BeforePromptDisplayedEventHandler value) {
+        public event _IApplicationEvents_BeforePromptDisplayedEventHandler BeforePromptDisplayed {
+        add {
             lock (this) {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
@@ -722,7 +741,7 @@ namespace Esprit {
         /// <summary>
         /// Removes the first sink whose m_BeforePromptDisplayedDelegate Equals value.
         /// </summary>
-        public void remove_BeforePromptDisplayed(_IApplicationEvents_BeforePromptDisplayedEventHandler value) {
+        remove {
             _IApplicationEvents_SinkHelper helper;
             int count;
             lock (this) {
@@ -750,11 +769,13 @@ namespace Esprit {
                 }
             }
         }
+        }
         
         /// <summary>
         /// The handler is stored in m_BeforeHelpDisplayedDelegate on a new sink.
         /// </summary>
-        public void add_BeforeHelpDisplayed(_IApplicationEvents_BeforeHelpDisplayedEventHandler value) {
+        public event _IApplicationEvents_BeforeHelpDisplayedEventHandler BeforeHelpDisplayed {
+        add {
             lock (this) {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
@@ -772,7 +793,7 @@ namespace Esprit {
         /// Keyed on m_BeforeHelpDisplayedDelegate. Empties and releases everything only when it
         /// removes the last sink.
         /// </summary>
-        public void remove_BeforeHelpDisplayed(_IApplicationEvents_BeforeHelpDisplayedEventHandler value) {
+        remove {
             _IApplicationEvents_SinkHelper helper;
             int count;
             lock (this) {
@@ -800,11 +821,13 @@ namespace Esprit {
                 }
             }
         }
+        }
         
         /// <summary>
         /// The handler is stored in m_BeforeToolTipDisplayedDelegate after Advise.
         /// </summary>
-        public void add_BeforeToolTipDisplayed(_IApplicationEvents_BeforeToolTipDisplayedEventHandler value) {
+        public event _IApplicationEvents_BeforeToolTipDisplayedEventHandler BeforeToolTipDisplayed {
+        add {
             lock (this) {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
@@ -821,7 +844,7 @@ namespace Esprit {
         /// <summary>
         /// Removes one sink whose m_BeforeToolTipDisplayedDelegate Equals value.
         /// </summary>
-        public void remove_BeforeToolTipDisplayed(_IApplicationEvents_BeforeToolTipDisplayedEventHandler value) {
+        remove {
             _IApplicationEvents_SinkHelper helper;
             int count;
             lock (this) {
@@ -849,11 +872,13 @@ namespace Esprit {
                 }
             }
         }
+        }
         
         /// <summary>
         /// The handler is stored in m_AfterToolBarResetDelegate on a freshly advised sink.
         /// </summary>
-        public void add_AfterToolBarReset(_IApplicationEvents_AfterToolBarResetEventHandler value) {
+        public event _IApplicationEvents_AfterToolBarResetEventHandler AfterToolBarReset {
+        add {
             lock (this) {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
@@ -871,7 +896,7 @@ namespace Esprit {
         /// Matches m_AfterToolBarResetDelegate. After the last sink goes, the next add calls Init
         /// again.
         /// </summary>
-        public void remove_AfterToolBarReset(_IApplicationEvents_AfterToolBarResetEventHandler value) {
+        remove {
             _IApplicationEvents_SinkHelper helper;
             int count;
             lock (this) {
@@ -898,6 +923,7 @@ namespace Esprit {
                     }
                 }
             }
+        }
         }
         
         /// <summary>

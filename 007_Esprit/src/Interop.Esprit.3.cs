@@ -30,7 +30,8 @@ namespace Esprit {
         /// 2. Create a new helper object. A helper holds the .NET delegate and the event cookie returned by Advise.
         /// 3. Cache the helper in the m_aEventSinkHelpers collection.
         /// </summary>
-        public void add_OnExecute(_INCCodeEvents_OnExecuteEventHandler handler) {
+        public event _INCCodeEvents_OnExecuteEventHandler OnExecute {
+        add {
             // Locking on this makes add and remove run one at a time, so Init runs once per
             // connection and the helper list is never changed by two threads at once.
             System.Threading.Monitor.Enter(this);
@@ -44,7 +45,7 @@ namespace Esprit {
                 // helpers that have a live cookie.
                 this.m_ConnectionPoint.Advise(eventSinkHelper, out eventCookie);
                 eventSinkHelper.m_dwCookie = eventCookie;
-                eventSinkHelper.m_OnExecuteDelegate = handler;
+                eventSinkHelper.m_OnExecuteDelegate = value;
                 this.m_aEventSinkHelpers.Add(eventSinkHelper);
             }
             finally {
@@ -56,7 +57,7 @@ namespace Esprit {
         /// 1. Loop through existing helper cache the m_aEventSinkHelpers and look for a delegate match
         /// 2. If we find a match we remove the helper from the cache so the delegate gets released
         /// </summary>
-        public void remove_OnExecute(_INCCodeEvents_OnExecuteEventHandler handler) {
+        remove {
             System.Threading.Monitor.Enter(this);
             try {
                 // The list is null before the first add and again after the last remove, so
@@ -70,7 +71,7 @@ namespace Esprit {
                         // Only the first matching helper is removed, so a handler added twice
                         // needs two removes.
                         if (((eventSinkHelper.m_OnExecuteDelegate != null) 
-                                    && eventSinkHelper.m_OnExecuteDelegate.Equals(handler))) {
+                                    && eventSinkHelper.m_OnExecuteDelegate.Equals(value))) {
                             this.m_aEventSinkHelpers.RemoveAt(i);
                             this.m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
                             // The count taken before RemoveAt covers helpers of both events. A
@@ -93,13 +94,15 @@ namespace Esprit {
                 System.Threading.Monitor.Exit(this);
             }
         }
+        }
         /// <summary>
         /// Adds a new event to the event sink. 
         /// 1. Check if we've already created IConnectionPoint - if not, call our Init function (done only once)
         /// 2. Create a new helper object. A helper holds the .NET delegate and the event cookie returned by Advise.
         /// 3. Cache the helper in the m_aEventSinkHelpers collection.
         /// </summary>
-        public void add_OnCreateNCOutput(_INCCodeEvents_OnCreateNCOutputEventHandler handler) {
+        public event _INCCodeEvents_OnCreateNCOutputEventHandler OnCreateNCOutput {
+        add {
             System.Threading.Monitor.Enter(this);
             try {
                 if ((this.m_ConnectionPoint == null)) {
@@ -109,7 +112,7 @@ namespace Esprit {
                 int eventCookie = 0;
                 this.m_ConnectionPoint.Advise(eventSinkHelper, out eventCookie);
                 eventSinkHelper.m_dwCookie = eventCookie;
-                eventSinkHelper.m_OnCreateNCOutputDelegate = handler;
+                eventSinkHelper.m_OnCreateNCOutputDelegate = value;
                 this.m_aEventSinkHelpers.Add(eventSinkHelper);
             }
             finally {
@@ -121,7 +124,7 @@ namespace Esprit {
         /// 1. Loop through existing helper cache the m_aEventSinkHelpers and look for a delegate match
         /// 2. If we find a match we remove the helper from the cache so the delegate gets released
         /// </summary>
-        public void remove_OnCreateNCOutput(_INCCodeEvents_OnCreateNCOutputEventHandler handler) {
+        remove {
             System.Threading.Monitor.Enter(this);
             try {
                 if ((this.m_aEventSinkHelpers != null)) {
@@ -129,7 +132,7 @@ namespace Esprit {
                     for (int i = 0; (i < itemCount); i = (i + 1)) {
                         _INCCodeEvents_SinkHelper eventSinkHelper = ((_INCCodeEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
                         if (((eventSinkHelper.m_OnCreateNCOutputDelegate != null) 
-                                    && eventSinkHelper.m_OnCreateNCOutputDelegate.Equals(handler))) {
+                                    && eventSinkHelper.m_OnCreateNCOutputDelegate.Equals(value))) {
                             this.m_aEventSinkHelpers.RemoveAt(i);
                             this.m_ConnectionPoint.Unadvise(eventSinkHelper.m_dwCookie);
                             if ((itemCount > 1)) {
@@ -146,6 +149,7 @@ namespace Esprit {
             finally {
                 System.Threading.Monitor.Exit(this);
             }
+        }
         }
         /// <summary>
         /// Constructor - save IConnectionPointContainer that is used to establish connection between 

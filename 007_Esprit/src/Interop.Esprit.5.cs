@@ -271,7 +271,7 @@ namespace Esprit
     [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [System.Runtime.InteropServices.ComImport()]
     [System.Runtime.InteropServices.ComSourceInterfaces("Esprit._IGraphicEvents\0\0")]
-    public class GraphicsCollectionClass : IGraphicsCollection, GraphicsCollection, _IGraphicEvents_Event, System.Collections.IEnumerable
+    public partial class GraphicsCollectionClass : IGraphicsCollection, GraphicsCollection, _IGraphicEvents_Event, System.Collections.IEnumerable
     {
         
         /// <summary>
@@ -337,7 +337,7 @@ namespace Esprit
     [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [System.Runtime.InteropServices.ComImport()]
     [System.Runtime.InteropServices.ComSourceInterfaces("Esprit._IGUIEvents\0\0")]
-    public class GUIClass : IGUI, GUI, _IGUIEvents_Event
+    public partial class GUIClass : IGUI, GUI, _IGUIEvents_Event
     {
         
         /// <summary>
@@ -413,7 +413,7 @@ namespace Esprit
     [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [System.Runtime.InteropServices.ComImport()]
     [System.Runtime.InteropServices.ComSourceInterfaces("Esprit._IGroupEvents\0\0")]
-    public class GroupClass : IGroup, Group, _IGroupEvents_Event
+    public partial class GroupClass : IGroup, Group, _IGroupEvents_Event
     {
         
         /// <summary>

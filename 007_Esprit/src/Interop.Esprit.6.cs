@@ -450,7 +450,7 @@ namespace Esprit
     [System.Runtime.InteropServices.ClassInterfaceAttribute(((short)(0)))]
     [System.Runtime.InteropServices.ComSourceInterfacesAttribute("Esprit._IOperationEvents\0\0")]
     [System.Runtime.InteropServices.ComImportAttribute()]
-    public class OperationsClass : IOperations, Operations, _IOperationEvents_Event, System.Collections.IEnumerable {
+    public partial class OperationsClass : IOperations, Operations, _IOperationEvents_Event, System.Collections.IEnumerable {
         
         // Methods
         [System.Runtime.InteropServices.DispIdAttribute(1)]

@@ -84,7 +84,9 @@ namespace Esprit
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}
 
-		public void add_BeforeWorkCoordinateEdit(_IGUIEvents_BeforeWorkCoordinateEditEventHandler value)
+		public event _IGUIEvents_BeforeWorkCoordinateEditEventHandler BeforeWorkCoordinateEdit
+		{
+		add
 		{
 			// Locking on this serializes subscribe and unsubscribe, so the list, the connection
 			// point and the cookies change together.
@@ -110,7 +112,7 @@ namespace Esprit
 			}
 		}
 
-		public void remove_BeforeWorkCoordinateEdit(_IGUIEvents_BeforeWorkCoordinateEditEventHandler value)
+		remove
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -160,6 +162,7 @@ namespace Esprit
 				System.Threading.Monitor.Exit(this);
 			}
 		}
+		}
 
 		/// <summary>
 		/// pContainer must implement IConnectionPointContainer or the cast throws. The connection
@@ -176,7 +179,7 @@ namespace Esprit
 		/// </summary>
 		public void Dispose()
 		{
-			Finalize();
+			RemoveAllEventSinks();
 			GC.SuppressFinalize(this);
 		}
 	}
@@ -275,7 +278,9 @@ namespace Esprit
 		/// connection point. Removing a handler never detaches another event's sink, because
 		/// matching checks only that event's delegate field.
 		/// </summary>
-		public void add_OnRemove(_ISelectionSetEvents_OnRemoveEventHandler value)
+		public event _ISelectionSetEvents_OnRemoveEventHandler OnRemove
+		{
+		add
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -297,7 +302,7 @@ namespace Esprit
 			}
 		}
 
-		public void remove_OnRemove(_ISelectionSetEvents_OnRemoveEventHandler value)
+		remove
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -339,8 +344,11 @@ namespace Esprit
 				System.Threading.Monitor.Exit(this);
 			}
 		}
+		}
 
-		public void add_OnAdd(_ISelectionSetEvents_OnAddEventHandler value)
+		public event _ISelectionSetEvents_OnAddEventHandler OnAdd
+		{
+		add
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -362,7 +370,7 @@ namespace Esprit
 			}
 		}
 
-		public void remove_OnAdd(_ISelectionSetEvents_OnAddEventHandler value)
+		remove
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -402,8 +410,11 @@ namespace Esprit
 				System.Threading.Monitor.Exit(this);
 			}
 		}
+		}
 
-		public void add_OnAbort(_ISelectionSetEvents_OnAbortEventHandler value)
+		public event _ISelectionSetEvents_OnAbortEventHandler OnAbort
+		{
+		add
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -425,7 +436,7 @@ namespace Esprit
 			}
 		}
 
-		public void remove_OnAbort(_ISelectionSetEvents_OnAbortEventHandler value)
+		remove
 		{
 			System.Threading.Monitor.Enter(this);
 			try
@@ -465,6 +476,7 @@ namespace Esprit
 				System.Threading.Monitor.Exit(this);
 			}
 		}
+		}
 
 		public _ISelectionSetEvents_EventProvider(object pContainer)
 		{
@@ -473,7 +485,7 @@ namespace Esprit
 
 		public void Dispose()
 		{
-			Finalize();
+			RemoveAllEventSinks();
 			GC.SuppressFinalize(this);
 		}
 	}

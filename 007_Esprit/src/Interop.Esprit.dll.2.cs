@@ -12,7 +12,7 @@ namespace Esprit {
     [global::System.Runtime.InteropServices.ComSourceInterfaces("Esprit._ISelectionSetEvents\0\0")]
     [global::System.Runtime.InteropServices.ClassInterface(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
     [global::System.Runtime.InteropServices.ComImport()]
-    public class SelectionSetClass : ISelectionSet, SelectionSet, _ISelectionSetEvents_Event, IGroup, global::System.Collections.IEnumerable {
+    public partial class SelectionSetClass : ISelectionSet, SelectionSet, _ISelectionSetEvents_Event, IGroup, global::System.Collections.IEnumerable {
     
         /// <summary>
         /// Both arguments are marshalled as VARIANTs, so Item is not checked against one type on

@@ -194,7 +194,7 @@ namespace Esprit
     /// those events as .NET events.
     /// </summary>
     [ComImport, Guid("9465BF78-9FBD-41D7-ACF3-CB10517E7F1E"), ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate), ComSourceInterfaces("Esprit._IMachineSetupEvents\0\0")]
-    public class MillMachineSetupClass : IMillMachineSetup, MillMachineSetup, _IMachineSetupEvents_Event
+    public partial class MillMachineSetupClass : IMillMachineSetup, MillMachineSetup, _IMachineSetupEvents_Event
     {
         /// <summary>
         /// FileName is sent as a BSTR; the path is interpreted by the COM object.
@@ -210,7 +210,7 @@ namespace Esprit
     /// through _INCCodeEvents_Event are fed from _INCCodeEvents.
     /// </summary>
     [ComImport, Guid("F27FBF8D-CBF1-4243-B65D-68747F2E1130"), TypeLibType(TypeLibTypeFlags.FCanCreate), ComSourceInterfaces("Esprit._INCCodeEvents\0\0"), ClassInterface(ClassInterfaceType.None)]
-    public class NCCodeClass : INCCode, NCCode, _INCCodeEvents_Event
+    public partial class NCCodeClass : INCCode, NCCode, _INCCodeEvents_Event
     {
         [DispId(3), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern void Add([In, MarshalAs(UnmanagedType.Struct)] object Operations);

@@ -12,7 +12,7 @@ namespace Esprit {
     [ComSourceInterfaces("Esprit._IMachineSetupEvents\0\0")]
     [TypeLibType(2)]
     [ComImport()]
-    public class LatheMachineSetupClass : ILatheMachineSetup, LatheMachineSetup, _IMachineSetupEvents_Event {
+    public partial class LatheMachineSetupClass : ILatheMachineSetup, LatheMachineSetup, _IMachineSetupEvents_Event {
         
         /// <summary>
         /// Save and Open take a file path marshalled as a BSTR.

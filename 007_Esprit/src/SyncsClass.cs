@@ -16,7 +16,7 @@ namespace Esprit
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [ComImport]
     [ComSourceInterfaces(typeof(_ISyncsEvents))]
-    public class SyncsClass : ISyncs, Syncs, _ISyncsEvents_Event, IEnumerable
+    public partial class SyncsClass : ISyncs, Syncs, _ISyncsEvents_Event, IEnumerable
     {
         /// <summary>
         /// Hidden in the type library; still callable, but not listed for scripting clients.

@@ -483,7 +483,7 @@ namespace Esprit
 		{
 			// Runs the finalization logic now. The finalizer is then suppressed so that logic
 			// doesn't run a second time.
-			this.Finalize();
+			this.RemoveAllEventSinks();
 			GC.SuppressFinalize(this);
 		}
 	}

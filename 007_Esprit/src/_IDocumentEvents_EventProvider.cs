@@ -5,6 +5,8 @@ namespace Esprit
     using System.Threading;
     using System.Runtime.InteropServices;
     using System.Runtime.InteropServices.ComTypes;
+    // Second copy of _IDocumentEvents_SinkHelper, left out of the build: the fuller one is in Interop.Esprit.cs.
+#if DUPLICATE_LEFT_OUT
     /// <summary>
     /// Sink object handed to the connection point, one per subscription. Only one delegate field is
     /// ever set on an instance, yet the source calls every method on every advised sink. The null
@@ -147,6 +149,7 @@ namespace Esprit
             }
         }
     }
+#endif
 
     internal sealed partial class _IDocumentEvents_EventProvider : _IDocumentEvents_Event, IDisposable
     {
@@ -969,7 +972,7 @@ namespace Esprit
         /// </summary>
         public void Dispose()
         {
-            this.Finalize();
+            this.RemoveAllEventSinks();
             GC.SuppressFinalize(this);
         }
     }

@@ -56,7 +56,9 @@ namespace Esprit
 		/// Every add opens a separate Advise connection with a helper that carries only this
 		/// delegate; the helper's other callbacks do nothing.
 		/// </summary>
-		public void add_OnCreate(_IGraphicEvents_OnCreateEventHandler handler)
+		public event _IGraphicEvents_OnCreateEventHandler OnCreate
+		{
+		add
 		{
 			checked
 			{
@@ -75,7 +77,7 @@ namespace Esprit
 					// unchanged.
 					this.m_ConnectionPoint.Advise(_IGraphicEvents_SinkHelper, out dwCookie);
 					_IGraphicEvents_SinkHelper.m_dwCookie = dwCookie;
-					_IGraphicEvents_SinkHelper.m_OnCreateDelegate = handler;
+					_IGraphicEvents_SinkHelper.m_OnCreateDelegate = value;
 					this.m_aEventSinkHelpers.Add(_IGraphicEvents_SinkHelper);
 				}
 				finally
@@ -89,7 +91,7 @@ namespace Esprit
 		/// Removes the first helper whose create delegate equals the handler; a handler added twice
 		/// needs two removals. A null list or an unknown handler does nothing.
 		/// </summary>
-		public void remove_OnCreate(_IGraphicEvents_OnCreateEventHandler handler)
+		remove
 		{
 			checked
 			{
@@ -107,7 +109,7 @@ namespace Esprit
 							do
 							{
 								_IGraphicEvents_SinkHelper _IGraphicEvents_SinkHelper = (_IGraphicEvents_SinkHelper)this.m_aEventSinkHelpers[num2];
-								if (_IGraphicEvents_SinkHelper.m_OnCreateDelegate != null && _IGraphicEvents_SinkHelper.m_OnCreateDelegate.Equals(handler))
+								if (_IGraphicEvents_SinkHelper.m_OnCreateDelegate != null && _IGraphicEvents_SinkHelper.m_OnCreateDelegate.Equals(value))
 								{
 									this.m_aEventSinkHelpers.RemoveAt(num2);
 									this.m_ConnectionPoint.Unadvise(_IGraphicEvents_SinkHelper.m_dwCookie);
@@ -134,11 +136,14 @@ namespace Esprit
 				}
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same steps as add_OnCreate, using the modify slot.
 		/// </summary>
-		public void add_OnModify(_IGraphicEvents_OnModifyEventHandler handler)
+		public event _IGraphicEvents_OnModifyEventHandler OnModify
+		{
+		add
 		{
 			checked
 			{
@@ -153,7 +158,7 @@ namespace Esprit
 					int dwCookie = 0;
 					this.m_ConnectionPoint.Advise(_IGraphicEvents_SinkHelper, out dwCookie);
 					_IGraphicEvents_SinkHelper.m_dwCookie = dwCookie;
-					_IGraphicEvents_SinkHelper.m_OnModifyDelegate = handler;
+					_IGraphicEvents_SinkHelper.m_OnModifyDelegate = value;
 					this.m_aEventSinkHelpers.Add(_IGraphicEvents_SinkHelper);
 				}
 				finally
@@ -166,7 +171,7 @@ namespace Esprit
 		/// <summary>
 		/// Same steps as remove_OnCreate, matching on the modify delegate.
 		/// </summary>
-		public void remove_OnModify(_IGraphicEvents_OnModifyEventHandler handler)
+		remove
 		{
 			checked
 			{
@@ -182,7 +187,7 @@ namespace Esprit
 							do
 							{
 								_IGraphicEvents_SinkHelper _IGraphicEvents_SinkHelper = (_IGraphicEvents_SinkHelper)this.m_aEventSinkHelpers[num2];
-								if (_IGraphicEvents_SinkHelper.m_OnModifyDelegate != null && _IGraphicEvents_SinkHelper.m_OnModifyDelegate.Equals(handler))
+								if (_IGraphicEvents_SinkHelper.m_OnModifyDelegate != null && _IGraphicEvents_SinkHelper.m_OnModifyDelegate.Equals(value))
 								{
 									this.m_aEventSinkHelpers.RemoveAt(num2);
 									this.m_ConnectionPoint.Unadvise(_IGraphicEvents_SinkHelper.m_dwCookie);
@@ -206,11 +211,14 @@ namespace Esprit
 				}
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same steps as add_OnCreate, using the delete slot.
 		/// </summary>
-		public void add_OnDelete(_IGraphicEvents_OnDeleteEventHandler handler)
+		public event _IGraphicEvents_OnDeleteEventHandler OnDelete
+		{
+		add
 		{
 			checked
 			{
@@ -225,7 +233,7 @@ namespace Esprit
 					int dwCookie = 0;
 					this.m_ConnectionPoint.Advise(_IGraphicEvents_SinkHelper, out dwCookie);
 					_IGraphicEvents_SinkHelper.m_dwCookie = dwCookie;
-					_IGraphicEvents_SinkHelper.m_OnDeleteDelegate = handler;
+					_IGraphicEvents_SinkHelper.m_OnDeleteDelegate = value;
 					this.m_aEventSinkHelpers.Add(_IGraphicEvents_SinkHelper);
 				}
 				finally
@@ -238,7 +246,7 @@ namespace Esprit
 		/// <summary>
 		/// Same steps as remove_OnCreate, matching on the delete delegate.
 		/// </summary>
-		public void remove_OnDelete(_IGraphicEvents_OnDeleteEventHandler handler)
+		remove
 		{
 			checked
 			{
@@ -254,7 +262,7 @@ namespace Esprit
 							do
 							{
 								_IGraphicEvents_SinkHelper _IGraphicEvents_SinkHelper = (_IGraphicEvents_SinkHelper)this.m_aEventSinkHelpers[num2];
-								if (_IGraphicEvents_SinkHelper.m_OnDeleteDelegate != null && _IGraphicEvents_SinkHelper.m_OnDeleteDelegate.Equals(handler))
+								if (_IGraphicEvents_SinkHelper.m_OnDeleteDelegate != null && _IGraphicEvents_SinkHelper.m_OnDeleteDelegate.Equals(value))
 								{
 									this.m_aEventSinkHelpers.RemoveAt(num2);
 									this.m_ConnectionPoint.Unadvise(_IGraphicEvents_SinkHelper.m_dwCookie);
@@ -278,11 +286,14 @@ namespace Esprit
 				}
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same steps as add_OnCreate, using the programmable-event slot.
 		/// </summary>
-		public void add_OnFiredProgrammableEvent(_IGraphicEvents_OnFiredProgrammableEventEventHandler handler)
+		public event _IGraphicEvents_OnFiredProgrammableEventEventHandler OnFiredProgrammableEvent
+		{
+		add
 		{
 			checked
 			{
@@ -297,7 +308,7 @@ namespace Esprit
 					int dwCookie = 0;
 					this.m_ConnectionPoint.Advise(_IGraphicEvents_SinkHelper, out dwCookie);
 					_IGraphicEvents_SinkHelper.m_dwCookie = dwCookie;
-					_IGraphicEvents_SinkHelper.m_OnFiredProgrammableEventDelegate = handler;
+					_IGraphicEvents_SinkHelper.m_OnFiredProgrammableEventDelegate = value;
 					this.m_aEventSinkHelpers.Add(_IGraphicEvents_SinkHelper);
 				}
 				finally
@@ -310,7 +321,7 @@ namespace Esprit
 		/// <summary>
 		/// Same steps as remove_OnCreate, matching on the programmable-event delegate.
 		/// </summary>
-		public void remove_OnFiredProgrammableEvent(_IGraphicEvents_OnFiredProgrammableEventEventHandler handler)
+		remove
 		{
 			checked
 			{
@@ -326,7 +337,7 @@ namespace Esprit
 							do
 							{
 								_IGraphicEvents_SinkHelper _IGraphicEvents_SinkHelper = (_IGraphicEvents_SinkHelper)this.m_aEventSinkHelpers[num2];
-								if (_IGraphicEvents_SinkHelper.m_OnFiredProgrammableEventDelegate != null && _IGraphicEvents_SinkHelper.m_OnFiredProgrammableEventDelegate.Equals(handler))
+								if (_IGraphicEvents_SinkHelper.m_OnFiredProgrammableEventDelegate != null && _IGraphicEvents_SinkHelper.m_OnFiredProgrammableEventDelegate.Equals(value))
 								{
 									this.m_aEventSinkHelpers.RemoveAt(num2);
 									this.m_ConnectionPoint.Unadvise(_IGraphicEvents_SinkHelper.m_dwCookie);
@@ -349,6 +360,7 @@ namespace Esprit
 					Monitor.Exit(this);
 				}
 			}
+		}
 		}
 
 		/// <summary>
@@ -365,7 +377,7 @@ namespace Esprit
 		/// </summary>
 		public void Dispose()
 		{
-			this.Finalize();
+			this.RemoveAllEventSinks();
 			GC.SuppressFinalize(this);
 		}
 	}

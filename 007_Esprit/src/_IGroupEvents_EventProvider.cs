@@ -41,7 +41,9 @@ namespace Esprit
         /// Each call advises a new sink, even for a handler already added. A handler added twice
         /// must be removed twice.
         /// </summary>
-        public void add_BeforeDelete(_IGroupEvents_BeforeDeleteEventHandler handler)
+        public event _IGroupEvents_BeforeDeleteEventHandler BeforeDelete
+        {
+        add
         {
             _IGroupEvents_SinkHelper item;
             Monitor.Enter(this);
@@ -57,7 +59,7 @@ namespace Esprit
                 // Advise runs before the delegate is set. The sink's null check ignores any event
                 // arriving in between.
                 m_ConnectionPoint.Advise(item, out item.m_dwCookie);
-                item.m_BeforeDeleteDelegate = handler;
+                item.m_BeforeDeleteDelegate = value;
                 m_aEventSinkHelpers.Add(item);
             }
             finally
@@ -70,7 +72,7 @@ namespace Esprit
         /// Only BeforeDelete delegates are compared. The same handler added to another event stays
         /// connected. Only the first match is removed.
         /// </summary>
-        public void remove_BeforeDelete(_IGroupEvents_BeforeDeleteEventHandler handler)
+        remove
         {
             int count;
             int index;
@@ -85,7 +87,7 @@ namespace Esprit
                     for (index = 0; index < count; index++)
                     {
                         _IGroupEvents_SinkHelper helper = (_IGroupEvents_SinkHelper)m_aEventSinkHelpers[index];
-                        if (helper.m_BeforeDeleteDelegate != null && helper.m_BeforeDeleteDelegate.Equals(handler))
+                        if (helper.m_BeforeDeleteDelegate != null && helper.m_BeforeDeleteDelegate.Equals(value))
                         {
                             m_aEventSinkHelpers.RemoveAt(index);
                             m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -108,12 +110,15 @@ namespace Esprit
                 Monitor.Exit(this);
             }
         }
+        }
 
         /// <summary>
         /// Same pattern as add_BeforeDelete: a new sink and cookie per call, with a lazy connect on
         /// the first add.
         /// </summary>
-        public void add_AfterDelete(_IGroupEvents_AfterDeleteEventHandler handler)
+        public event _IGroupEvents_AfterDeleteEventHandler AfterDelete
+        {
+        add
         {
             _IGroupEvents_SinkHelper item;
             Monitor.Enter(this);
@@ -125,7 +130,7 @@ namespace Esprit
                 }
                 item = new _IGroupEvents_SinkHelper();
                 m_ConnectionPoint.Advise(item, out item.m_dwCookie);
-                item.m_AfterDeleteDelegate = handler;
+                item.m_AfterDeleteDelegate = value;
                 m_aEventSinkHelpers.Add(item);
             }
             finally
@@ -138,7 +143,7 @@ namespace Esprit
         /// Matches only AfterDelete delegates and removes at most one sink. The last sink overall
         /// releases the connection.
         /// </summary>
-        public void remove_AfterDelete(_IGroupEvents_AfterDeleteEventHandler handler)
+        remove
         {
             int count;
             int index;
@@ -151,7 +156,7 @@ namespace Esprit
                     for (index = 0; index < count; index++)
                     {
                         _IGroupEvents_SinkHelper helper = (_IGroupEvents_SinkHelper)m_aEventSinkHelpers[index];
-                        if (helper.m_AfterDeleteDelegate != null && helper.m_AfterDeleteDelegate.Equals(handler))
+                        if (helper.m_AfterDeleteDelegate != null && helper.m_AfterDeleteDelegate.Equals(value))
                         {
                             m_aEventSinkHelpers.RemoveAt(index);
                             m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -171,12 +176,15 @@ namespace Esprit
                 Monitor.Exit(this);
             }
         }
+        }
 
         /// <summary>
         /// Same pattern as add_BeforeDelete: a new sink and cookie per call, with a lazy connect on
         /// the first add.
         /// </summary>
-        public void add_OnChanged(_IGroupEvents_OnChangedEventHandler handler)
+        public event _IGroupEvents_OnChangedEventHandler OnChanged
+        {
+        add
         {
             _IGroupEvents_SinkHelper item;
             Monitor.Enter(this);
@@ -188,7 +196,7 @@ namespace Esprit
                 }
                 item = new _IGroupEvents_SinkHelper();
                 m_ConnectionPoint.Advise(item, out item.m_dwCookie);
-                item.m_OnChangedDelegate = handler;
+                item.m_OnChangedDelegate = value;
                 m_aEventSinkHelpers.Add(item);
             }
             finally
@@ -201,7 +209,7 @@ namespace Esprit
         /// Matches only OnChanged delegates and removes at most one sink. The last sink overall
         /// releases the connection.
         /// </summary>
-        public void remove_OnChanged(_IGroupEvents_OnChangedEventHandler handler)
+        remove
         {
             int count;
             int index;
@@ -214,7 +222,7 @@ namespace Esprit
                     for (index = 0; index < count; index++)
                     {
                         _IGroupEvents_SinkHelper helper = (_IGroupEvents_SinkHelper)m_aEventSinkHelpers[index];
-                        if (helper.m_OnChangedDelegate != null && helper.m_OnChangedDelegate.Equals(handler))
+                        if (helper.m_OnChangedDelegate != null && helper.m_OnChangedDelegate.Equals(value))
                         {
                             m_aEventSinkHelpers.RemoveAt(index);
                             m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -234,12 +242,15 @@ namespace Esprit
                 Monitor.Exit(this);
             }
         }
+        }
 
         /// <summary>
         /// Same pattern as add_BeforeDelete: a new sink and cookie per call, with a lazy connect on
         /// the first add.
         /// </summary>
-        public void add_OnRemove(_IGroupEvents_OnRemoveEventHandler handler)
+        public event _IGroupEvents_OnRemoveEventHandler OnRemove
+        {
+        add
         {
             _IGroupEvents_SinkHelper item;
             Monitor.Enter(this);
@@ -251,7 +262,7 @@ namespace Esprit
                 }
                 item = new _IGroupEvents_SinkHelper();
                 m_ConnectionPoint.Advise(item, out item.m_dwCookie);
-                item.m_OnRemoveDelegate = handler;
+                item.m_OnRemoveDelegate = value;
                 m_aEventSinkHelpers.Add(item);
             }
             finally
@@ -264,7 +275,7 @@ namespace Esprit
         /// Matches only OnRemove delegates and removes at most one sink. The last sink overall
         /// releases the connection.
         /// </summary>
-        public void remove_OnRemove(_IGroupEvents_OnRemoveEventHandler handler)
+        remove
         {
             int count;
             int index;
@@ -277,7 +288,7 @@ namespace Esprit
                     for (index = 0; index < count; index++)
                     {
                         _IGroupEvents_SinkHelper helper = (_IGroupEvents_SinkHelper)m_aEventSinkHelpers[index];
-                        if (helper.m_OnRemoveDelegate != null && helper.m_OnRemoveDelegate.Equals(handler))
+                        if (helper.m_OnRemoveDelegate != null && helper.m_OnRemoveDelegate.Equals(value))
                         {
                             m_aEventSinkHelpers.RemoveAt(index);
                             m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -297,12 +308,15 @@ namespace Esprit
                 Monitor.Exit(this);
             }
         }
+        }
 
         /// <summary>
         /// Same pattern as add_BeforeDelete: a new sink and cookie per call, with a lazy connect on
         /// the first add.
         /// </summary>
-        public void add_OnAdd(_IGroupEvents_OnAddEventHandler handler)
+        public event _IGroupEvents_OnAddEventHandler OnAdd
+        {
+        add
         {
             _IGroupEvents_SinkHelper item;
             Monitor.Enter(this);
@@ -314,7 +328,7 @@ namespace Esprit
                 }
                 item = new _IGroupEvents_SinkHelper();
                 m_ConnectionPoint.Advise(item, out item.m_dwCookie);
-                item.m_OnAddDelegate = handler;
+                item.m_OnAddDelegate = value;
                 m_aEventSinkHelpers.Add(item);
             }
             finally
@@ -327,7 +341,7 @@ namespace Esprit
         /// Matches only OnAdd delegates and removes at most one sink. The last sink overall
         /// releases the connection.
         /// </summary>
-        public void remove_OnAdd(_IGroupEvents_OnAddEventHandler handler)
+        remove
         {
             int count;
             int index;
@@ -340,7 +354,7 @@ namespace Esprit
                     for (index = 0; index < count; index++)
                     {
                         _IGroupEvents_SinkHelper helper = (_IGroupEvents_SinkHelper)m_aEventSinkHelpers[index];
-                        if (helper.m_OnAddDelegate != null && helper.m_OnAddDelegate.Equals(handler))
+                        if (helper.m_OnAddDelegate != null && helper.m_OnAddDelegate.Equals(value))
                         {
                             m_aEventSinkHelpers.RemoveAt(index);
                             m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -359,6 +373,7 @@ namespace Esprit
             {
                 Monitor.Exit(this);
             }
+        }
         }
 
         /// <summary>
@@ -376,7 +391,7 @@ namespace Esprit
         /// </summary>
         public void Dispose()
         {
-            Finalize();
+            RemoveAllEventSinks();
             GC.SuppressFinalize(this);
         }
     }

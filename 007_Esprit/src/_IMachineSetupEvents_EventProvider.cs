@@ -34,7 +34,9 @@ namespace Esprit
         /// Each call advises a new sink, even for a handler already added. Adding a handler twice
         /// therefore needs two removes.
         /// </summary>
-        public void add_OnModify(_IMachineSetupEvents_OnModifyEventHandler handler)
+        public event _IMachineSetupEvents_OnModifyEventHandler OnModify
+        {
+        add
         {
             _IMachineSetupEvents_SinkHelper item;
             Monitor.Enter(this);
@@ -48,7 +50,7 @@ namespace Esprit
                 // Advise runs before the delegate is set. The sink's null check ignores any event
                 // arriving in between.
                 m_ConnectionPoint.Advise(item, out item.m_dwCookie);
-                item.m_OnModifyDelegate = handler;
+                item.m_OnModifyDelegate = value;
                 m_aEventSinkHelpers.Add(item);
             }
             finally
@@ -61,7 +63,7 @@ namespace Esprit
         /// Disconnects only the first sink whose delegate equals the handler. An unknown handler,
         /// or a provider never connected, leaves everything unchanged.
         /// </summary>
-        public void remove_OnModify(_IMachineSetupEvents_OnModifyEventHandler handler)
+        remove
         {
             int count;
             int index;
@@ -74,7 +76,7 @@ namespace Esprit
                     for (index = 0; index < count; index++)
                     {
                         _IMachineSetupEvents_SinkHelper helper = (_IMachineSetupEvents_SinkHelper)m_aEventSinkHelpers[index];
-                        if (helper.m_OnModifyDelegate != null && helper.m_OnModifyDelegate.Equals(handler))
+                        if (helper.m_OnModifyDelegate != null && helper.m_OnModifyDelegate.Equals(value))
                         {
                             m_aEventSinkHelpers.RemoveAt(index);
                             m_ConnectionPoint.Unadvise(helper.m_dwCookie);
@@ -97,6 +99,7 @@ namespace Esprit
                 Monitor.Exit(this);
             }
         }
+        }
 
         public _IMachineSetupEvents_EventProvider(object pContainer)
         {
@@ -105,7 +108,7 @@ namespace Esprit
 
         public void Dispose()
         {
-            Finalize();
+            RemoveAllEventSinks();
             GC.SuppressFinalize(this);
         }
     }

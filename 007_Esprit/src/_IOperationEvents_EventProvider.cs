@@ -65,7 +65,9 @@ namespace Esprit
 		/// Every add opens its own Advise connection with a new helper that carries only this
 		/// delegate. Two handlers mean two connections, each advised separately.
 		/// </summary>
-		public void add_OnReorder(_IOperationEvents_OnReorderEventHandler handler)
+		public event _IOperationEvents_OnReorderEventHandler OnReorder
+		{
+		add
 		{
 			// checked makes integer overflow throw. The only arithmetic is the loop index, which
 			// stays below the list count.
@@ -89,7 +91,7 @@ namespace Esprit
 					this.m_ConnectionPoint.Advise(_IOperationEvents_SinkHelper, out dwCookie);
 					// Unadvise accepts only this cookie, so it must be stored with the helper.
 					_IOperationEvents_SinkHelper.m_dwCookie = dwCookie;
-					_IOperationEvents_SinkHelper.m_OnReorderDelegate = handler;
+					_IOperationEvents_SinkHelper.m_OnReorderDelegate = value;
 					this.m_aEventSinkHelpers.Add(_IOperationEvents_SinkHelper);
 				}
 				finally
@@ -103,7 +105,7 @@ namespace Esprit
 		/// Removes the first helper whose reorder delegate equals the handler. A handler added
 		/// twice must be removed twice. An unknown handler, or a call before any add, does nothing.
 		/// </summary>
-		public void remove_OnReorder(_IOperationEvents_OnReorderEventHandler handler)
+		remove
 		{
 			checked
 			{
@@ -123,7 +125,7 @@ namespace Esprit
 								_IOperationEvents_SinkHelper _IOperationEvents_SinkHelper = (_IOperationEvents_SinkHelper)this.m_aEventSinkHelpers[num2];
 								// Delegate equality compares target and method, so a new delegate
 								// built from the same method and object still matches.
-								if (_IOperationEvents_SinkHelper.m_OnReorderDelegate != null && _IOperationEvents_SinkHelper.m_OnReorderDelegate.Equals(handler))
+								if (_IOperationEvents_SinkHelper.m_OnReorderDelegate != null && _IOperationEvents_SinkHelper.m_OnReorderDelegate.Equals(value))
 								{
 									// The helper leaves the list before Unadvise. The loop breaks
 									// right after, so the indices shifted by RemoveAt are never
@@ -155,12 +157,15 @@ namespace Esprit
 				}
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same steps as add_OnReorder, with the handler kept in the before-rebuild slot of its own
 		/// helper.
 		/// </summary>
-		public void add_BeforeRebuild(_IOperationEvents_BeforeRebuildEventHandler handler)
+		public event _IOperationEvents_BeforeRebuildEventHandler BeforeRebuild
+		{
+		add
 		{
 			checked
 			{
@@ -175,7 +180,7 @@ namespace Esprit
 					int dwCookie = 0;
 					this.m_ConnectionPoint.Advise(_IOperationEvents_SinkHelper, out dwCookie);
 					_IOperationEvents_SinkHelper.m_dwCookie = dwCookie;
-					_IOperationEvents_SinkHelper.m_BeforeRebuildDelegate = handler;
+					_IOperationEvents_SinkHelper.m_BeforeRebuildDelegate = value;
 					this.m_aEventSinkHelpers.Add(_IOperationEvents_SinkHelper);
 				}
 				finally
@@ -189,7 +194,7 @@ namespace Esprit
 		/// Same steps as remove_OnReorder, matching on the before-rebuild delegate. The last
 		/// removal for any event closes the connection shared by all events.
 		/// </summary>
-		public void remove_BeforeRebuild(_IOperationEvents_BeforeRebuildEventHandler handler)
+		remove
 		{
 			checked
 			{
@@ -205,7 +210,7 @@ namespace Esprit
 							do
 							{
 								_IOperationEvents_SinkHelper _IOperationEvents_SinkHelper = (_IOperationEvents_SinkHelper)this.m_aEventSinkHelpers[num2];
-								if (_IOperationEvents_SinkHelper.m_BeforeRebuildDelegate != null && _IOperationEvents_SinkHelper.m_BeforeRebuildDelegate.Equals(handler))
+								if (_IOperationEvents_SinkHelper.m_BeforeRebuildDelegate != null && _IOperationEvents_SinkHelper.m_BeforeRebuildDelegate.Equals(value))
 								{
 									this.m_aEventSinkHelpers.RemoveAt(num2);
 									this.m_ConnectionPoint.Unadvise(_IOperationEvents_SinkHelper.m_dwCookie);
@@ -229,11 +234,14 @@ namespace Esprit
 				}
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same steps as add_OnReorder, using the after-rebuild slot.
 		/// </summary>
-		public void add_AfterRebuild(_IOperationEvents_AfterRebuildEventHandler handler)
+		public event _IOperationEvents_AfterRebuildEventHandler AfterRebuild
+		{
+		add
 		{
 			checked
 			{
@@ -248,7 +256,7 @@ namespace Esprit
 					int dwCookie = 0;
 					this.m_ConnectionPoint.Advise(_IOperationEvents_SinkHelper, out dwCookie);
 					_IOperationEvents_SinkHelper.m_dwCookie = dwCookie;
-					_IOperationEvents_SinkHelper.m_AfterRebuildDelegate = handler;
+					_IOperationEvents_SinkHelper.m_AfterRebuildDelegate = value;
 					this.m_aEventSinkHelpers.Add(_IOperationEvents_SinkHelper);
 				}
 				finally
@@ -261,7 +269,7 @@ namespace Esprit
 		/// <summary>
 		/// Same steps as remove_OnReorder, matching on the after-rebuild delegate.
 		/// </summary>
-		public void remove_AfterRebuild(_IOperationEvents_AfterRebuildEventHandler handler)
+		remove
 		{
 			checked
 			{
@@ -277,7 +285,7 @@ namespace Esprit
 							do
 							{
 								_IOperationEvents_SinkHelper _IOperationEvents_SinkHelper = (_IOperationEvents_SinkHelper)this.m_aEventSinkHelpers[num2];
-								if (_IOperationEvents_SinkHelper.m_AfterRebuildDelegate != null && _IOperationEvents_SinkHelper.m_AfterRebuildDelegate.Equals(handler))
+								if (_IOperationEvents_SinkHelper.m_AfterRebuildDelegate != null && _IOperationEvents_SinkHelper.m_AfterRebuildDelegate.Equals(value))
 								{
 									this.m_aEventSinkHelpers.RemoveAt(num2);
 									this.m_ConnectionPoint.Unadvise(_IOperationEvents_SinkHelper.m_dwCookie);
@@ -301,11 +309,14 @@ namespace Esprit
 				}
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same steps as add_OnReorder, using the rebuild slot.
 		/// </summary>
-		public void add_Rebuild(_IOperationEvents_RebuildEventHandler handler)
+		public event _IOperationEvents_RebuildEventHandler Rebuild
+		{
+		add
 		{
 			checked
 			{
@@ -320,7 +331,7 @@ namespace Esprit
 					int dwCookie = 0;
 					this.m_ConnectionPoint.Advise(_IOperationEvents_SinkHelper, out dwCookie);
 					_IOperationEvents_SinkHelper.m_dwCookie = dwCookie;
-					_IOperationEvents_SinkHelper.m_RebuildDelegate = handler;
+					_IOperationEvents_SinkHelper.m_RebuildDelegate = value;
 					this.m_aEventSinkHelpers.Add(_IOperationEvents_SinkHelper);
 				}
 				finally
@@ -333,7 +344,7 @@ namespace Esprit
 		/// <summary>
 		/// Same steps as remove_OnReorder, matching on the rebuild delegate.
 		/// </summary>
-		public void remove_Rebuild(_IOperationEvents_RebuildEventHandler handler)
+		remove
 		{
 			checked
 			{
@@ -349,7 +360,7 @@ namespace Esprit
 							do
 							{
 								_IOperationEvents_SinkHelper _IOperationEvents_SinkHelper = (_IOperationEvents_SinkHelper)this.m_aEventSinkHelpers[num2];
-								if (_IOperationEvents_SinkHelper.m_RebuildDelegate != null && _IOperationEvents_SinkHelper.m_RebuildDelegate.Equals(handler))
+								if (_IOperationEvents_SinkHelper.m_RebuildDelegate != null && _IOperationEvents_SinkHelper.m_RebuildDelegate.Equals(value))
 								{
 									this.m_aEventSinkHelpers.RemoveAt(num2);
 									this.m_ConnectionPoint.Unadvise(_IOperationEvents_SinkHelper.m_dwCookie);
@@ -373,11 +384,14 @@ namespace Esprit
 				}
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same steps as add_OnReorder, using the before-reorder slot.
 		/// </summary>
-		public void add_BeforeReorder(_IOperationEvents_BeforeReorderEventHandler handler)
+		public event _IOperationEvents_BeforeReorderEventHandler BeforeReorder
+		{
+		add
 		{
 			checked
 			{
@@ -392,7 +406,7 @@ namespace Esprit
 					int dwCookie = 0;
 					this.m_ConnectionPoint.Advise(_IOperationEvents_SinkHelper, out dwCookie);
 					_IOperationEvents_SinkHelper.m_dwCookie = dwCookie;
-					_IOperationEvents_SinkHelper.m_BeforeReorderDelegate = handler;
+					_IOperationEvents_SinkHelper.m_BeforeReorderDelegate = value;
 					this.m_aEventSinkHelpers.Add(_IOperationEvents_SinkHelper);
 				}
 				finally
@@ -405,7 +419,7 @@ namespace Esprit
 		/// <summary>
 		/// Same steps as remove_OnReorder, matching on the before-reorder delegate.
 		/// </summary>
-		public void remove_BeforeReorder(_IOperationEvents_BeforeReorderEventHandler handler)
+		remove
 		{
 			checked
 			{
@@ -421,7 +435,7 @@ namespace Esprit
 							do
 							{
 								_IOperationEvents_SinkHelper _IOperationEvents_SinkHelper = (_IOperationEvents_SinkHelper)this.m_aEventSinkHelpers[num2];
-								if (_IOperationEvents_SinkHelper.m_BeforeReorderDelegate != null && _IOperationEvents_SinkHelper.m_BeforeReorderDelegate.Equals(handler))
+								if (_IOperationEvents_SinkHelper.m_BeforeReorderDelegate != null && _IOperationEvents_SinkHelper.m_BeforeReorderDelegate.Equals(value))
 								{
 									this.m_aEventSinkHelpers.RemoveAt(num2);
 									this.m_ConnectionPoint.Unadvise(_IOperationEvents_SinkHelper.m_dwCookie);
@@ -445,11 +459,14 @@ namespace Esprit
 				}
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same steps as add_OnReorder, using the after-reorder slot.
 		/// </summary>
-		public void add_AfterReorder(_IOperationEvents_AfterReorderEventHandler handler)
+		public event _IOperationEvents_AfterReorderEventHandler AfterReorder
+		{
+		add
 		{
 			checked
 			{
@@ -464,7 +481,7 @@ namespace Esprit
 					int dwCookie = 0;
 					this.m_ConnectionPoint.Advise(_IOperationEvents_SinkHelper, out dwCookie);
 					_IOperationEvents_SinkHelper.m_dwCookie = dwCookie;
-					_IOperationEvents_SinkHelper.m_AfterReorderDelegate = handler;
+					_IOperationEvents_SinkHelper.m_AfterReorderDelegate = value;
 					this.m_aEventSinkHelpers.Add(_IOperationEvents_SinkHelper);
 				}
 				finally
@@ -477,7 +494,7 @@ namespace Esprit
 		/// <summary>
 		/// Same steps as remove_OnReorder, matching on the after-reorder delegate.
 		/// </summary>
-		public void remove_AfterReorder(_IOperationEvents_AfterReorderEventHandler handler)
+		remove
 		{
 			checked
 			{
@@ -493,7 +510,7 @@ namespace Esprit
 							do
 							{
 								_IOperationEvents_SinkHelper _IOperationEvents_SinkHelper = (_IOperationEvents_SinkHelper)this.m_aEventSinkHelpers[num2];
-								if (_IOperationEvents_SinkHelper.m_AfterReorderDelegate != null && _IOperationEvents_SinkHelper.m_AfterReorderDelegate.Equals(handler))
+								if (_IOperationEvents_SinkHelper.m_AfterReorderDelegate != null && _IOperationEvents_SinkHelper.m_AfterReorderDelegate.Equals(value))
 								{
 									this.m_aEventSinkHelpers.RemoveAt(num2);
 									this.m_ConnectionPoint.Unadvise(_IOperationEvents_SinkHelper.m_dwCookie);
@@ -517,11 +534,14 @@ namespace Esprit
 				}
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same steps as add_OnReorder, using the process-rules slot.
 		/// </summary>
-		public void add_ProcessRules(_IOperationEvents_ProcessRulesEventHandler handler)
+		public event _IOperationEvents_ProcessRulesEventHandler ProcessRules
+		{
+		add
 		{
 			checked
 			{
@@ -536,7 +556,7 @@ namespace Esprit
 					int dwCookie = 0;
 					this.m_ConnectionPoint.Advise(_IOperationEvents_SinkHelper, out dwCookie);
 					_IOperationEvents_SinkHelper.m_dwCookie = dwCookie;
-					_IOperationEvents_SinkHelper.m_ProcessRulesDelegate = handler;
+					_IOperationEvents_SinkHelper.m_ProcessRulesDelegate = value;
 					this.m_aEventSinkHelpers.Add(_IOperationEvents_SinkHelper);
 				}
 				finally
@@ -549,7 +569,7 @@ namespace Esprit
 		/// <summary>
 		/// Same steps as remove_OnReorder, matching on the process-rules delegate.
 		/// </summary>
-		public void remove_ProcessRules(_IOperationEvents_ProcessRulesEventHandler handler)
+		remove
 		{
 			checked
 			{
@@ -565,7 +585,7 @@ namespace Esprit
 							do
 							{
 								_IOperationEvents_SinkHelper _IOperationEvents_SinkHelper = (_IOperationEvents_SinkHelper)this.m_aEventSinkHelpers[num2];
-								if (_IOperationEvents_SinkHelper.m_ProcessRulesDelegate != null && _IOperationEvents_SinkHelper.m_ProcessRulesDelegate.Equals(handler))
+								if (_IOperationEvents_SinkHelper.m_ProcessRulesDelegate != null && _IOperationEvents_SinkHelper.m_ProcessRulesDelegate.Equals(value))
 								{
 									this.m_aEventSinkHelpers.RemoveAt(num2);
 									this.m_ConnectionPoint.Unadvise(_IOperationEvents_SinkHelper.m_dwCookie);
@@ -589,11 +609,14 @@ namespace Esprit
 				}
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same steps as add_OnReorder, using the toolpath-changed slot.
 		/// </summary>
-		public void add_OnToolPathChanged(_IOperationEvents_OnToolPathChangedEventHandler handler)
+		public event _IOperationEvents_OnToolPathChangedEventHandler OnToolPathChanged
+		{
+		add
 		{
 			checked
 			{
@@ -608,7 +631,7 @@ namespace Esprit
 					int dwCookie = 0;
 					this.m_ConnectionPoint.Advise(_IOperationEvents_SinkHelper, out dwCookie);
 					_IOperationEvents_SinkHelper.m_dwCookie = dwCookie;
-					_IOperationEvents_SinkHelper.m_OnToolPathChangedDelegate = handler;
+					_IOperationEvents_SinkHelper.m_OnToolPathChangedDelegate = value;
 					this.m_aEventSinkHelpers.Add(_IOperationEvents_SinkHelper);
 				}
 				finally
@@ -621,7 +644,7 @@ namespace Esprit
 		/// <summary>
 		/// Same steps as remove_OnReorder, matching on the toolpath-changed delegate.
 		/// </summary>
-		public void remove_OnToolPathChanged(_IOperationEvents_OnToolPathChangedEventHandler handler)
+		remove
 		{
 			checked
 			{
@@ -637,7 +660,7 @@ namespace Esprit
 							do
 							{
 								_IOperationEvents_SinkHelper _IOperationEvents_SinkHelper = (_IOperationEvents_SinkHelper)this.m_aEventSinkHelpers[num2];
-								if (_IOperationEvents_SinkHelper.m_OnToolPathChangedDelegate != null && _IOperationEvents_SinkHelper.m_OnToolPathChangedDelegate.Equals(handler))
+								if (_IOperationEvents_SinkHelper.m_OnToolPathChangedDelegate != null && _IOperationEvents_SinkHelper.m_OnToolPathChangedDelegate.Equals(value))
 								{
 									this.m_aEventSinkHelpers.RemoveAt(num2);
 									this.m_ConnectionPoint.Unadvise(_IOperationEvents_SinkHelper.m_dwCookie);
@@ -661,11 +684,14 @@ namespace Esprit
 				}
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same steps as add_OnReorder, using the before-clfile-output slot.
 		/// </summary>
-		public void add_BeforeClfileOutput(_IOperationEvents_BeforeClfileOutputEventHandler handler)
+		public event _IOperationEvents_BeforeClfileOutputEventHandler BeforeClfileOutput
+		{
+		add
 		{
 			checked
 			{
@@ -680,7 +706,7 @@ namespace Esprit
 					int dwCookie = 0;
 					this.m_ConnectionPoint.Advise(_IOperationEvents_SinkHelper, out dwCookie);
 					_IOperationEvents_SinkHelper.m_dwCookie = dwCookie;
-					_IOperationEvents_SinkHelper.m_BeforeClfileOutputDelegate = handler;
+					_IOperationEvents_SinkHelper.m_BeforeClfileOutputDelegate = value;
 					this.m_aEventSinkHelpers.Add(_IOperationEvents_SinkHelper);
 				}
 				finally
@@ -693,7 +719,7 @@ namespace Esprit
 		/// <summary>
 		/// Same steps as remove_OnReorder, matching on the before-clfile-output delegate.
 		/// </summary>
-		public void remove_BeforeClfileOutput(_IOperationEvents_BeforeClfileOutputEventHandler handler)
+		remove
 		{
 			checked
 			{
@@ -709,7 +735,7 @@ namespace Esprit
 							do
 							{
 								_IOperationEvents_SinkHelper _IOperationEvents_SinkHelper = (_IOperationEvents_SinkHelper)this.m_aEventSinkHelpers[num2];
-								if (_IOperationEvents_SinkHelper.m_BeforeClfileOutputDelegate != null && _IOperationEvents_SinkHelper.m_BeforeClfileOutputDelegate.Equals(handler))
+								if (_IOperationEvents_SinkHelper.m_BeforeClfileOutputDelegate != null && _IOperationEvents_SinkHelper.m_BeforeClfileOutputDelegate.Equals(value))
 								{
 									this.m_aEventSinkHelpers.RemoveAt(num2);
 									this.m_ConnectionPoint.Unadvise(_IOperationEvents_SinkHelper.m_dwCookie);
@@ -733,11 +759,14 @@ namespace Esprit
 				}
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same steps as add_OnReorder, using the after-clfile-output slot.
 		/// </summary>
-		public void add_AfterClfileOutput(_IOperationEvents_AfterClfileOutputEventHandler handler)
+		public event _IOperationEvents_AfterClfileOutputEventHandler AfterClfileOutput
+		{
+		add
 		{
 			checked
 			{
@@ -752,7 +781,7 @@ namespace Esprit
 					int dwCookie = 0;
 					this.m_ConnectionPoint.Advise(_IOperationEvents_SinkHelper, out dwCookie);
 					_IOperationEvents_SinkHelper.m_dwCookie = dwCookie;
-					_IOperationEvents_SinkHelper.m_AfterClfileOutputDelegate = handler;
+					_IOperationEvents_SinkHelper.m_AfterClfileOutputDelegate = value;
 					this.m_aEventSinkHelpers.Add(_IOperationEvents_SinkHelper);
 				}
 				finally
@@ -765,7 +794,7 @@ namespace Esprit
 		/// <summary>
 		/// Same steps as remove_OnReorder, matching on the after-clfile-output delegate.
 		/// </summary>
-		public void remove_AfterClfileOutput(_IOperationEvents_AfterClfileOutputEventHandler handler)
+		remove
 		{
 			checked
 			{
@@ -781,7 +810,7 @@ namespace Esprit
 							do
 							{
 								_IOperationEvents_SinkHelper _IOperationEvents_SinkHelper = (_IOperationEvents_SinkHelper)this.m_aEventSinkHelpers[num2];
-								if (_IOperationEvents_SinkHelper.m_AfterClfileOutputDelegate != null && _IOperationEvents_SinkHelper.m_AfterClfileOutputDelegate.Equals(handler))
+								if (_IOperationEvents_SinkHelper.m_AfterClfileOutputDelegate != null && _IOperationEvents_SinkHelper.m_AfterClfileOutputDelegate.Equals(value))
 								{
 									this.m_aEventSinkHelpers.RemoveAt(num2);
 									this.m_ConnectionPoint.Unadvise(_IOperationEvents_SinkHelper.m_dwCookie);
@@ -804,6 +833,7 @@ namespace Esprit
 					Monitor.Exit(this);
 				}
 			}
+		}
 		}
 
 		/// <summary>
@@ -821,7 +851,7 @@ namespace Esprit
 		/// </summary>
 		public void Dispose()
 		{
-			this.Finalize();
+			this.RemoveAllEventSinks();
 			GC.SuppressFinalize(this);
 		}
 	}

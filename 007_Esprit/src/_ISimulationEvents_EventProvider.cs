@@ -51,7 +51,9 @@ namespace Esprit
 		/// Subscribes Handler to OnSimulateOperation by advising a new sink that holds only this
 		/// delegate.
 		/// </summary>
-		public void add_OnSimulateOperation(_ISimulationEvents_OnSimulateOperationEventHandler Handler)
+		public event _ISimulationEvents_OnSimulateOperationEventHandler OnSimulateOperation
+		{
+		add
 		{
 			// Every add and remove locks this instance, so the list, the cookies and the
 			// connection point change together. Code elsewhere that locks the same object also
@@ -75,7 +77,7 @@ namespace Esprit
 				// The cookie is kept on the sink because Unadvise needs it to cancel exactly this
 				// registration.
 				_ISimulationEvents_SinkHelper.m_dwCookie = pdwCookie;
-				_ISimulationEvents_SinkHelper.m_OnSimulateOperationDelegate = Handler;
+				_ISimulationEvents_SinkHelper.m_OnSimulateOperationDelegate = value;
 				m_aEventSinkHelpers.Add(_ISimulationEvents_SinkHelper);
 			}
 			finally
@@ -88,7 +90,7 @@ namespace Esprit
 		/// Unsubscribes the first sink whose OnSimulateOperation delegate equals Handler. Every
 		/// other remove_ method repeats this with its own delegate field.
 		/// </summary>
-		public void remove_OnSimulateOperation(_ISimulationEvents_OnSimulateOperationEventHandler Handler)
+		remove
 		{
 			Monitor.Enter(this);
 			try
@@ -111,7 +113,7 @@ namespace Esprit
 							// other events. Delegate Equals compares target and method, so a new
 							// delegate built from the same method and instance still finds the
 							// sink.
-							if (_ISimulationEvents_SinkHelper.m_OnSimulateOperationDelegate != null && _ISimulationEvents_SinkHelper.m_OnSimulateOperationDelegate.Equals((object)Handler))
+							if (_ISimulationEvents_SinkHelper.m_OnSimulateOperationDelegate != null && _ISimulationEvents_SinkHelper.m_OnSimulateOperationDelegate.Equals((object)value))
 							{
 								// The entry is removed before Unadvise, and the loop breaks right
 								// after, so the indices shifted by RemoveAt are never read. Only
@@ -146,11 +148,14 @@ namespace Esprit
 				Monitor.Exit(this);
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same as add_OnSimulateOperation, storing Handler in m_OnBeginDelegate.
 		/// </summary>
-		public void add_OnBegin(_ISimulationEvents_OnBeginEventHandler Handler)
+		public event _ISimulationEvents_OnBeginEventHandler OnBegin
+		{
+		add
 		{
 			Monitor.Enter(this);
 			try
@@ -163,7 +168,7 @@ namespace Esprit
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(_ISimulationEvents_SinkHelper, out pdwCookie);
 				_ISimulationEvents_SinkHelper.m_dwCookie = pdwCookie;
-				_ISimulationEvents_SinkHelper.m_OnBeginDelegate = Handler;
+				_ISimulationEvents_SinkHelper.m_OnBeginDelegate = value;
 				m_aEventSinkHelpers.Add(_ISimulationEvents_SinkHelper);
 			}
 			finally
@@ -175,7 +180,7 @@ namespace Esprit
 		/// <summary>
 		/// Same as remove_OnSimulateOperation, matching on m_OnBeginDelegate.
 		/// </summary>
-		public void remove_OnBegin(_ISimulationEvents_OnBeginEventHandler Handler)
+		remove
 		{
 			Monitor.Enter(this);
 			try
@@ -189,7 +194,7 @@ namespace Esprit
 						do
 						{
 							_ISimulationEvents_SinkHelper _ISimulationEvents_SinkHelper = (_ISimulationEvents_SinkHelper)m_aEventSinkHelpers[num];
-							if (_ISimulationEvents_SinkHelper.m_OnBeginDelegate != null && _ISimulationEvents_SinkHelper.m_OnBeginDelegate.Equals((object)Handler))
+							if (_ISimulationEvents_SinkHelper.m_OnBeginDelegate != null && _ISimulationEvents_SinkHelper.m_OnBeginDelegate.Equals((object)value))
 							{
 								m_aEventSinkHelpers.RemoveAt(num);
 								m_ConnectionPoint.Unadvise(_ISimulationEvents_SinkHelper.m_dwCookie);
@@ -213,11 +218,14 @@ namespace Esprit
 				Monitor.Exit(this);
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same as add_OnSimulateOperation, storing Handler in m_OnEndDelegate.
 		/// </summary>
-		public void add_OnEnd(_ISimulationEvents_OnEndEventHandler Handler)
+		public event _ISimulationEvents_OnEndEventHandler OnEnd
+		{
+		add
 		{
 			Monitor.Enter(this);
 			try
@@ -230,7 +238,7 @@ namespace Esprit
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(_ISimulationEvents_SinkHelper, out pdwCookie);
 				_ISimulationEvents_SinkHelper.m_dwCookie = pdwCookie;
-				_ISimulationEvents_SinkHelper.m_OnEndDelegate = Handler;
+				_ISimulationEvents_SinkHelper.m_OnEndDelegate = value;
 				m_aEventSinkHelpers.Add(_ISimulationEvents_SinkHelper);
 			}
 			finally
@@ -242,7 +250,7 @@ namespace Esprit
 		/// <summary>
 		/// Same as remove_OnSimulateOperation, matching on m_OnEndDelegate.
 		/// </summary>
-		public void remove_OnEnd(_ISimulationEvents_OnEndEventHandler Handler)
+		remove
 		{
 			Monitor.Enter(this);
 			try
@@ -256,7 +264,7 @@ namespace Esprit
 						do
 						{
 							_ISimulationEvents_SinkHelper _ISimulationEvents_SinkHelper = (_ISimulationEvents_SinkHelper)m_aEventSinkHelpers[num];
-							if (_ISimulationEvents_SinkHelper.m_OnEndDelegate != null && _ISimulationEvents_SinkHelper.m_OnEndDelegate.Equals((object)Handler))
+							if (_ISimulationEvents_SinkHelper.m_OnEndDelegate != null && _ISimulationEvents_SinkHelper.m_OnEndDelegate.Equals((object)value))
 							{
 								m_aEventSinkHelpers.RemoveAt(num);
 								m_ConnectionPoint.Unadvise(_ISimulationEvents_SinkHelper.m_dwCookie);
@@ -280,11 +288,14 @@ namespace Esprit
 				Monitor.Exit(this);
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same as add_OnSimulateOperation, storing Handler in m_OnStopDelegate.
 		/// </summary>
-		public void add_OnStop(_ISimulationEvents_OnStopEventHandler Handler)
+		public event _ISimulationEvents_OnStopEventHandler OnStop
+		{
+		add
 		{
 			Monitor.Enter(this);
 			try
@@ -297,7 +308,7 @@ namespace Esprit
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(_ISimulationEvents_SinkHelper, out pdwCookie);
 				_ISimulationEvents_SinkHelper.m_dwCookie = pdwCookie;
-				_ISimulationEvents_SinkHelper.m_OnStopDelegate = Handler;
+				_ISimulationEvents_SinkHelper.m_OnStopDelegate = value;
 				m_aEventSinkHelpers.Add(_ISimulationEvents_SinkHelper);
 			}
 			finally
@@ -309,7 +320,7 @@ namespace Esprit
 		/// <summary>
 		/// Same as remove_OnSimulateOperation, matching on m_OnStopDelegate.
 		/// </summary>
-		public void remove_OnStop(_ISimulationEvents_OnStopEventHandler Handler)
+		remove
 		{
 			Monitor.Enter(this);
 			try
@@ -323,7 +334,7 @@ namespace Esprit
 						do
 						{
 							_ISimulationEvents_SinkHelper _ISimulationEvents_SinkHelper = (_ISimulationEvents_SinkHelper)m_aEventSinkHelpers[num];
-							if (_ISimulationEvents_SinkHelper.m_OnStopDelegate != null && _ISimulationEvents_SinkHelper.m_OnStopDelegate.Equals((object)Handler))
+							if (_ISimulationEvents_SinkHelper.m_OnStopDelegate != null && _ISimulationEvents_SinkHelper.m_OnStopDelegate.Equals((object)value))
 							{
 								m_aEventSinkHelpers.RemoveAt(num);
 								m_ConnectionPoint.Unadvise(_ISimulationEvents_SinkHelper.m_dwCookie);
@@ -347,11 +358,14 @@ namespace Esprit
 				Monitor.Exit(this);
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same as add_OnSimulateOperation, storing Handler in m_OnPauseDelegate.
 		/// </summary>
-		public void add_OnPause(_ISimulationEvents_OnPauseEventHandler Handler)
+		public event _ISimulationEvents_OnPauseEventHandler OnPause
+		{
+		add
 		{
 			Monitor.Enter(this);
 			try
@@ -364,7 +378,7 @@ namespace Esprit
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(_ISimulationEvents_SinkHelper, out pdwCookie);
 				_ISimulationEvents_SinkHelper.m_dwCookie = pdwCookie;
-				_ISimulationEvents_SinkHelper.m_OnPauseDelegate = Handler;
+				_ISimulationEvents_SinkHelper.m_OnPauseDelegate = value;
 				m_aEventSinkHelpers.Add(_ISimulationEvents_SinkHelper);
 			}
 			finally
@@ -376,7 +390,7 @@ namespace Esprit
 		/// <summary>
 		/// Same as remove_OnSimulateOperation, matching on m_OnPauseDelegate.
 		/// </summary>
-		public void remove_OnPause(_ISimulationEvents_OnPauseEventHandler Handler)
+		remove
 		{
 			Monitor.Enter(this);
 			try
@@ -390,7 +404,7 @@ namespace Esprit
 						do
 						{
 							_ISimulationEvents_SinkHelper _ISimulationEvents_SinkHelper = (_ISimulationEvents_SinkHelper)m_aEventSinkHelpers[num];
-							if (_ISimulationEvents_SinkHelper.m_OnPauseDelegate != null && _ISimulationEvents_SinkHelper.m_OnPauseDelegate.Equals((object)Handler))
+							if (_ISimulationEvents_SinkHelper.m_OnPauseDelegate != null && _ISimulationEvents_SinkHelper.m_OnPauseDelegate.Equals((object)value))
 							{
 								m_aEventSinkHelpers.RemoveAt(num);
 								m_ConnectionPoint.Unadvise(_ISimulationEvents_SinkHelper.m_dwCookie);
@@ -414,11 +428,14 @@ namespace Esprit
 				Monitor.Exit(this);
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same as add_OnSimulateOperation, storing Handler in m_OnPlayDelegate.
 		/// </summary>
-		public void add_OnPlay(_ISimulationEvents_OnPlayEventHandler Handler)
+		public event _ISimulationEvents_OnPlayEventHandler OnPlay
+		{
+		add
 		{
 			Monitor.Enter(this);
 			try
@@ -431,7 +448,7 @@ namespace Esprit
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(_ISimulationEvents_SinkHelper, out pdwCookie);
 				_ISimulationEvents_SinkHelper.m_dwCookie = pdwCookie;
-				_ISimulationEvents_SinkHelper.m_OnPlayDelegate = Handler;
+				_ISimulationEvents_SinkHelper.m_OnPlayDelegate = value;
 				m_aEventSinkHelpers.Add(_ISimulationEvents_SinkHelper);
 			}
 			finally
@@ -443,7 +460,7 @@ namespace Esprit
 		/// <summary>
 		/// Same as remove_OnSimulateOperation, matching on m_OnPlayDelegate.
 		/// </summary>
-		public void remove_OnPlay(_ISimulationEvents_OnPlayEventHandler Handler)
+		remove
 		{
 			Monitor.Enter(this);
 			try
@@ -457,7 +474,7 @@ namespace Esprit
 						do
 						{
 							_ISimulationEvents_SinkHelper _ISimulationEvents_SinkHelper = (_ISimulationEvents_SinkHelper)m_aEventSinkHelpers[num];
-							if (_ISimulationEvents_SinkHelper.m_OnPlayDelegate != null && _ISimulationEvents_SinkHelper.m_OnPlayDelegate.Equals((object)Handler))
+							if (_ISimulationEvents_SinkHelper.m_OnPlayDelegate != null && _ISimulationEvents_SinkHelper.m_OnPlayDelegate.Equals((object)value))
 							{
 								m_aEventSinkHelpers.RemoveAt(num);
 								m_ConnectionPoint.Unadvise(_ISimulationEvents_SinkHelper.m_dwCookie);
@@ -481,11 +498,14 @@ namespace Esprit
 				Monitor.Exit(this);
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same as add_OnSimulateOperation, storing Handler in m_OnStepDelegate.
 		/// </summary>
-		public void add_OnStep(_ISimulationEvents_OnStepEventHandler Handler)
+		public event _ISimulationEvents_OnStepEventHandler OnStep
+		{
+		add
 		{
 			Monitor.Enter(this);
 			try
@@ -498,7 +518,7 @@ namespace Esprit
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(_ISimulationEvents_SinkHelper, out pdwCookie);
 				_ISimulationEvents_SinkHelper.m_dwCookie = pdwCookie;
-				_ISimulationEvents_SinkHelper.m_OnStepDelegate = Handler;
+				_ISimulationEvents_SinkHelper.m_OnStepDelegate = value;
 				m_aEventSinkHelpers.Add(_ISimulationEvents_SinkHelper);
 			}
 			finally
@@ -510,7 +530,7 @@ namespace Esprit
 		/// <summary>
 		/// Same as remove_OnSimulateOperation, matching on m_OnStepDelegate.
 		/// </summary>
-		public void remove_OnStep(_ISimulationEvents_OnStepEventHandler Handler)
+		remove
 		{
 			Monitor.Enter(this);
 			try
@@ -524,7 +544,7 @@ namespace Esprit
 						do
 						{
 							_ISimulationEvents_SinkHelper _ISimulationEvents_SinkHelper = (_ISimulationEvents_SinkHelper)m_aEventSinkHelpers[num];
-							if (_ISimulationEvents_SinkHelper.m_OnStepDelegate != null && _ISimulationEvents_SinkHelper.m_OnStepDelegate.Equals((object)Handler))
+							if (_ISimulationEvents_SinkHelper.m_OnStepDelegate != null && _ISimulationEvents_SinkHelper.m_OnStepDelegate.Equals((object)value))
 							{
 								m_aEventSinkHelpers.RemoveAt(num);
 								m_ConnectionPoint.Unadvise(_ISimulationEvents_SinkHelper.m_dwCookie);
@@ -548,11 +568,14 @@ namespace Esprit
 				Monitor.Exit(this);
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same as add_OnSimulateOperation, storing Handler in m_OnMultiStepDelegate.
 		/// </summary>
-		public void add_OnMultiStep(_ISimulationEvents_OnMultiStepEventHandler Handler)
+		public event _ISimulationEvents_OnMultiStepEventHandler OnMultiStep
+		{
+		add
 		{
 			Monitor.Enter(this);
 			try
@@ -565,7 +588,7 @@ namespace Esprit
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(_ISimulationEvents_SinkHelper, out pdwCookie);
 				_ISimulationEvents_SinkHelper.m_dwCookie = pdwCookie;
-				_ISimulationEvents_SinkHelper.m_OnMultiStepDelegate = Handler;
+				_ISimulationEvents_SinkHelper.m_OnMultiStepDelegate = value;
 				m_aEventSinkHelpers.Add(_ISimulationEvents_SinkHelper);
 			}
 			finally
@@ -577,7 +600,7 @@ namespace Esprit
 		/// <summary>
 		/// Same as remove_OnSimulateOperation, matching on m_OnMultiStepDelegate.
 		/// </summary>
-		public void remove_OnMultiStep(_ISimulationEvents_OnMultiStepEventHandler Handler)
+		remove
 		{
 			Monitor.Enter(this);
 			try
@@ -591,7 +614,7 @@ namespace Esprit
 						do
 						{
 							_ISimulationEvents_SinkHelper _ISimulationEvents_SinkHelper = (_ISimulationEvents_SinkHelper)m_aEventSinkHelpers[num];
-							if (_ISimulationEvents_SinkHelper.m_OnMultiStepDelegate != null && _ISimulationEvents_SinkHelper.m_OnMultiStepDelegate.Equals((object)Handler))
+							if (_ISimulationEvents_SinkHelper.m_OnMultiStepDelegate != null && _ISimulationEvents_SinkHelper.m_OnMultiStepDelegate.Equals((object)value))
 							{
 								m_aEventSinkHelpers.RemoveAt(num);
 								m_ConnectionPoint.Unadvise(_ISimulationEvents_SinkHelper.m_dwCookie);
@@ -615,11 +638,14 @@ namespace Esprit
 				Monitor.Exit(this);
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same as add_OnSimulateOperation, storing Handler in m_OnSimulateToolDelegate.
 		/// </summary>
-		public void add_OnSimulateTool(_ISimulationEvents_OnSimulateToolEventHandler Handler)
+		public event _ISimulationEvents_OnSimulateToolEventHandler OnSimulateTool
+		{
+		add
 		{
 			Monitor.Enter(this);
 			try
@@ -632,7 +658,7 @@ namespace Esprit
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(_ISimulationEvents_SinkHelper, out pdwCookie);
 				_ISimulationEvents_SinkHelper.m_dwCookie = pdwCookie;
-				_ISimulationEvents_SinkHelper.m_OnSimulateToolDelegate = Handler;
+				_ISimulationEvents_SinkHelper.m_OnSimulateToolDelegate = value;
 				m_aEventSinkHelpers.Add(_ISimulationEvents_SinkHelper);
 			}
 			finally
@@ -644,7 +670,7 @@ namespace Esprit
 		/// <summary>
 		/// Same as remove_OnSimulateOperation, matching on m_OnSimulateToolDelegate.
 		/// </summary>
-		public void remove_OnSimulateTool(_ISimulationEvents_OnSimulateToolEventHandler Handler)
+		remove
 		{
 			Monitor.Enter(this);
 			try
@@ -658,7 +684,7 @@ namespace Esprit
 						do
 						{
 							_ISimulationEvents_SinkHelper _ISimulationEvents_SinkHelper = (_ISimulationEvents_SinkHelper)m_aEventSinkHelpers[num];
-							if (_ISimulationEvents_SinkHelper.m_OnSimulateToolDelegate != null && _ISimulationEvents_SinkHelper.m_OnSimulateToolDelegate.Equals((object)Handler))
+							if (_ISimulationEvents_SinkHelper.m_OnSimulateToolDelegate != null && _ISimulationEvents_SinkHelper.m_OnSimulateToolDelegate.Equals((object)value))
 							{
 								m_aEventSinkHelpers.RemoveAt(num);
 								m_ConnectionPoint.Unadvise(_ISimulationEvents_SinkHelper.m_dwCookie);
@@ -682,11 +708,14 @@ namespace Esprit
 				Monitor.Exit(this);
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same as add_OnSimulateOperation, storing Handler in m_AfterBeginDelegate.
 		/// </summary>
-		public void add_AfterBegin(_ISimulationEvents_AfterBeginEventHandler Handler)
+		public event _ISimulationEvents_AfterBeginEventHandler AfterBegin
+		{
+		add
 		{
 			Monitor.Enter(this);
 			try
@@ -699,7 +728,7 @@ namespace Esprit
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(_ISimulationEvents_SinkHelper, out pdwCookie);
 				_ISimulationEvents_SinkHelper.m_dwCookie = pdwCookie;
-				_ISimulationEvents_SinkHelper.m_AfterBeginDelegate = Handler;
+				_ISimulationEvents_SinkHelper.m_AfterBeginDelegate = value;
 				m_aEventSinkHelpers.Add(_ISimulationEvents_SinkHelper);
 			}
 			finally
@@ -711,7 +740,7 @@ namespace Esprit
 		/// <summary>
 		/// Same as remove_OnSimulateOperation, matching on m_AfterBeginDelegate.
 		/// </summary>
-		public void remove_AfterBegin(_ISimulationEvents_AfterBeginEventHandler Handler)
+		remove
 		{
 			Monitor.Enter(this);
 			try
@@ -725,7 +754,7 @@ namespace Esprit
 						do
 						{
 							_ISimulationEvents_SinkHelper _ISimulationEvents_SinkHelper = (_ISimulationEvents_SinkHelper)m_aEventSinkHelpers[num];
-							if (_ISimulationEvents_SinkHelper.m_AfterBeginDelegate != null && _ISimulationEvents_SinkHelper.m_AfterBeginDelegate.Equals((object)Handler))
+							if (_ISimulationEvents_SinkHelper.m_AfterBeginDelegate != null && _ISimulationEvents_SinkHelper.m_AfterBeginDelegate.Equals((object)value))
 							{
 								m_aEventSinkHelpers.RemoveAt(num);
 								m_ConnectionPoint.Unadvise(_ISimulationEvents_SinkHelper.m_dwCookie);
@@ -749,11 +778,14 @@ namespace Esprit
 				Monitor.Exit(this);
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same as add_OnSimulateOperation, storing Handler in m_OnCompleteDelegate.
 		/// </summary>
-		public void add_OnComplete(_ISimulationEvents_OnCompleteEventHandler Handler)
+		public event _ISimulationEvents_OnCompleteEventHandler OnComplete
+		{
+		add
 		{
 			Monitor.Enter(this);
 			try
@@ -766,7 +798,7 @@ namespace Esprit
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(_ISimulationEvents_SinkHelper, out pdwCookie);
 				_ISimulationEvents_SinkHelper.m_dwCookie = pdwCookie;
-				_ISimulationEvents_SinkHelper.m_OnCompleteDelegate = Handler;
+				_ISimulationEvents_SinkHelper.m_OnCompleteDelegate = value;
 				m_aEventSinkHelpers.Add(_ISimulationEvents_SinkHelper);
 			}
 			finally
@@ -778,7 +810,7 @@ namespace Esprit
 		/// <summary>
 		/// Same as remove_OnSimulateOperation, matching on m_OnCompleteDelegate.
 		/// </summary>
-		public void remove_OnComplete(_ISimulationEvents_OnCompleteEventHandler Handler)
+		remove
 		{
 			Monitor.Enter(this);
 			try
@@ -792,7 +824,7 @@ namespace Esprit
 						do
 						{
 							_ISimulationEvents_SinkHelper _ISimulationEvents_SinkHelper = (_ISimulationEvents_SinkHelper)m_aEventSinkHelpers[num];
-							if (_ISimulationEvents_SinkHelper.m_OnCompleteDelegate != null && _ISimulationEvents_SinkHelper.m_OnCompleteDelegate.Equals((object)Handler))
+							if (_ISimulationEvents_SinkHelper.m_OnCompleteDelegate != null && _ISimulationEvents_SinkHelper.m_OnCompleteDelegate.Equals((object)value))
 							{
 								m_aEventSinkHelpers.RemoveAt(num);
 								m_ConnectionPoint.Unadvise(_ISimulationEvents_SinkHelper.m_dwCookie);
@@ -816,11 +848,14 @@ namespace Esprit
 				Monitor.Exit(this);
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same as add_OnSimulateOperation, storing Handler in m_OnOperationStartDelegate.
 		/// </summary>
-		public void add_OnOperationStart(_ISimulationEvents_OnOperationStartEventHandler Handler)
+		public event _ISimulationEvents_OnOperationStartEventHandler OnOperationStart
+		{
+		add
 		{
 			Monitor.Enter(this);
 			try
@@ -833,7 +868,7 @@ namespace Esprit
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(_ISimulationEvents_SinkHelper, out pdwCookie);
 				_ISimulationEvents_SinkHelper.m_dwCookie = pdwCookie;
-				_ISimulationEvents_SinkHelper.m_OnOperationStartDelegate = Handler;
+				_ISimulationEvents_SinkHelper.m_OnOperationStartDelegate = value;
 				m_aEventSinkHelpers.Add(_ISimulationEvents_SinkHelper);
 			}
 			finally
@@ -845,7 +880,7 @@ namespace Esprit
 		/// <summary>
 		/// Same as remove_OnSimulateOperation, matching on m_OnOperationStartDelegate.
 		/// </summary>
-		public void remove_OnOperationStart(_ISimulationEvents_OnOperationStartEventHandler Handler)
+		remove
 		{
 			Monitor.Enter(this);
 			try
@@ -859,7 +894,7 @@ namespace Esprit
 						do
 						{
 							_ISimulationEvents_SinkHelper _ISimulationEvents_SinkHelper = (_ISimulationEvents_SinkHelper)m_aEventSinkHelpers[num];
-							if (_ISimulationEvents_SinkHelper.m_OnOperationStartDelegate != null && _ISimulationEvents_SinkHelper.m_OnOperationStartDelegate.Equals((object)Handler))
+							if (_ISimulationEvents_SinkHelper.m_OnOperationStartDelegate != null && _ISimulationEvents_SinkHelper.m_OnOperationStartDelegate.Equals((object)value))
 							{
 								m_aEventSinkHelpers.RemoveAt(num);
 								m_ConnectionPoint.Unadvise(_ISimulationEvents_SinkHelper.m_dwCookie);
@@ -883,11 +918,14 @@ namespace Esprit
 				Monitor.Exit(this);
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same as add_OnSimulateOperation, storing Handler in m_OnOperationEndDelegate.
 		/// </summary>
-		public void add_OnOperationEnd(_ISimulationEvents_OnOperationEndEventHandler Handler)
+		public event _ISimulationEvents_OnOperationEndEventHandler OnOperationEnd
+		{
+		add
 		{
 			Monitor.Enter(this);
 			try
@@ -900,7 +938,7 @@ namespace Esprit
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(_ISimulationEvents_SinkHelper, out pdwCookie);
 				_ISimulationEvents_SinkHelper.m_dwCookie = pdwCookie;
-				_ISimulationEvents_SinkHelper.m_OnOperationEndDelegate = Handler;
+				_ISimulationEvents_SinkHelper.m_OnOperationEndDelegate = value;
 				m_aEventSinkHelpers.Add(_ISimulationEvents_SinkHelper);
 			}
 			finally
@@ -912,7 +950,7 @@ namespace Esprit
 		/// <summary>
 		/// Same as remove_OnSimulateOperation, matching on m_OnOperationEndDelegate.
 		/// </summary>
-		public void remove_OnOperationEnd(_ISimulationEvents_OnOperationEndEventHandler Handler)
+		remove
 		{
 			Monitor.Enter(this);
 			try
@@ -926,7 +964,7 @@ namespace Esprit
 						do
 						{
 							_ISimulationEvents_SinkHelper _ISimulationEvents_SinkHelper = (_ISimulationEvents_SinkHelper)m_aEventSinkHelpers[num];
-							if (_ISimulationEvents_SinkHelper.m_OnOperationEndDelegate != null && _ISimulationEvents_SinkHelper.m_OnOperationEndDelegate.Equals((object)Handler))
+							if (_ISimulationEvents_SinkHelper.m_OnOperationEndDelegate != null && _ISimulationEvents_SinkHelper.m_OnOperationEndDelegate.Equals((object)value))
 							{
 								m_aEventSinkHelpers.RemoveAt(num);
 								m_ConnectionPoint.Unadvise(_ISimulationEvents_SinkHelper.m_dwCookie);
@@ -950,11 +988,14 @@ namespace Esprit
 				Monitor.Exit(this);
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same as add_OnSimulateOperation, storing Handler in m_OnToolCancelDelegate.
 		/// </summary>
-		public void add_OnToolCancel(_ISimulationEvents_OnToolCancelEventHandler Handler)
+		public event _ISimulationEvents_OnToolCancelEventHandler OnToolCancel
+		{
+		add
 		{
 			Monitor.Enter(this);
 			try
@@ -967,7 +1008,7 @@ namespace Esprit
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(_ISimulationEvents_SinkHelper, out pdwCookie);
 				_ISimulationEvents_SinkHelper.m_dwCookie = pdwCookie;
-				_ISimulationEvents_SinkHelper.m_OnToolCancelDelegate = Handler;
+				_ISimulationEvents_SinkHelper.m_OnToolCancelDelegate = value;
 				m_aEventSinkHelpers.Add(_ISimulationEvents_SinkHelper);
 			}
 			finally
@@ -979,7 +1020,7 @@ namespace Esprit
 		/// <summary>
 		/// Same as remove_OnSimulateOperation, matching on m_OnToolCancelDelegate.
 		/// </summary>
-		public void remove_OnToolCancel(_ISimulationEvents_OnToolCancelEventHandler Handler)
+		remove
 		{
 			Monitor.Enter(this);
 			try
@@ -993,7 +1034,7 @@ namespace Esprit
 						do
 						{
 							_ISimulationEvents_SinkHelper _ISimulationEvents_SinkHelper = (_ISimulationEvents_SinkHelper)m_aEventSinkHelpers[num];
-							if (_ISimulationEvents_SinkHelper.m_OnToolCancelDelegate != null && _ISimulationEvents_SinkHelper.m_OnToolCancelDelegate.Equals((object)Handler))
+							if (_ISimulationEvents_SinkHelper.m_OnToolCancelDelegate != null && _ISimulationEvents_SinkHelper.m_OnToolCancelDelegate.Equals((object)value))
 							{
 								m_aEventSinkHelpers.RemoveAt(num);
 								m_ConnectionPoint.Unadvise(_ISimulationEvents_SinkHelper.m_dwCookie);
@@ -1017,11 +1058,14 @@ namespace Esprit
 				Monitor.Exit(this);
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same as add_OnSimulateOperation, storing Handler in m_OnStepBackDelegate.
 		/// </summary>
-		public void add_OnStepBack(_ISimulationEvents_OnStepBackEventHandler Handler)
+		public event _ISimulationEvents_OnStepBackEventHandler OnStepBack
+		{
+		add
 		{
 			Monitor.Enter(this);
 			try
@@ -1034,7 +1078,7 @@ namespace Esprit
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(_ISimulationEvents_SinkHelper, out pdwCookie);
 				_ISimulationEvents_SinkHelper.m_dwCookie = pdwCookie;
-				_ISimulationEvents_SinkHelper.m_OnStepBackDelegate = Handler;
+				_ISimulationEvents_SinkHelper.m_OnStepBackDelegate = value;
 				m_aEventSinkHelpers.Add(_ISimulationEvents_SinkHelper);
 			}
 			finally
@@ -1046,7 +1090,7 @@ namespace Esprit
 		/// <summary>
 		/// Same as remove_OnSimulateOperation, matching on m_OnStepBackDelegate.
 		/// </summary>
-		public void remove_OnStepBack(_ISimulationEvents_OnStepBackEventHandler Handler)
+		remove
 		{
 			Monitor.Enter(this);
 			try
@@ -1060,7 +1104,7 @@ namespace Esprit
 						do
 						{
 							_ISimulationEvents_SinkHelper _ISimulationEvents_SinkHelper = (_ISimulationEvents_SinkHelper)m_aEventSinkHelpers[num];
-							if (_ISimulationEvents_SinkHelper.m_OnStepBackDelegate != null && _ISimulationEvents_SinkHelper.m_OnStepBackDelegate.Equals((object)Handler))
+							if (_ISimulationEvents_SinkHelper.m_OnStepBackDelegate != null && _ISimulationEvents_SinkHelper.m_OnStepBackDelegate.Equals((object)value))
 							{
 								m_aEventSinkHelpers.RemoveAt(num);
 								m_ConnectionPoint.Unadvise(_ISimulationEvents_SinkHelper.m_dwCookie);
@@ -1084,11 +1128,14 @@ namespace Esprit
 				Monitor.Exit(this);
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same as add_OnSimulateOperation, storing Handler in m_OnMultiStepBackDelegate.
 		/// </summary>
-		public void add_OnMultiStepBack(_ISimulationEvents_OnMultiStepBackEventHandler Handler)
+		public event _ISimulationEvents_OnMultiStepBackEventHandler OnMultiStepBack
+		{
+		add
 		{
 			Monitor.Enter(this);
 			try
@@ -1101,7 +1148,7 @@ namespace Esprit
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(_ISimulationEvents_SinkHelper, out pdwCookie);
 				_ISimulationEvents_SinkHelper.m_dwCookie = pdwCookie;
-				_ISimulationEvents_SinkHelper.m_OnMultiStepBackDelegate = Handler;
+				_ISimulationEvents_SinkHelper.m_OnMultiStepBackDelegate = value;
 				m_aEventSinkHelpers.Add(_ISimulationEvents_SinkHelper);
 			}
 			finally
@@ -1113,7 +1160,7 @@ namespace Esprit
 		/// <summary>
 		/// Same as remove_OnSimulateOperation, matching on m_OnMultiStepBackDelegate.
 		/// </summary>
-		public void remove_OnMultiStepBack(_ISimulationEvents_OnMultiStepBackEventHandler Handler)
+		remove
 		{
 			Monitor.Enter(this);
 			try
@@ -1127,7 +1174,7 @@ namespace Esprit
 						do
 						{
 							_ISimulationEvents_SinkHelper _ISimulationEvents_SinkHelper = (_ISimulationEvents_SinkHelper)m_aEventSinkHelpers[num];
-							if (_ISimulationEvents_SinkHelper.m_OnMultiStepBackDelegate != null && _ISimulationEvents_SinkHelper.m_OnMultiStepBackDelegate.Equals((object)Handler))
+							if (_ISimulationEvents_SinkHelper.m_OnMultiStepBackDelegate != null && _ISimulationEvents_SinkHelper.m_OnMultiStepBackDelegate.Equals((object)value))
 							{
 								m_aEventSinkHelpers.RemoveAt(num);
 								m_ConnectionPoint.Unadvise(_ISimulationEvents_SinkHelper.m_dwCookie);
@@ -1151,11 +1198,14 @@ namespace Esprit
 				Monitor.Exit(this);
 			}
 		}
+		}
 
 		/// <summary>
 		/// Same as add_OnSimulateOperation, storing Handler in m_OnSimulateToolPathItemDelegate.
 		/// </summary>
-		public void add_OnSimulateToolPathItem(_ISimulationEvents_OnSimulateToolPathItemEventHandler Handler)
+		public event _ISimulationEvents_OnSimulateToolPathItemEventHandler OnSimulateToolPathItem
+		{
+		add
 		{
 			Monitor.Enter(this);
 			try
@@ -1168,7 +1218,7 @@ namespace Esprit
 				int pdwCookie = 0;
 				m_ConnectionPoint.Advise(_ISimulationEvents_SinkHelper, out pdwCookie);
 				_ISimulationEvents_SinkHelper.m_dwCookie = pdwCookie;
-				_ISimulationEvents_SinkHelper.m_OnSimulateToolPathItemDelegate = Handler;
+				_ISimulationEvents_SinkHelper.m_OnSimulateToolPathItemDelegate = value;
 				m_aEventSinkHelpers.Add(_ISimulationEvents_SinkHelper);
 			}
 			finally
@@ -1180,7 +1230,7 @@ namespace Esprit
 		/// <summary>
 		/// Same as remove_OnSimulateOperation, matching on m_OnSimulateToolPathItemDelegate.
 		/// </summary>
-		public void remove_OnSimulateToolPathItem(_ISimulationEvents_OnSimulateToolPathItemEventHandler Handler)
+		remove
 		{
 			Monitor.Enter(this);
 			try
@@ -1194,7 +1244,7 @@ namespace Esprit
 						do
 						{
 							_ISimulationEvents_SinkHelper _ISimulationEvents_SinkHelper = (_ISimulationEvents_SinkHelper)m_aEventSinkHelpers[num];
-							if (_ISimulationEvents_SinkHelper.m_OnSimulateToolPathItemDelegate != null && _ISimulationEvents_SinkHelper.m_OnSimulateToolPathItemDelegate.Equals((object)Handler))
+							if (_ISimulationEvents_SinkHelper.m_OnSimulateToolPathItemDelegate != null && _ISimulationEvents_SinkHelper.m_OnSimulateToolPathItemDelegate.Equals((object)value))
 							{
 								m_aEventSinkHelpers.RemoveAt(num);
 								m_ConnectionPoint.Unadvise(_ISimulationEvents_SinkHelper.m_dwCookie);
@@ -1217,6 +1267,7 @@ namespace Esprit
 			{
 				Monitor.Exit(this);
 			}
+		}
 		}
 
 		/// <summary>
@@ -1234,7 +1285,7 @@ namespace Esprit
 		/// </summary>
 		public void Dispose()
 		{
-			Finalize();
+			RemoveAllEventSinks();
 			GC.SuppressFinalize(this);
 		}
 	}

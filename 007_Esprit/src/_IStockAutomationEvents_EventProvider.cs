@@ -54,7 +54,9 @@ namespace Esprit
     /// <summary>
     /// Registers the event handler object to start receiving callbacks. 
     /// </summary>
-    public void add_OnCalculationStart(_IStockAutomationEvents_OnCalculationStartEventHandler h)
+    public event _IStockAutomationEvents_OnCalculationStartEventHandler OnCalculationStart
+    {
+    add
     {
       // Every add and remove locks this same instance, so the list and the connection point are
       // changed by one call at a time.
@@ -77,7 +79,7 @@ namespace Esprit
         // The handler is set after Advise, so for a moment the sink is connected with no handler
         // for this event. Only this one field is set, and it is the field
         // remove_OnCalculationStart searches.
-        pSink.m_OnCalculationStartDelegate = h;
+        pSink.m_OnCalculationStartDelegate = value;
         this.m_aEventSinkHelpers.Add(pSink);
       }
       finally
@@ -91,7 +93,7 @@ namespace Esprit
     /// <summary>
     /// Unregisters the event handler object. 
     /// </summary>
-    public void remove_OnCalculationStart(_IStockAutomationEvents_OnCalculationStartEventHandler h)
+    remove
     {
       System.Threading.Monitor.Enter(this);
       try
@@ -108,7 +110,7 @@ namespace Esprit
           // Delegate equality compares target and method, so a new delegate for the same method
           // and object still matches. Sinks added for other events have this field null and are
           // skipped.
-          if (pSink.m_OnCalculationStartDelegate != null && pSink.m_OnCalculationStartDelegate.Equals(h))
+          if (pSink.m_OnCalculationStartDelegate != null && pSink.m_OnCalculationStartDelegate.Equals(value))
           {
             // Remove it and unadvise.
             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -138,11 +140,14 @@ namespace Esprit
         System.Threading.Monitor.Exit(this);
       }
     }
+    }
     // Interface: _IStockAutomationEvents  Event : OnCalculationEnd 
     /// <summary>
     /// Registers the event handler object to start receiving callbacks. 
     /// </summary>
-    public void add_OnCalculationEnd(_IStockAutomationEvents_OnCalculationEndEventHandler h)
+    public event _IStockAutomationEvents_OnCalculationEndEventHandler OnCalculationEnd
+    {
+    add
     {
       System.Threading.Monitor.Enter(this);
       try
@@ -156,7 +161,7 @@ namespace Esprit
         pSink.m_dwCookie = cookie;
         // Only m_OnCalculationEndDelegate is set, and remove_OnCalculationEnd looks at that field
         // alone.
-        pSink.m_OnCalculationEndDelegate = h;
+        pSink.m_OnCalculationEndDelegate = value;
         this.m_aEventSinkHelpers.Add(pSink);
       }
       finally
@@ -168,7 +173,7 @@ namespace Esprit
     /// <summary>
     /// Unregisters the event handler object. 
     /// </summary>
-    public void remove_OnCalculationEnd(_IStockAutomationEvents_OnCalculationEndEventHandler h)
+    remove
     {
       System.Threading.Monitor.Enter(this);
       try
@@ -181,7 +186,7 @@ namespace Esprit
           _IStockAutomationEvents_SinkHelper pSink = (_IStockAutomationEvents_SinkHelper)this.m_aEventSinkHelpers[i];
           // This matches only sinks added through add_OnCalculationEnd. The first match is
           // removed, and the last sink releases the connection point.
-          if (pSink.m_OnCalculationEndDelegate != null && pSink.m_OnCalculationEndDelegate.Equals(h))
+          if (pSink.m_OnCalculationEndDelegate != null && pSink.m_OnCalculationEndDelegate.Equals(value))
           {
             // Remove it and unadvise.
             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -205,11 +210,14 @@ namespace Esprit
         System.Threading.Monitor.Exit(this);
       }
     }
+    }
     // Interface: _IStockAutomationEvents  Event : OnCalculationAbort 
     /// <summary>
     /// Registers the event handler object to start receiving callbacks. 
     /// </summary>
-    public void add_OnCalculationAbort(_IStockAutomationEvents_OnCalculationAbortEventHandler h)
+    public event _IStockAutomationEvents_OnCalculationAbortEventHandler OnCalculationAbort
+    {
+    add
     {
       System.Threading.Monitor.Enter(this);
       try
@@ -223,7 +231,7 @@ namespace Esprit
         pSink.m_dwCookie = cookie;
         // Only m_OnCalculationAbortDelegate is set, and remove_OnCalculationAbort looks at that
         // field alone.
-        pSink.m_OnCalculationAbortDelegate = h;
+        pSink.m_OnCalculationAbortDelegate = value;
         this.m_aEventSinkHelpers.Add(pSink);
       }
       finally
@@ -235,7 +243,7 @@ namespace Esprit
     /// <summary>
     /// Unregisters the event handler object. 
     /// </summary>
-    public void remove_OnCalculationAbort(_IStockAutomationEvents_OnCalculationAbortEventHandler h)
+    remove
     {
       System.Threading.Monitor.Enter(this);
       try
@@ -248,7 +256,7 @@ namespace Esprit
           _IStockAutomationEvents_SinkHelper pSink = (_IStockAutomationEvents_SinkHelper)this.m_aEventSinkHelpers[i];
           // This matches only sinks added through add_OnCalculationAbort, and only the first of
           // them.
-          if (pSink.m_OnCalculationAbortDelegate != null && pSink.m_OnCalculationAbortDelegate.Equals(h))
+          if (pSink.m_OnCalculationAbortDelegate != null && pSink.m_OnCalculationAbortDelegate.Equals(value))
           {
             // Remove it and unadvise.
             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -272,11 +280,14 @@ namespace Esprit
         System.Threading.Monitor.Exit(this);
       }
     }
+    }
     // Interface: _IStockAutomationEvents  Event : OnCalculationError 
     /// <summary>
     /// Registers the event handler object to start receiving callbacks. 
     /// </summary>
-    public void add_OnCalculationError(_IStockAutomationEvents_OnCalculationErrorEventHandler h)
+    public event _IStockAutomationEvents_OnCalculationErrorEventHandler OnCalculationError
+    {
+    add
     {
       System.Threading.Monitor.Enter(this);
       try
@@ -290,7 +301,7 @@ namespace Esprit
         pSink.m_dwCookie = cookie;
         // Only m_OnCalculationErrorDelegate is set, and remove_OnCalculationError looks at that
         // field alone.
-        pSink.m_OnCalculationErrorDelegate = h;
+        pSink.m_OnCalculationErrorDelegate = value;
         this.m_aEventSinkHelpers.Add(pSink);
       }
       finally
@@ -302,7 +313,7 @@ namespace Esprit
     /// <summary>
     /// Unregisters the event handler object. 
     /// </summary>
-    public void remove_OnCalculationError(_IStockAutomationEvents_OnCalculationErrorEventHandler h)
+    remove
     {
       System.Threading.Monitor.Enter(this);
       try
@@ -315,7 +326,7 @@ namespace Esprit
           _IStockAutomationEvents_SinkHelper pSink = (_IStockAutomationEvents_SinkHelper)this.m_aEventSinkHelpers[i];
           // This matches only sinks added through add_OnCalculationError, and only the first of
           // them.
-          if (pSink.m_OnCalculationErrorDelegate != null && pSink.m_OnCalculationErrorDelegate.Equals(h))
+          if (pSink.m_OnCalculationErrorDelegate != null && pSink.m_OnCalculationErrorDelegate.Equals(value))
           {
             // Remove it and unadvise.
             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -339,11 +350,14 @@ namespace Esprit
         System.Threading.Monitor.Exit(this);
       }
     }
+    }
     // Interface: _IStockAutomationEvents  Event : OnCalculationProgress 
     /// <summary>
     /// Registers the event handler object to start receiving callbacks. 
     /// </summary>
-    public void add_OnCalculationProgress(_IStockAutomationEvents_OnCalculationProgressEventHandler h)
+    public event _IStockAutomationEvents_OnCalculationProgressEventHandler OnCalculationProgress
+    {
+    add
     {
       System.Threading.Monitor.Enter(this);
       try
@@ -357,7 +371,7 @@ namespace Esprit
         pSink.m_dwCookie = cookie;
         // Only m_OnCalculationProgressDelegate is set, and remove_OnCalculationProgress looks at
         // that field alone.
-        pSink.m_OnCalculationProgressDelegate = h;
+        pSink.m_OnCalculationProgressDelegate = value;
         this.m_aEventSinkHelpers.Add(pSink);
       }
       finally
@@ -369,7 +383,7 @@ namespace Esprit
     /// <summary>
     /// Unregisters the event handler object. 
     /// </summary>
-    public void remove_OnCalculationProgress(_IStockAutomationEvents_OnCalculationProgressEventHandler h)
+    remove
     {
       System.Threading.Monitor.Enter(this);
       try
@@ -382,7 +396,7 @@ namespace Esprit
           _IStockAutomationEvents_SinkHelper pSink = (_IStockAutomationEvents_SinkHelper)this.m_aEventSinkHelpers[i];
           // This matches only sinks added through add_OnCalculationProgress, and only the first of
           // them.
-          if (pSink.m_OnCalculationProgressDelegate != null && pSink.m_OnCalculationProgressDelegate.Equals(h))
+          if (pSink.m_OnCalculationProgressDelegate != null && pSink.m_OnCalculationProgressDelegate.Equals(value))
           {
             // Remove it and unadvise.
             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -406,11 +420,14 @@ namespace Esprit
         System.Threading.Monitor.Exit(this);
       }
     }
+    }
     // Interface: _IStockAutomationEvents  Event : OnNeedsRecalculation 
     /// <summary>
     /// Registers the event handler object to start receiving callbacks. 
     /// </summary>
-    public void add_OnNeedsRecalculation(_IStockAutomationEvents_OnNeedsRecalculationEventHandler h)
+    public event _IStockAutomationEvents_OnNeedsRecalculationEventHandler OnNeedsRecalculation
+    {
+    add
     {
       System.Threading.Monitor.Enter(this);
       try
@@ -424,7 +441,7 @@ namespace Esprit
         pSink.m_dwCookie = cookie;
         // Only m_OnNeedsRecalculationDelegate is set, and remove_OnNeedsRecalculation looks at
         // that field alone.
-        pSink.m_OnNeedsRecalculationDelegate = h;
+        pSink.m_OnNeedsRecalculationDelegate = value;
         this.m_aEventSinkHelpers.Add(pSink);
       }
       finally
@@ -436,7 +453,7 @@ namespace Esprit
     /// <summary>
     /// Unregisters the event handler object. 
     /// </summary>
-    public void remove_OnNeedsRecalculation(_IStockAutomationEvents_OnNeedsRecalculationEventHandler h)
+    remove
     {
       System.Threading.Monitor.Enter(this);
       try
@@ -449,7 +466,7 @@ namespace Esprit
           _IStockAutomationEvents_SinkHelper pSink = (_IStockAutomationEvents_SinkHelper)this.m_aEventSinkHelpers[i];
           // This matches only sinks added through add_OnNeedsRecalculation, and only the first of
           // them.
-          if (pSink.m_OnNeedsRecalculationDelegate != null && pSink.m_OnNeedsRecalculationDelegate.Equals(h))
+          if (pSink.m_OnNeedsRecalculationDelegate != null && pSink.m_OnNeedsRecalculationDelegate.Equals(value))
           {
             // Remove it and unadvise.
             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -473,11 +490,14 @@ namespace Esprit
         System.Threading.Monitor.Exit(this);
       }
     }
+    }
     // Interface: _IStockAutomationEvents  Event : OnModeChange 
     /// <summary>
     /// Registers the event handler object to start receiving callbacks. 
     /// </summary>
-    public void add_OnModeChange(_IStockAutomationEvents_OnModeChangeEventHandler h)
+    public event _IStockAutomationEvents_OnModeChangeEventHandler OnModeChange
+    {
+    add
     {
       System.Threading.Monitor.Enter(this);
       try
@@ -490,7 +510,7 @@ namespace Esprit
         this.m_ConnectionPoint.Advise(pSink, out cookie);
         pSink.m_dwCookie = cookie;
         // Only m_OnModeChangeDelegate is set, and remove_OnModeChange looks at that field alone.
-        pSink.m_OnModeChangeDelegate = h;
+        pSink.m_OnModeChangeDelegate = value;
         this.m_aEventSinkHelpers.Add(pSink);
       }
       finally
@@ -502,7 +522,7 @@ namespace Esprit
     /// <summary>
     /// Unregisters the event handler object. 
     /// </summary>
-    public void remove_OnModeChange(_IStockAutomationEvents_OnModeChangeEventHandler h)
+    remove
     {
       System.Threading.Monitor.Enter(this);
       try
@@ -514,7 +534,7 @@ namespace Esprit
         {
           _IStockAutomationEvents_SinkHelper pSink = (_IStockAutomationEvents_SinkHelper)this.m_aEventSinkHelpers[i];
           // This matches only sinks added through add_OnModeChange, and only the first of them.
-          if (pSink.m_OnModeChangeDelegate != null && pSink.m_OnModeChangeDelegate.Equals(h))
+          if (pSink.m_OnModeChangeDelegate != null && pSink.m_OnModeChangeDelegate.Equals(value))
           {
             // Remove it and unadvise.
             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -537,6 +557,7 @@ namespace Esprit
       {
         System.Threading.Monitor.Exit(this);
       }
+    }
     }
 
     /// <summary>
@@ -557,7 +578,7 @@ namespace Esprit
     {
       // The finalization logic runs now, and SuppressFinalize stops the finalizer from running it
       // a second time.
-      Finalize();
+      RemoveAllEventSinks();
       GC.SuppressFinalize(this);
     }
   }

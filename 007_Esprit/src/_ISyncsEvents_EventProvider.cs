@@ -54,7 +54,9 @@ namespace Esprit
     /// <summary>
     /// Registers the event handler object to start receiving callbacks. 
     /// </summary>
-    public void add_OnReorder(_ISyncsEvents_OnReorderEventHandler h)
+    public event _ISyncsEvents_OnReorderEventHandler OnReorder
+    {
+    add
     {
 			// All add and remove calls lock this instance, so the list and the connection point
 			// change one call at a time.
@@ -71,7 +73,7 @@ namespace Esprit
         // advised. Unadvise later needs this cookie.
         pSink.m_dwCookie = cookie;
         // Only this delegate field is set, so only remove_OnReorder finds this sink.
-        pSink.m_OnReorderDelegate = h;
+        pSink.m_OnReorderDelegate = value;
         this.m_aEventSinkHelpers.Add(pSink);
 			}
 			finally		
@@ -85,7 +87,7 @@ namespace Esprit
     /// <summary>
     /// Unregisters the event handler object. 
     /// </summary>
-    public void remove_OnReorder(_ISyncsEvents_OnReorderEventHandler h)
+    remove
     {
 			System.Threading.Monitor.Enter(this);		
 			try		
@@ -101,7 +103,7 @@ namespace Esprit
           _ISyncsEvents_SinkHelper pSink = (_ISyncsEvents_SinkHelper) this.m_aEventSinkHelpers[i];
           // Delegate equality compares target and method. Sinks for other events have this field
           // null and are skipped.
-          if (pSink.m_OnReorderDelegate != null && pSink.m_OnReorderDelegate.Equals(h))
+          if (pSink.m_OnReorderDelegate != null && pSink.m_OnReorderDelegate.Equals(value))
           {
             // Remove it and unadvise.
             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -128,11 +130,14 @@ namespace Esprit
 				System.Threading.Monitor.Exit(this);	
 			}
 		}
+    }
    // Interface: _ISyncsEvents  Event : OnCreate 
     /// <summary>
     /// Registers the event handler object to start receiving callbacks. 
     /// </summary>
-    public void add_OnCreate(_ISyncsEvents_OnCreateEventHandler h)
+    public event _ISyncsEvents_OnCreateEventHandler OnCreate
+    {
+    add
     {
 			System.Threading.Monitor.Enter(this);		
 			try		
@@ -145,7 +150,7 @@ namespace Esprit
         this.m_ConnectionPoint.Advise(pSink, out cookie);
         pSink.m_dwCookie = cookie;
         // Only m_OnCreateDelegate is set, and remove_OnCreate searches that field alone.
-        pSink.m_OnCreateDelegate = h;
+        pSink.m_OnCreateDelegate = value;
         this.m_aEventSinkHelpers.Add(pSink);
 			}
 			finally		
@@ -157,7 +162,7 @@ namespace Esprit
     /// <summary>
     /// Unregisters the event handler object. 
     /// </summary>
-    public void remove_OnCreate(_ISyncsEvents_OnCreateEventHandler h)
+    remove
     {
 			System.Threading.Monitor.Enter(this);		
 			try		
@@ -168,7 +173,7 @@ namespace Esprit
         for (int i = 0; i<count; i++)
         {
           _ISyncsEvents_SinkHelper pSink = (_ISyncsEvents_SinkHelper) this.m_aEventSinkHelpers[i];
-          if (pSink.m_OnCreateDelegate != null && pSink.m_OnCreateDelegate.Equals(h))
+          if (pSink.m_OnCreateDelegate != null && pSink.m_OnCreateDelegate.Equals(value))
           {
             // Remove it and unadvise.
             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -192,11 +197,14 @@ namespace Esprit
 				System.Threading.Monitor.Exit(this);	
 			}
 		}
+    }
    // Interface: _ISyncsEvents  Event : OnDelete 
     /// <summary>
     /// Registers the event handler object to start receiving callbacks. 
     /// </summary>
-    public void add_OnDelete(_ISyncsEvents_OnDeleteEventHandler h)
+    public event _ISyncsEvents_OnDeleteEventHandler OnDelete
+    {
+    add
     {
 			System.Threading.Monitor.Enter(this);		
 			try		
@@ -209,7 +217,7 @@ namespace Esprit
         this.m_ConnectionPoint.Advise(pSink, out cookie);
         pSink.m_dwCookie = cookie;
         // Only m_OnDeleteDelegate is set, and remove_OnDelete searches that field alone.
-        pSink.m_OnDeleteDelegate = h;
+        pSink.m_OnDeleteDelegate = value;
         this.m_aEventSinkHelpers.Add(pSink);
 			}
 			finally		
@@ -221,7 +229,7 @@ namespace Esprit
     /// <summary>
     /// Unregisters the event handler object. 
     /// </summary>
-    public void remove_OnDelete(_ISyncsEvents_OnDeleteEventHandler h)
+    remove
     {
 			System.Threading.Monitor.Enter(this);		
 			try		
@@ -232,7 +240,7 @@ namespace Esprit
         for (int i = 0; i<count; i++)
         {
           _ISyncsEvents_SinkHelper pSink = (_ISyncsEvents_SinkHelper) this.m_aEventSinkHelpers[i];
-          if (pSink.m_OnDeleteDelegate != null && pSink.m_OnDeleteDelegate.Equals(h))
+          if (pSink.m_OnDeleteDelegate != null && pSink.m_OnDeleteDelegate.Equals(value))
           {
             // Remove it and unadvise.
             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -256,11 +264,14 @@ namespace Esprit
 				System.Threading.Monitor.Exit(this);	
 			}
 		}
+    }
    // Interface: _ISyncsEvents  Event : OnModify 
     /// <summary>
     /// Registers the event handler object to start receiving callbacks. 
     /// </summary>
-    public void add_OnModify(_ISyncsEvents_OnModifyEventHandler h)
+    public event _ISyncsEvents_OnModifyEventHandler OnModify
+    {
+    add
     {
 			System.Threading.Monitor.Enter(this);		
 			try		
@@ -273,7 +284,7 @@ namespace Esprit
         this.m_ConnectionPoint.Advise(pSink, out cookie);
         pSink.m_dwCookie = cookie;
         // Only m_OnModifyDelegate is set, and remove_OnModify searches that field alone.
-        pSink.m_OnModifyDelegate = h;
+        pSink.m_OnModifyDelegate = value;
         this.m_aEventSinkHelpers.Add(pSink);
 			}
 			finally		
@@ -285,7 +296,7 @@ namespace Esprit
     /// <summary>
     /// Unregisters the event handler object. 
     /// </summary>
-    public void remove_OnModify(_ISyncsEvents_OnModifyEventHandler h)
+    remove
     {
 			System.Threading.Monitor.Enter(this);		
 			try		
@@ -296,7 +307,7 @@ namespace Esprit
         for (int i = 0; i<count; i++)
         {
           _ISyncsEvents_SinkHelper pSink = (_ISyncsEvents_SinkHelper) this.m_aEventSinkHelpers[i];
-          if (pSink.m_OnModifyDelegate != null && pSink.m_OnModifyDelegate.Equals(h))
+          if (pSink.m_OnModifyDelegate != null && pSink.m_OnModifyDelegate.Equals(value))
           {
             // Remove it and unadvise.
             this.m_aEventSinkHelpers.RemoveAt(i);
@@ -320,6 +331,7 @@ namespace Esprit
 				System.Threading.Monitor.Exit(this);	
 			}
 		}
+    }
    
 		/// <summary>
 		/// Constructs the class.
@@ -339,7 +351,7 @@ namespace Esprit
 		{
 			// The finalization logic runs now, and SuppressFinalize keeps the finalizer from
 			// repeating it.
-			Finalize();	
+			RemoveAllEventSinks();	
 			GC.SuppressFinalize(this);
 		}
 	}
