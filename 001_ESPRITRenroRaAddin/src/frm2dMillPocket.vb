@@ -181,8 +181,8 @@ Partial Public Class frm2dMillPocket
     ''' its strings as ANSI, so paths with characters outside the system code page will not reach
     ''' the engine intact.
     ''' </summary>
-    Private Declare Function submitRenroRa2dJobXMLDXF Lib ".\RenroRaEngines.dll" (ByRef xmlPath As String, ByRef dxfPath As String, ByVal dummy As Integer) As Integer
-    Private Declare Function getToolpathRecordsBinaryFile Lib ".\RenroRaEngines.dll" (ByVal JobID As Integer, ByRef OutputFile As String) As Integer
+    Private Declare Function submitRenroRa2dJobXMLDXF Lib ".\RenroRaEngines.dll" (ByVal xmlPath As String, ByVal dxfPath As String, ByVal dummy As Integer) As Integer
+    Private Declare Function getToolpathRecordsBinaryFile Lib ".\RenroRaEngines.dll" (ByVal JobID As Integer, ByVal OutputFile As String) As Integer
     Private Declare Function getProgress Lib ".\RenroRaEngines.dll" (ByVal JobID As Integer) As Double
 
     ''' <summary>
