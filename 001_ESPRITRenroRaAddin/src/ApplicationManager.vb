@@ -37,7 +37,7 @@ Module ApplicationManager
 
     ' EspritApplication Events
     ' ////////////////////////
-    Private Sub Application_AfterTemplateOpen(ByVal FileName As String) Handles Application.AfterDocumentNew, Application.AfterDocumentOpen
+    Private Sub Application_AfterTemplateOpen(ByVal FileName As String) Handles Application.AfterTemplateOpen, Application.AfterDocumentOpen
         ' New and opened documents both come here, so NewDocument is always False on this path.
         InitializeDocument()
     End Sub
