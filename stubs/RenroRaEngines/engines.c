@@ -426,51 +426,60 @@ static int job_2d(Job *j)
 {
     Params ps;
     Segs g = { 0 };
-    int err = read_xml(j->xml, &ps), rows = 0, nrow;
-    double *xs, *fb, *out, *row = NULL, D, step, doc, top, bottom, r, safe, feed, ymin = DBL_MAX, ymax = -DBL_MAX, prev, eps;
+    int err = read_xml(j->xml, &ps), rows = 0;
+    double *xs = NULL, *fb = NULL, *out = NULL, *row = NULL, D, step, doc, top, bottom, r, pc, safe, feed, prev, eps;
+    double ymin = DBL_MAX, ymax = -DBL_MAX;
     if (err) return err;
     D = param(&ps, "Tool Diameter", 0), step = param(&ps, "Stepover", 0), doc = param(&ps, "Depth of Cut", 0);
-    top = param(&ps, "Top Material Z", 0), feed = param(&ps, "Feedrate", 0);
+    top = param(&ps, "Top Material Z", 0), feed = param(&ps, "Feedrate", 0), pc = param(&ps, "Plunge Clearance", 0);
     bottom = top - param(&ps, "Total Depth", 0) + param(&ps, "Z Stock to Leave", 0);
     r = D / 2 + param(&ps, "XY Stock to Leave", 0);
-    safe = fmax(param(&ps, "Rapid Plane Z", top), top + param(&ps, "Plunge Clearance", 0));
+    safe = fmax(param(&ps, "Rapid Plane Z", top), top + pc);
     j->spindle = (int)param(&ps, "Spindle Speed", 0);
-    if (D <= 0) return E_TOOL;
-    if (step <= 0) return E_STEP;
-    if ((err = read_dxf(j->dxf, fmax(param(&ps, "Cut Tolerance", 0.001), 1e-6), &g))) return err;
-    xs = malloc(sizeof(double) * (g.n + 1)), fb = malloc(sizeof(double) * (2 * g.n + 1)), out = malloc(sizeof(double) * (3 * g.n + 1));
+    err = D <= 0 ? E_TOOL : step <= 0 ? E_STEP : read_dxf(j->dxf, fmax(param(&ps, "Cut Tolerance", 0.001), 1e-6), &g);
+    if (!err && (!(xs = malloc(sizeof(double) * (g.n + 1))) || !(fb = malloc(sizeof(double) * (2 * g.n + 1))) ||
+                 !(out = malloc(sizeof(double) * (3 * g.n + 1)))))
+        err = E_MEM;
     for (int i = 0; i < g.n; i++) ymin = fmin(ymin, fmin(g.s[i].y0, g.s[i].y1)), ymax = fmax(ymax, fmax(g.s[i].y0, g.s[i].y1));
-    /* rows of intervals, from y = ymin + r up by the stepover, the last one at ymax - r */
+    /* rows of intervals (y, count, pairs), from y = ymin + r up by the stepover, the last one at ymax - r */
     eps = 1e-9 * (1 + fabs(ymin) + fabs(ymax) + r);
-    for (double y = ymin + r + eps; xs && fb && out && !err && y <= ymax - r - eps / 2; y = fmin(y + step, y < ymax - r - 2 * eps ? ymax - r - eps : DBL_MAX)) {
+    for (double y = ymin + r + eps; !err && y <= ymax - r - eps / 2; y = fmin(y + step, y < ymax - r - 2 * eps ? ymax - r - eps : DBL_MAX)) {
         int m = offset_row(&g, y, r, xs, fb, out);
         if (!(row = realloc(row, sizeof(double) * (rows + 2 + m)))) err = E_MEM;
         else row[rows] = y, row[rows + 1] = m, memcpy(row + rows + 2, out, sizeof(double) * m), rows += 2 + m;
     }
-    if (!xs || !fb || !out) err = E_MEM;
-    nrow = rows;
-    /* depth steps from the top down to the bottom less the stock to leave */
-    for (double z = prev = top; !err && bottom < top && prev > bottom; prev = z) {
+    /* depth steps from the top down to the bottom plus the stock to leave */
+    for (double z = prev = top; !err && prev > bottom; prev = z) {
         z = doc > 0 && prev - doc > bottom + 1e-9 ? prev - doc : bottom;
-        for (int k = 0; k < nrow && !err; k += 2 + (int)row[k + 1])
+        for (int k = 0; k < rows && !err; k += 2 + (int)row[k + 1])
             for (int m = 0; m < (int)row[k + 1] && !err; m += 2)
-                err = cut_run(&j->path, row[k + 2 + m], row[k + 3 + m], row[k], z, fmin(prev + param(&ps, "Plunge Clearance", 0), safe), safe, feed);
+                err = cut_run(&j->path, row[k + 2 + m], row[k + 3 + m], row[k], z, fmin(prev + pc, safe), safe, feed);
         j->progress = (top - z) / (top - bottom);
     }
     free(xs), free(fb), free(out), free(row), free(g.s), free(ps.p);
     return err;
 }
 
+/* The stock cache (see getStockCacheBinaryFile): its grid in c, the file's bytes returned, NULL when unreadable. */
+static char *read_cache(const char *path, Grid *c)
+{
+    long len;
+    char *b = slurp(path, &len);
+    if (b && len >= 36 && !memcmp(b, "RRSC", 4)) {
+        memcpy(&c->nx, b + 4, 4), memcpy(&c->ny, b + 8, 4), memcpy(&c->x0, b + 12, 8), memcpy(&c->y0, b + 20, 8), memcpy(&c->c, b + 28, 8);
+        if (len == 36 + 8L * c->nx * c->ny) return b;
+    }
+    free(b);
+    return NULL;
+}
+
 /* Stock from the STL files, or from the cache a stock removal job wrote, resampled onto g. */
 static int load_stock(Job *j, Grid *g, const Tris *stock, const Tris *part)
 {
     if (j->cache) {
-        long len;
-        char *b = slurp(j->cache, &len);
         Grid c;
-        if (!b || len < 36 || memcmp(b, "RRSC", 4)) { free(b); return E_CACHE; }
-        memcpy(&c.nx, b + 4, 4), memcpy(&c.ny, b + 8, 4), memcpy(&c.x0, b + 12, 8), memcpy(&c.y0, b + 20, 8), memcpy(&c.c, b + 28, 8);
-        if (len != 36 + 8L * c.nx * c.ny) { free(b); return E_CACHE; }
+        char *b = read_cache(j->cache, &c);
+        if (!b) return E_CACHE;
         for (int jj = 0; jj < g->ny; jj++)
             for (int i = 0; i < g->nx; i++) {
                 int a = (int)floor((g->x0 + (i + 0.5) * g->c - c.x0) / c.c), bb = (int)floor((g->y0 + (jj + 0.5) * g->c - c.y0) / c.c);
@@ -517,15 +526,12 @@ static int job_3d(Job *j)
         (err = read_stls(j->ncheck, j->check, &check)))
         goto out;
     bounds(&part, lo, hi), bounds(&stock, lo, hi), bounds(&check, lo, hi);
-    if (j->cache && !err) { /* the cached stock's extent */
-        long len;
-        char *c = slurp(j->cache, &len);
-        int nx, ny;
-        double x0, y0, cc;
-        if (!c || len < 36) { free(c); err = E_CACHE; goto out; }
-        memcpy(&nx, c + 4, 4), memcpy(&ny, c + 8, 4), memcpy(&x0, c + 12, 8), memcpy(&y0, c + 20, 8), memcpy(&cc, c + 28, 8);
-        lo[0] = fmin(lo[0], x0), lo[1] = fmin(lo[1], y0), hi[0] = fmax(hi[0], x0 + nx * cc), hi[1] = fmax(hi[1], y0 + ny * cc);
-        free(c);
+    if (j->cache) { /* the cached stock's extent */
+        Grid c;
+        char *buf = read_cache(j->cache, &c);
+        if (!buf) { err = E_CACHE; goto out; }
+        lo[0] = fmin(lo[0], c.x0), lo[1] = fmin(lo[1], c.y0), hi[0] = fmax(hi[0], c.x0 + c.nx * c.c), hi[1] = fmax(hi[1], c.y0 + c.ny * c.c);
+        free(buf);
     }
     if (lo[0] > hi[0]) { err = E_STL; goto out; }
     if ((err = grid_init(&g, lo, hi, fmin(step / 2, D / 6), D / 2)) || (err = load_stock(j, &g, &stock, &part))) goto out;
