@@ -241,7 +241,7 @@ Partial Public Class Connect
         Next
         TBar.AddSeparator()
         TBar.AddSeparator()
-        TBar.Dock()
+        TBar.Dock(0)
 
         Marshal.ReleaseComObject(MyItem)
 

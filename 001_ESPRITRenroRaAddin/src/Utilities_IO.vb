@@ -1166,7 +1166,7 @@ Module Utilities_IO
                     ' chain.
                     ConvertESPToPlane(Feature.WorkCoordinate.Plane, NewPlane)
                     NewPlane.IsView = False
-                    mySelSet3.AlignPlane(NewPlane)
+                    mySelSet3.AlignPlane(NewPlane, espAlignPlaneMode.espAlignPlane)
                     myDocument.Refresh()
 
                     ' *****************************************************************
@@ -1186,7 +1186,7 @@ Module Utilities_IO
                     mySelSet3.Add(obj)
                     ConvertESPToPlane(Feature.WorkCoordinate.Plane, NewPlane)
                     NewPlane.IsView = False
-                    mySelSet3.AlignPlane(NewPlane)
+                    mySelSet3.AlignPlane(NewPlane, espAlignPlaneMode.espAlignPlane)
                     myDocument.Refresh()
                     mySelSet2.Add(mySelSet3(1))
                     counter = counter + 1

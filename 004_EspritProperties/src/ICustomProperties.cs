@@ -9,7 +9,7 @@ namespace EspritProperties
 	[ComImport]
 	[Guid("5FD4857E-C900-4C7A-9228-E13EBD7B7578")]
 	[TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDual)]
-	public interface ICustomProperties : IEnumerable
+	public partial interface ICustomProperties : IEnumerable
 	{
 		/// <summary>
 		/// DispId -4 is the standard COM NewEnum slot; the marshaler wraps the host's IEnumVARIANT

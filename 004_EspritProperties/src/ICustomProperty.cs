@@ -10,7 +10,7 @@ namespace EspritProperties
 	[ComImport]
 	[Guid("B46CEFD5-5BEA-4BCC-81C9-C29838CFC0E7")]
 	[TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDual)]
-	public interface ICustomProperty
+	public partial interface ICustomProperty
 	{
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[DispId(10)]

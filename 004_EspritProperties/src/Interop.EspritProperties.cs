@@ -114,7 +114,7 @@ namespace EspritProperties {
     }
     
     [Guid("FA7E2825-59E1-4952-924E-40F70F7D93BF"), ClassInterface(ClassInterfaceType.None), ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate)]
-    public class CustomPropertiesClass : ICustomProperties, CustomProperties, EspritConstants.IClone, ICopy, System.Collections.IEnumerable {
+    public partial class CustomPropertiesClass : ICustomProperties, CustomProperties, EspritConstants.IClone, ICopy, System.Collections.IEnumerable {
         
         /// <summary>
         /// DispId -4 is DISPID_NEWENUM. The custom marshaler wraps the returned IEnumVARIANT as an

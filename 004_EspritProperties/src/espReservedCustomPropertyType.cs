@@ -90,6 +90,7 @@ namespace EspritProperties
 		cadFeature,
 		espFreeFormFeatureElementNormalReversed,
 		espCadFeatureReferenceFaceProperty,
-		espCadFeatureNormalVectorProperty
+		espCadFeatureNormalVectorProperty,
+		espReservedCustomProperty_User_4
 	}
 }

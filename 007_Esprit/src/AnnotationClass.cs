@@ -14,7 +14,7 @@ namespace Esprit
     [Guid("44BE05D5-1A77-4728-863D-A077270ACE5F")]
     [ClassInterface(ClassInterfaceType.None)]
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
-    public class AnnotationClass : IAnnotation, Annotation, Notes, Leader, Dimension, Hatch
+    public partial class AnnotationClass : IAnnotation, Annotation, Notes, Leader, Dimension, Hatch
     {
         /// <summary>
         /// Marshals Ele as a C-style array, with SizeConst fixing the native length at 15 doubles.

@@ -9,7 +9,7 @@ namespace Esprit
     /// Curve coclass with editing operations.
     /// </summary>
     [TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("06D51E17-5624-44FB-8305-CA451810F484"), ClassInterface(ClassInterfaceType.None), ComImport]
-    public class CurveClass : ICurve, Curve
+    public partial class CurveClass : ICurve, Curve
     {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(113)]
         public virtual extern void Reverse();

@@ -18,7 +18,7 @@ namespace Esprit
     [TypeLibType(2)]
     [ClassInterface(ClassInterfaceType.None)]
     [ComImport]
-    public class DraftConicFeatureClass : IDraftConicFeature, DraftConicFeature, IGraphicObject, IFeature, IUnknownElement, IEnumerable
+    public partial class DraftConicFeatureClass : IDraftConicFeature, DraftConicFeature, IGraphicObject, IFeature, IUnknownElement, IEnumerable
     {
         
         

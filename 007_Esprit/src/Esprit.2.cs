@@ -19,7 +19,7 @@ namespace Esprit
 	[ComImport]
 	[Guid("7973FBC5-0796-4F77-BE66-2419F0EFA988")]
 	[TypeLibType(4288)]
-	public interface IFeatureSet : IFeature
+	public partial interface IFeatureSet : IFeature
 	{
 		/// <summary>
 		/// These redeclarations repeat IFeature members with "new" so the COM vtable order of this
@@ -51,7 +51,7 @@ namespace Esprit
 	[ComImport]
 	[TypeLibType(4288)]
 	[Guid("64D64494-84C8-4699-A6D8-767270B3821D")]
-	public interface IFeatureSets : IEnumerable
+	public partial interface IFeatureSets : IEnumerable
 	{
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[DispId(1)]
@@ -76,7 +76,7 @@ namespace Esprit
 	[ComImport]
 	[Guid("588C8065-2906-4FD1-876C-68CC9519F088")]
 	[TypeLibType(4288)]
-	public interface IFreeFormFeature : IFeature, IEnumerable
+	public partial interface IFreeFormFeature : IFeature, IEnumerable
 	{
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[DispId(1610743820)]
@@ -183,7 +183,7 @@ namespace Esprit
 	[ComImport]
 	[Guid("AB4D5FF3-17FB-4AE6-9BBB-D2FE25A02693")]
 	[TypeLibType(4288)]
-	public interface IGraphicObject
+	public partial interface IGraphicObject
 	{
 		/// <summary>
 		/// Base graphic object. Derived interfaces redeclare these three members first, so their
@@ -216,7 +216,7 @@ namespace Esprit
 	[ComImport]
 	[Guid("E449A63A-468F-44F8-B179-ED15FE3DC42E")]
 	[TypeLibType(4288)]
-	public interface IGraphicsCollection : IEnumerable
+	public partial interface IGraphicsCollection : IEnumerable
 	{
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[DispId(-4)]
@@ -259,7 +259,7 @@ namespace Esprit
 	[ComImport]
 	[Guid("BE358234-1792-44C0-A6DC-4AF800AF1268")]
 	[TypeLibType(4288)]
-	public interface IGroup
+	public partial interface IGroup
 	{
 		/// <summary>
 		/// DigitizeInformation is optional; leaving it out passes a missing VARIANT.
@@ -300,7 +300,7 @@ namespace Esprit
 	[ComImport]
 	[Guid("76760A7F-97F9-4023-A4D3-C1EF466117FB")]
 	[TypeLibType(4288)]
-	public interface IHeads : IEnumerable
+	public partial interface IHeads : IEnumerable
 	{
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[DispId(1)]
@@ -320,7 +320,7 @@ namespace Esprit
 	[ComImport]
 	[Guid("BFFBB58D-B8F5-4794-A3EF-216222C64C92")]
 	[TypeLibType(4288)]
-	public interface ILatheMachineSetup
+	public partial interface ILatheMachineSetup
 	{
 		/// <summary>
 		/// Save and Open take a file path as a BSTR. A failure in the COM call comes back as a
@@ -337,7 +337,7 @@ namespace Esprit
 	[ComImport]
 	[Guid("5B3577CA-AB75-40AF-8FF1-9E0C9982EAEF")]
 	[TypeLibType(4288)]
-	public interface ILayers : IEnumerable
+	public partial interface ILayers : IEnumerable
 	{
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[DispId(1)]
@@ -416,7 +416,7 @@ namespace Esprit
 	[ComImport]
 	[Guid("2E0B5F80-83EF-4583-815C-AD241E98B19A")]
 	[TypeLibType(4288)]
-	public interface IMillMachineSetup
+	public partial interface IMillMachineSetup
 	{
         /// <summary>
         /// The DispIds here differ from the ones in ILatheMachineSetup, 211 and 212. Late binding

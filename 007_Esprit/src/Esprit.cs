@@ -17,7 +17,7 @@ namespace Esprit
     [ComImport()]
     [Guid("69663F38-EE6F-409F-9540-30E15ACD8E0A")]
     [TypeLibType(((short)(0x1040)))]
-    public interface IDualApplication
+    public partial interface IDualApplication
     {
         
         /// <summary>
@@ -77,7 +77,7 @@ namespace Esprit
     [ComImport()]
     [Guid("E8F73F35-CA98-41CE-8EE7-570E9365EBF8")]
     [TypeLibType(((short)(0x1040)))]
-    public interface IDualDocument
+    public partial interface IDualDocument
     {
         
         [DispId(4)]
@@ -293,7 +293,7 @@ namespace Esprit
     [Guid("DB1BB12A-BBE5-46E7-9E4A-08C44954940D")]
     [InterfaceType(ComInterfaceType.InterfaceIsDual)]
     [TypeLibType(((short)(0x10C0)))]
-    public interface IFeature : IGraphicObject
+    public partial interface IFeature : IGraphicObject
     {
         
         /// <summary>
@@ -326,7 +326,7 @@ namespace Esprit
     [Guid("209B922B-0EB1-4E1F-9A38-F4272B49E752")]
     [InterfaceType(ComInterfaceType.InterfaceIsDual)]
     [TypeLibType(((short)(0x10C0)))]
-    public interface IFeatureChains : System.Collections.IEnumerable
+    public partial interface IFeatureChains : System.Collections.IEnumerable
     {
         
         [DispId(1)]

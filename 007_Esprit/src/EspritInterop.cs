@@ -13,7 +13,7 @@ namespace Esprit
     /// vtable, so members are not to be reordered.
     /// </summary>
     [ComImport, Guid("DE29E857-A27A-40F9-9961-B094A31C03DF"), TypeLibType(4288)]
-    public interface ISelectionSet : IGroup, IEnumerable
+    public partial interface ISelectionSet : IGroup, IEnumerable
     {
         /// <summary>
         /// Item and DigitizeInformation are marshaled as VARIANTs, so any boxed value may be
@@ -137,7 +137,7 @@ namespace Esprit
     /// COM collection of named selection sets. Member order must match the native vtable.
     /// </summary>
     [ComImport, Guid("1055CDA8-5BFD-40DB-A7BA-6AD82A8CEABF"), TypeLibType(4288)]
-    public interface ISelectionSets : IEnumerable
+    public partial interface ISelectionSets : IEnumerable
     {
         /// <summary>
         /// Returns the coclass SelectionSet rather than the ISelectionSet interface, as the type
@@ -161,7 +161,7 @@ namespace Esprit
     /// </summary>
     [ComImport]
     [TypeLibType(4288), Guid("409FD9E5-9807-4826-934D-8A668A359468")]
-    public interface ISimulation
+    public partial interface ISimulation
     {
         /// <summary>
         /// Point1 and Point2 are the opposite corners of the block. ParentStock is an optional
@@ -247,7 +247,7 @@ namespace Esprit
     /// Orientation can be read or set.
     /// </summary>
     [ComImport, TypeLibType(4288), Guid("A9B73C12-5A6D-4144-854F-5359E7BDB8C2")]
-    public interface ISimulationSolid
+    public partial interface ISimulationSolid
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x16)]
         void SaveToStlFile([MarshalAs(UnmanagedType.BStr), In] string File, [In] bool Binary);

@@ -31,7 +31,7 @@ namespace Esprit
   /// </summary>
   [ComImport]
   [Guid("364CB1C4-8CBC-4654-A1AB-E516E5DD2A87"), TypeLibType((short)4288)]
-  public interface IPlane
+  public partial interface IPlane
   {
     /// <summary>
     /// The buffer must hold at least 15 doubles; SizeConst fixes the marshaled length at 15, so a
@@ -75,7 +75,7 @@ namespace Esprit
   [TypeLibType((short)4288)]
   [Guid("D06DC678-EB2A-4F5B-A0B2-363E355FECF3")]
   [ComImport]
-  public interface IPlanes : IEnumerable
+  public partial interface IPlanes : IEnumerable
   {
     [DispId(1)]
     [return: MarshalAs(UnmanagedType.Interface)]
@@ -107,7 +107,7 @@ namespace Esprit
   [Guid("F325553B-9037-4C99-B736-964A31DEA03A"), TypeLibType((short)4288)]
   [ComImport]
   [DefaultMember("data")]
-  public interface IPoint : IGraphicObject
+  public partial interface IPoint : IGraphicObject
   {
     /// <summary>
     /// Same 15-double element layout as the other GetElement members; TypeLibFunc 64 marks it
@@ -201,7 +201,7 @@ namespace Esprit
   /// Esprit.ProjectManager
   /// </summary>
   [Guid("69C7DFAD-DC52-4E7C-9320-1F1D5AC2875C"), TypeLibType((short)4288), ComImport]
-  public interface IProjectManager : IDockingBar
+  public partial interface IProjectManager : IDockingBar
   {
     /// <summary>
     /// Each argument is an optional VARIANT; an omitted one is sent as missing, so only the
@@ -357,7 +357,7 @@ namespace Esprit
   [ComImport]
   [Guid("F4C12C01-CCE2-408C-9B22-74A15219E02B")]
   [TypeLibType((short)4288)]
-  public interface ISegment : IGraphicObject
+  public partial interface ISegment : IGraphicObject
   {
     [DispId(1610743820)]
     [TypeLibFunc((short)64)]
@@ -404,7 +404,7 @@ namespace Esprit
   /// </summary>
   [Guid("2769CD06-6B14-4D43-853A-E765CA403C54"), TypeLibType((short)4288)]
   [ComImport]
-  public interface ISegments : IEnumerable
+  public partial interface ISegments : IEnumerable
   {
     /// <summary>
     /// Both endpoints must be Point objects belonging to the application; coordinates alone are not

@@ -10,7 +10,7 @@ namespace Esprit
 	/// </summary>
 	[ComImport, TypeLibType((short)2), Guid("E4D533DA-B980-497F-838E-4BA9CD7F5FE1")]
 	[ClassInterface((short)0)]
-	public class FeatureChainsClass : IFeatureChains, FeatureChains, System.Collections.IEnumerable
+	public partial class FeatureChainsClass : IFeatureChains, FeatureChains, System.Collections.IEnumerable
 	{
 		[MethodImpl(MethodImplOptions.InternalCall), DispId(1)]
 		[return: MarshalAs(UnmanagedType.Interface)]

@@ -5,7 +5,7 @@ using System.Runtime.CompilerServices;
 namespace Esprit
 {
 	[ComImport, TypeLibType((short)2), ClassInterface((short)0), Guid("64894D1B-8B10-4831-8C8C-DD314ADA1113")]
-	public class FeaturePtopClass : IFeaturePtop, FeaturePtop
+	public partial class FeaturePtopClass : IFeaturePtop, FeaturePtop
 	{
 		/// <summary>
 		/// Hidden from type-library browsers; Ele is marshalled as a C-style array whose size comes

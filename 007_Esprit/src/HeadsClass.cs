@@ -13,7 +13,7 @@ namespace Esprit
   [ComImport]
   [Guid("6A726D25-A200-41A7-9CF9-203FEF359895")]
   [TypeLibType(TypeLibTypeFlags.FCanCreate)]
-  public class HeadsClass : IHeads, Heads, IEnumerable
+  public partial class HeadsClass : IHeads, Heads, IEnumerable
   {
     [MethodImpl(MethodImplOptions.InternalCall)]
     [DispId(1)]

@@ -13,7 +13,7 @@ namespace Esprit
   [DefaultMember("data")]
   [TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDispatchable)]
   [ComImport]
-  public interface IArc : IGraphicObject
+  public partial interface IArc : IGraphicObject
   {
     [DispId(0x6002000C)]
     [TypeLibFunc((short) 0x40)]

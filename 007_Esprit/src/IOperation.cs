@@ -13,7 +13,7 @@ namespace Esprit
     [Guid("DD69EDA0-293A-416A-B801-4EAFEC44D434")]
     [ComImport]
     [TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDispatchable)]
-    public interface IOperation : IGraphicObject, IEnumerable
+    public partial interface IOperation : IGraphicObject, IEnumerable
     {
         /// <summary>
         /// SizeConst fixes the buffer at 15 doubles; pass an array of at least that length, or the

@@ -13,7 +13,7 @@ namespace Esprit
     [Guid("FBBA7A9B-5916-46C5-AFAA-18FDCF6B59F2")]
     [TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDispatchable)]
     [ComImport]
-    public interface IOperations : IEnumerable
+    public partial interface IOperations : IEnumerable
     {
         /// <summary>
         /// pIFeature defaults to null and vOptArg may be omitted; Technology crosses as IDispatch,

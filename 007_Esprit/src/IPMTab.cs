@@ -10,7 +10,7 @@ namespace Esprit
     [Guid("FCB4C85E-3FEC-4849-A0D5-A29E9130507D")]
     [TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDispatchable)]
     [ComImport]
-    public interface IPMTab
+    public partial interface IPMTab
     {
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(1)]
@@ -23,7 +23,7 @@ namespace Esprit
     [Guid("4152E522-2B36-46DB-9BDF-F7C699225858")]
     [TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDispatchable)]
     [ComImport]
-    public interface IPMTabs : IEnumerable
+    public partial interface IPMTabs : IEnumerable
     {
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(-4)]

@@ -15,7 +15,7 @@ namespace Esprit
         System.Runtime.InteropServices.TypeLibTypeFlags.FDual)]
     [System.Runtime.InteropServices.ComImport()]
     [System.Runtime.InteropServices.GuidAttribute("106E9EC4-1CC2-48AC-887F-4A4033005496")]
-    public interface ISolid : IGraphicObject
+    public partial interface ISolid : IGraphicObject
     {
         /// <summary>
         /// <para>Function GetElement()</para>

@@ -17,7 +17,7 @@ namespace Esprit
         System.Runtime.InteropServices.TypeLibTypeFlags.FDual)]
     [System.Runtime.InteropServices.ComImport()]
     [System.Runtime.InteropServices.GuidAttribute("9A7729E4-49FC-48DD-92AD-D5008B925976")]
-    public interface ISolids : System.Collections.IEnumerable
+    public partial interface ISolids : System.Collections.IEnumerable
     {
         /// <summary>
         /// <para>function GetEnumerator() As Enumerator</para>

@@ -14,7 +14,7 @@ namespace Esprit
         System.Runtime.InteropServices.TypeLibTypeFlags.FDual)]
     [System.Runtime.InteropServices.ComImport()]
     [System.Runtime.InteropServices.GuidAttribute("A0CF3A4A-24F6-4905-9126-C8A2581339A4")]
-    public interface ISpindle : IHeadSpindleTurret
+    public partial interface ISpindle : IHeadSpindleTurret
     {
         /// <summary>
         /// <para>function GetStartTurningProfile() As FeatureChain</para>

@@ -17,7 +17,7 @@ namespace Esprit
         System.Runtime.InteropServices.TypeLibTypeFlags.FDual)]
     [System.Runtime.InteropServices.ComImport()]
     [System.Runtime.InteropServices.GuidAttribute("C7CC35CD-A784-431F-84B9-47E3995034B0")]
-    public interface ISpindles : System.Collections.IEnumerable
+    public partial interface ISpindles : System.Collections.IEnumerable
     {
         /// <summary>
         /// <para>Function Add As Spindle</para>

@@ -16,7 +16,7 @@ namespace Esprit
         System.Runtime.InteropServices.TypeLibTypeFlags.FDual)]
     [System.Runtime.InteropServices.ComImport()]
     [System.Runtime.InteropServices.GuidAttribute("19B93A94-9401-4DBA-93C3-326967C6649E")]
-    public interface IToolBar : IDockingBar
+    public partial interface IToolBar : IDockingBar
     {
         /// <summary>
         /// <para>Sub Move(Left As Variant, Top As Variant, Width As Variant, Height As Variant)</para>

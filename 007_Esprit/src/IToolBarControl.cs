@@ -17,7 +17,7 @@ namespace Esprit
         System.Runtime.InteropServices.TypeLibTypeFlags.FDual)]
     [System.Runtime.InteropServices.ComImport()]
     [System.Runtime.InteropServices.GuidAttribute("A10BBDE2-722F-4687-98A4-C6A6A675C3CA")]
-    public interface IToolBarControl
+    public partial interface IToolBarControl
     {
         /// <summary>
         /// <para>Sub SetBitmap(SmallBitmap As String, LargeBitmap As String)</para>

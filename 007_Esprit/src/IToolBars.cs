@@ -17,7 +17,7 @@ namespace Esprit
         System.Runtime.InteropServices.TypeLibTypeFlags.FOleAutomation)]
     [System.Runtime.InteropServices.ComImport()]
     [System.Runtime.InteropServices.GuidAttribute("6368EAFE-ACE6-4D74-A55F-EF7356C80A21")]
-    public interface IToolBars : System.Collections.IEnumerable
+    public partial interface IToolBars : System.Collections.IEnumerable
     {
         /// <summary>
         /// <para>function GetEnumerator() As Enumerator</para>

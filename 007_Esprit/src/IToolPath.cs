@@ -15,7 +15,7 @@ namespace Esprit
     [System.Reflection.DefaultMemberAttribute("ItemCopy")]
     [System.Runtime.InteropServices.ComImport()]
     [System.Runtime.InteropServices.GuidAttribute("31C51871-7256-486E-B83A-6026AB28041A")]
-    public interface IToolPath
+    public partial interface IToolPath
     {
         /// <summary>
         /// <para>Function ItemCopy() As ToolPathItem</para>

@@ -5,7 +5,7 @@ namespace Esprit {
     [ComImport()]
     [Guid("83D594E5-4DC1-4E82-8B9E-4395D8D69CA5")]
     [TypeLibType(4288)]
-    public interface IWorkCoordinate : IGraphicObject {
+    public partial interface IWorkCoordinate : IGraphicObject {
         
         /// <summary>
         /// Ele holds 15 doubles, the same fixed layout as other graphic elements.
@@ -31,13 +31,9 @@ namespace Esprit {
         void Save([In()] [MarshalAs(UnmanagedType.BStr)] string File);
         
         /// <summary>
-        /// WorkPlane is split into get_ and set_ methods sharing DispId 116; the setter takes the
-        /// struct by reference.
+        /// WorkPlane is one property with get and set, DispId 116.
         /// </summary>
         [DispId(116)]
-        ESPPLANE get_WorkPlane();
-        
-        [DispId(116)]
-        void set_WorkPlane([In()] ref ESPPLANE pVal);
+        ESPPLANE WorkPlane { get; [param: In()] set; }
     }
 }

@@ -12,7 +12,7 @@ namespace Esprit
     [System.Runtime.InteropServices.Guid("558C558B-68F9-4151-9E41-119E1F43C89E")]
     [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [System.Runtime.InteropServices.ComImport()]
-    public class FeatureSetClass : IFeatureSet, FeatureSet
+    public partial class FeatureSetClass : IFeatureSet, FeatureSet
     {
         
         /// <summary>
@@ -62,7 +62,7 @@ namespace Esprit
     [System.Runtime.InteropServices.Guid("F4AB23DA-3B86-4094-93E1-456EC52A3938")]
     [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [System.Runtime.InteropServices.ComImport()]
-    public class FeatureSetsClass : IFeatureSets, FeatureSets, System.Collections.IEnumerable
+    public partial class FeatureSetsClass : IFeatureSets, FeatureSets, System.Collections.IEnumerable
     {
         
         /// <summary>
@@ -101,7 +101,7 @@ namespace Esprit
     [System.Runtime.InteropServices.Guid("346103F5-7684-433F-B695-E1EF19C232F9")]
     [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [System.Runtime.InteropServices.ComImport()]
-    public class FreeFormFeatureClass : IFreeFormFeature, FreeFormFeature, IGraphicObject, IFeature, IUnknownElement, System.Collections.IEnumerable
+    public partial class FreeFormFeatureClass : IFreeFormFeature, FreeFormFeature, IGraphicObject, IFeature, IUnknownElement, System.Collections.IEnumerable
     {
         
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
@@ -227,7 +227,7 @@ namespace Esprit
     [System.Runtime.InteropServices.Guid("BBFB8B53-42C7-4A20-AA03-862FF85D0F4E")]
     [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [System.Runtime.InteropServices.ComImport()]
-    public class GraphicObjectClass : IGraphicObject, GraphicObject
+    public partial class GraphicObjectClass : IGraphicObject, GraphicObject
     {
         
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]

@@ -236,7 +236,7 @@ namespace Esprit
     [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(2)))]
     [System.Runtime.InteropServices.ClassInterfaceAttribute(((short)(0)))]
     [System.Runtime.InteropServices.ComImportAttribute()]
-    public class OperationClass : IOperation, Operation, System.Collections.IEnumerable {
+    public partial class OperationClass : IOperation, Operation, System.Collections.IEnumerable {
         
         // Methods
         [System.Runtime.InteropServices.DispIdAttribute(1610743820)]
@@ -572,7 +572,7 @@ namespace Esprit
     [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(2)))]
     [System.Runtime.InteropServices.ClassInterfaceAttribute(((short)(0)))]
     [System.Runtime.InteropServices.ComImportAttribute()]
-    public class PMTabClass : IPMTab, PMTab {
+    public partial class PMTabClass : IPMTab, PMTab {
         
         // Methods
         [System.Runtime.InteropServices.DispIdAttribute(1)]

@@ -275,7 +275,7 @@ namespace Esprit
     public interface Segment : ISegment { }
 
     [ComImport, Guid("A72E49FC-47E4-4B04-943F-1D4ABC7376C8"), CoClass(typeof(FeatureChainClass))]
-    public interface FeatureChain { }
+    public partial interface FeatureChain { }
 
     [ComImport, Guid("7AB89936-46AC-46E6-803B-351D800FEFC3")]
     public interface IFeatureRecognition { }
@@ -299,7 +299,7 @@ namespace Esprit
     public interface IHeadSpindleTurret { }
 
     [ComImport, Guid("7C309FE5-A6EF-42A4-AFFF-5D1EC710BAAC")]
-    public interface Layer { }
+    public partial interface Layer { }
 
     [ComImport, Guid("8870716E-0BE0-4F1B-82D7-22032EB68B7E")]
     public interface Note { }
@@ -369,12 +369,12 @@ namespace Esprit
     }
 
     [ComImport, Guid("0ED3C4BC-3F70-4D7A-B415-FE25F85B8A47"), ClassInterface((short) 0), TypeLibType((short) 2)]
-    public class FeatureChainClass : FeatureChain
+    public partial class FeatureChainClass : FeatureChain
     {
     }
 
     [ComImport, Guid("7D7FA276-0BAD-47FD-81A9-A7FE492C8B05"), ClassInterface((short) 0), TypeLibType((short) 2)]
-    public class ArcClass : IArc, Arc
+    public partial class ArcClass : IArc, Arc
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x6002000C), TypeLibFunc((short) 0x40)]
         public virtual extern void GetElement([Out, MarshalAs(UnmanagedType.LPArray, SizeParamIndex = 0, SizeConst = 15)] double[] Ele);
@@ -395,7 +395,7 @@ namespace Esprit
     }
 
     [ComImport, Guid("4D026DC2-3783-470A-9333-B5325EE13022"), ClassInterface((short) 0), TypeLibType((short) 2)]
-    public class CircleClass : ICircle, Circle
+    public partial class CircleClass : ICircle, Circle
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x6002000C), TypeLibFunc((short) 0x40)]
         public virtual extern void GetElement([Out, MarshalAs(UnmanagedType.LPArray, SizeParamIndex = 0, SizeConst = 15)] double[] Ele);
@@ -406,7 +406,7 @@ namespace Esprit
     }
 
     [ComImport, Guid("1935810D-3E12-4416-B834-6D1678DCA68F"), ClassInterface((short) 0), TypeLibType((short) 2)]
-    public class SegmentClass : ISegment, Segment
+    public partial class SegmentClass : ISegment, Segment
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(1610743820), TypeLibFunc((short) 64)]
         public virtual extern void GetElement([Out, MarshalAs(UnmanagedType.LPArray, SizeConst = 15, SizeParamIndex = 0)] double[] Ele);

@@ -315,7 +315,7 @@ namespace Esprit {
     [global::System.Runtime.InteropServices.TypeLibType((short)2)]
     [global::System.Runtime.InteropServices.ClassInterface(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
     [global::System.Runtime.InteropServices.ComImport()]
-    public class SelectionSetsClass : ISelectionSets, SelectionSets, global::System.Collections.IEnumerable {
+    public partial class SelectionSetsClass : ISelectionSets, SelectionSets, global::System.Collections.IEnumerable {
         
         /// <summary>
         /// Name is marshalled as a BSTR. The returned set is a new runtime-callable wrapper around

@@ -92,7 +92,7 @@ namespace Esprit
     /// implements the geometry interface IComLine, so it can be passed where one is expected.
     /// </summary>
     [ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("8B05D7C1-EA3A-4735-91B7-513A2B20F383"), ClassInterface(ClassInterfaceType.None), DefaultMember("data")]
-    public class LineClass : ILine, Line, EspritGeometryBase.IComLine
+    public partial class LineClass : ILine, Line, EspritGeometryBase.IComLine
     {
         /// <summary>
         /// Returns the element as 15 doubles (SizeConst 0x0f); the [Out] array is filled by the

@@ -10,7 +10,7 @@ namespace Esprit {
     [Guid("2A621102-A428-4C7B-B806-A5DFB7B2088B")]
     [TypeLibType(2)]
     [ComImport()]
-    public class LayersClass : ILayers, Layers, System.Collections.IEnumerable {
+    public partial class LayersClass : ILayers, Layers, System.Collections.IEnumerable {
         
         /// <summary>
         /// Add creates a layer with the given name and returns it.

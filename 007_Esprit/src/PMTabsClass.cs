@@ -11,7 +11,7 @@ namespace Esprit
 	/// to change.
 	/// </summary>
 	[ComImport, Guid("4348F05A-67A5-495B-8496-8BF1CD97D97F"), TypeLibType(TypeLibTypeFlags.FCanCreate), ClassInterface(ClassInterfaceType.None)]
-	public class PMTabsClass : IPMTabs, PMTabs, IEnumerable
+	public partial class PMTabsClass : IPMTabs, PMTabs, IEnumerable
 	{
 		/// <summary>
 		/// DispId -4 is the COM DISPID_NEWENUM slot; the custom marshaler turns the returned

@@ -9,7 +9,7 @@ namespace Esprit
 	/// their DispIds, so changing a DispId breaks dispatch callers.
 	/// </summary>
 	[ComImport, ClassInterface(ClassInterfaceType.None), Guid("A6CFAC53-E00E-4A18-B175-759CAC605C67"), TypeLibType(TypeLibTypeFlags.FCanCreate)]
-	public class PlaneClass : IPlane, Plane
+	public partial class PlaneClass : IPlane, Plane
 	{
 		/// <summary>
 		/// The caller must supply an array of at least 15 doubles, because SizeConst fixes the

@@ -10,7 +10,7 @@ namespace Esprit
 	/// or index.
 	/// </summary>
 	[ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("F66C1819-5835-4D1E-800E-650135651B44"), ClassInterface(ClassInterfaceType.None)]
-	public class PlanesClass : IPlanes, Planes, IEnumerable
+	public partial class PlanesClass : IPlanes, Planes, IEnumerable
 	{
 		[MethodImpl(MethodImplOptions.InternalCall), DispId(1)]
 		[return: MarshalAs(UnmanagedType.Interface)]

@@ -10,7 +10,7 @@ namespace Esprit
 	/// for late-bound callers.
 	/// </summary>
 	[ComImport, DefaultMember("data"), Guid("7BC728B8-8949-4FA9-BD2E-35CD4A8D52FF"), TypeLibType(TypeLibTypeFlags.FCanCreate), ClassInterface(ClassInterfaceType.None)]
-	public class PointClass : IPoint, Point, IPointInternal, EspritGeometryBase.IComPoint
+	public partial class PointClass : IPoint, Point, IPointInternal, EspritGeometryBase.IComPoint
 	{
 		/// <summary>
 		/// The element buffer is fixed at 15 doubles; pass an array of that size or larger.

@@ -9,7 +9,7 @@ namespace Esprit
 	/// COM coclass wrapper for the project manager window.
 	/// </summary>
 	[ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("305E1F27-742F-4D8D-8232-2A2CBEF3E758"), ClassInterface(ClassInterfaceType.None)]
-	public class ProjectManagerClass : IProjectManager, ProjectManager
+	public partial class ProjectManagerClass : IProjectManager, ProjectManager
 	{
 		/// <summary>
 		/// Each argument is an optional VARIANT; arguments left out arrive as missing, not as zero.

@@ -12,7 +12,7 @@ namespace Esprit
 	/// through separate vtables.
 	/// </summary>
 	[ComImport, Guid("863C0872-5D59-4052-85BC-2D8791CE4674"), ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate)]
-	public class RuledFeatureClass : IRuledFeature, RuledFeature, IGraphicObject, IFeature, IUnknownElement, IEnumerable
+	public partial class RuledFeatureClass : IRuledFeature, RuledFeature, IGraphicObject, IFeature, IUnknownElement, IEnumerable
 	{
 		/// <summary>
 		/// The element buffer must hold at least 15 doubles.

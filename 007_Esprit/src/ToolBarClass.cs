@@ -13,7 +13,7 @@ namespace Esprit
     [ClassInterface(ClassInterfaceType.None)]
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [ComImport]
-    public class ToolBarClass : IToolBar, ToolBar
+    public partial class ToolBarClass : IToolBar, ToolBar
     {
         /// <summary>
         /// All four values are optional VARIANTs; an omitted one is sent as a missing argument

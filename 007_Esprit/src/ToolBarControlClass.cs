@@ -13,7 +13,7 @@ namespace Esprit
     [ClassInterface(ClassInterfaceType.None)]
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [ComImport]
-    public class ToolBarControlClass : IToolBarControl, ToolBarControl
+    public partial class ToolBarControlClass : IToolBarControl, ToolBarControl
     {
         /// <summary>
         /// Both bitmaps are passed as BSTR strings, small first then large.

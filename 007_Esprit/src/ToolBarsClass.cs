@@ -15,7 +15,7 @@ namespace Esprit
     [Guid("EB967221-3C55-4BD7-9BF3-95F169E3E33A")]
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [ClassInterface(ClassInterfaceType.None)]
-    public class ToolBarsClass : IToolBars, ToolBars, IEnumerable
+    public partial class ToolBarsClass : IToolBars, ToolBars, IEnumerable
     {
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(5)]

@@ -14,7 +14,7 @@ namespace Esprit
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [ClassInterface(ClassInterfaceType.None)]
     [ComImport]
-    public class ToolPathClass : IToolPath, ToolPath
+    public partial class ToolPathClass : IToolPath, ToolPath
     {
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(0)]

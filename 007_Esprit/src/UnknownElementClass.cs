@@ -13,7 +13,7 @@ namespace Esprit
     [Guid("E7BE0C22-A487-41A4-9A86-4D363098B346")]
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [ClassInterface(ClassInterfaceType.None)]
-    public class UnknownElementClass : IUnknownElement, UnknownElement
+    public partial class UnknownElementClass : IUnknownElement, UnknownElement
     {
         /// <summary>
         /// Ele must be allocated by the caller with at least 15 doubles; the callee writes into it.

@@ -16,7 +16,7 @@ namespace Esprit
     [ClassInterface(ClassInterfaceType.None)]
     [ComImport]
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
-    public class WorkCoordinateClass : IWorkCoordinate,
+    public partial class WorkCoordinateClass : IWorkCoordinate,
                                        WorkCoordinate
     {
 
@@ -52,26 +52,16 @@ namespace Esprit
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern void SetElement([In, MarshalAs(UnmanagedType.LPArray, SizeParamIndex=0, SizeConst=15)] double[] Ele);
 
-        /// <summary>
-        /// Setter and getter share DispId 0x74 because COM models WorkPlane as a single property
-        /// with put and get accessors.
-        /// </summary>
-        [DispId(0x74)]
-        [SpecialName]
-        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        public virtual extern void set_WorkPlane([In] ref ESPPLANE pVal);
         #endregion Methods 
 
         #region Properties (1) 
 
         /// <summary>
-        /// Returns the struct by value, so changing the result has no effect until it is passed
-        /// back through set_WorkPlane.
+        /// Returns the struct by value, so changing the result has no effect until it is set
+        /// back through WorkPlane.
         /// </summary>
         [DispId(0x74)]
-        [SpecialName]
-        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        public virtual extern ESPPLANE get_WorkPlane();
+        public virtual extern ESPPLANE WorkPlane { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [param: In] set; }
         #endregion Properties 
 
     }
