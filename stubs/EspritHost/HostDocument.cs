@@ -1,0 +1,22 @@
+// Stand-in for the CAM host program (part of stubs/EspritHost): the open document, with the group of
+// picked features and operations that the add-in's commands read.
+namespace EspritHost
+{
+    using System;
+    using System.Collections.Generic;
+
+    class HostDocument : Esprit.DocumentClass
+    {
+        readonly HostGroup group = new HostGroup();
+
+        public override Esprit.Group Group => group;
+    }
+
+    class HostGroup : Esprit.GroupClass
+    {
+        public readonly List<Esprit.GraphicObject> Items = new List<Esprit.GraphicObject>();
+
+        public override int Count => Items.Count;
+        public override Esprit.GraphicObject this[int Index] => Items[Index - 1];
+    }
+}

@@ -1,0 +1,81 @@
+// Stand-in for the CAM host program (part of stubs/EspritHost): the project manager, whose tabs
+// the add-in's forms are docked into by their window handle.
+namespace EspritHost
+{
+    using System;
+    using System.Windows.Forms;
+
+    class HostProjectManager : Esprit.ProjectManagerClass
+    {
+        readonly TabControl tabs;
+        readonly HostPMTabs pmTabs;
+
+        public HostProjectManager(TabControl tabs)
+        {
+            this.tabs = tabs;
+            pmTabs = new HostPMTabs(tabs);
+        }
+
+        public override Esprit.PMTabs PMTabs => pmTabs;
+        public override bool Visible { get => tabs.Visible; set => tabs.Visible = value; }
+    }
+
+    class HostPMTabs : Esprit.PMTabsClass
+    {
+        readonly TabControl tabs;
+
+        public HostPMTabs(TabControl tabs) => this.tabs = tabs;
+
+        /// <summary>
+        /// Docks the form whose handle is given into a new tab page, shows it and returns its tab.
+        /// </summary>
+        public override Esprit.PMTab Add(int HWND, string Caption, int Icon, object Order)
+        {
+            var form = (Form)Control.FromHandle(new IntPtr(HWND));
+            var page = new TabPage(Caption);
+            form.TopLevel = false;
+            form.FormBorderStyle = FormBorderStyle.None;
+            form.Dock = DockStyle.Fill;
+            page.Controls.Add(form);
+            tabs.TabPages.Add(page);
+            form.Show();
+            return new HostPMTab(page);
+        }
+
+        public override void Remove(int HWND)
+        {
+            foreach (TabPage page in tabs.TabPages)
+                if (new HostPMTab(page).HWND == HWND)
+                {
+                    page.Controls.Clear();
+                    tabs.TabPages.Remove(page);
+                    return;
+                }
+        }
+
+        public override int Count => tabs.TabCount;
+        public override Esprit.PMTab this[int Index] => new HostPMTab(tabs.TabPages[Index - 1]);
+        public override int HWND => tabs.Handle.ToInt32();
+        public override void ActivateTab(int Index) => tabs.SelectedIndex = Index - 1;
+
+        public override Esprit.PMTab ActiveTab
+        {
+            get => new HostPMTab(tabs.SelectedTab);
+            set => tabs.SelectedTab = ((HostPMTab)value).Page;
+        }
+    }
+
+    class HostPMTab : Esprit.PMTabClass
+    {
+        public readonly TabPage Page;
+
+        public HostPMTab(TabPage page) => Page = page;
+
+        public override string Caption => Page.Text;
+
+        /// <summary>
+        /// The handle of the window shown in the tab, the one given to Add.
+        /// </summary>
+        public override int HWND => Page.Controls[0].Handle.ToInt32();
+    }
+}

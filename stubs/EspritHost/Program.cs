@@ -1,0 +1,68 @@
+// Stand-in for the CAM host program (stubs/EspritHost): it opens its window with a document, loads the
+// add-in by its ProgId, connects it with the stand-in Application and disconnects it when the window
+// closes. Run it with Mono: MONO_IOMAP=all mono EspritHost.exe
+namespace EspritHost
+{
+    using System;
+    using System.IO;
+    using System.Reflection;
+    using System.Runtime.InteropServices;
+    using System.Windows.Forms;
+    using Extensibility;
+
+    public sealed class Host
+    {
+        public const string AddInProgId = "ESPRITRenroRaAddin.Connect";
+
+        public readonly HostWindow Window;
+        public readonly Esprit.Application Application;
+        public readonly IDTExtensibility2 AddIn;
+
+        /// <summary>
+        /// Makes the stand-in Application over the window, with TempDir (ending in a separator)
+        /// holding USER/, and connects the add-in to it.
+        /// </summary>
+        public Host(HostWindow window, string tempDir)
+        {
+            MonoCom.RegisterStandIns(typeof(Host).Assembly);
+            MonoCom.Factory(typeof(EspritTechnology.TechnologyUtilityClass), () => new FreeTechnologyUtility());
+            Window = window;
+            Application = new HostApplication(window, tempDir);
+            Assembly.Load("ESPRITRenroRaAddin");
+            AddIn = (IDTExtensibility2)Microsoft.VisualBasic.Interaction.CreateObject(AddInProgId);
+            Array custom = new object[0];
+            AddIn.OnConnection(Application, ext_ConnectMode.ext_cm_Startup, Application.AddIn, ref custom);
+        }
+
+        public void Disconnect()
+        {
+            Array custom = new object[0];
+            AddIn.OnDisconnection(ext_DisconnectMode.ext_dm_HostShutdown, ref custom);
+        }
+
+        [STAThread]
+        static void Main()
+        {
+            System.Windows.Forms.Application.EnableVisualStyles();
+            var window = new HostWindow();
+            var host = new Host(window, Path.Combine(Path.GetTempPath(), "EspritHost") + Path.DirectorySeparatorChar);
+            window.FormClosed += (s, e) => host.Disconnect();
+            System.Windows.Forms.Application.Run(window);
+        }
+    }
+
+    /// <summary>
+    /// What the add-in's New TechnologyUtilityClass() stands for: a utility tied to no document,
+    /// whose events are subscribed to and never raised.
+    /// </summary>
+    [ComVisible(true), ClassInterface(ClassInterfaceType.None)]
+    public class FreeTechnologyUtility : EspritTechnology._ITechnologyUtilityEvents_Event
+    {
+        public event EspritTechnology._ITechnologyUtilityEvents_OnEditEventHandler OnEdit;
+        public event EspritTechnology._ITechnologyUtilityEvents_OnShutdownEventHandler OnShutdown;
+        public event EspritTechnology._ITechnologyUtilityEvents_OnBeforeRebuildEventHandler OnBeforeRebuild;
+        public event EspritTechnology._ITechnologyUtilityEvents_OnInitializeCompleteEventHandler OnInitializeComplete;
+        public event EspritTechnology._ITechnologyUtilityEvents_OnBeforeCalculationEventHandler OnBeforeCalculation;
+        public event EspritTechnology._ITechnologyUtilityEvents_ActionEventHandler Action;
+    }
+}
