@@ -774,6 +774,7 @@ Partial Class frm2dMillPocket
         Me.boxPolarInterpolation.Location = New System.Drawing.Point(6, 6)
         Me.boxPolarInterpolation.Name = "boxPolarInterpolation"
         Me.boxPolarInterpolation.Size = New System.Drawing.Size(742, 60)
+        Me.boxPolarInterpolation.Visible = False
         'boxPolarInterpolation_size
         Me.boxPolarInterpolation_size.AutoSize = True
         Me.boxPolarInterpolation_size.Location = New System.Drawing.Point(15, 46)
@@ -1005,6 +1006,7 @@ Partial Class frm2dMillPocket
         Me.pnlRampHelix_Image.Name = "pnlRampHelix_Image"
         Me.pnlRampHelix_Image.Size = New System.Drawing.Size(131, 47)
         Me.pnlRampHelix_Image.TabIndex = 9
+        Me.pnlRampHelix_Image.Visible = False
         'PictureBox_Helix
         Me.PictureBox_Helix.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox_Helix.Image = My.Resources.Resources.Helix
