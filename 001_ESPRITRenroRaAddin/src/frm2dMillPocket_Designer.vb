@@ -537,7 +537,7 @@ Partial Class frm2dMillPocket
         Me.tboxFeedUnit.ReadOnly = True
         Me.tboxFeedUnit.Size = New System.Drawing.Size(280, 20)
         Me.tboxFeedUnit.Tag = "String"
-        Me.tboxFeedUnit.Text = "On top"
+        Me.tboxFeedUnit.Text = ""
         Me.tboxFeedUnit.Visible = False
         'FeedUnit
         Me.FeedUnit.Location = New System.Drawing.Point(200, 125)
