@@ -14,9 +14,9 @@ namespace EspritHost
 
     class HostGroup : Esprit.GroupClass
     {
-        public readonly List<Esprit.GraphicObject> Items = new List<Esprit.GraphicObject>();
+        readonly List<Esprit.GraphicObject> items = new List<Esprit.GraphicObject>();
 
-        public override int Count => Items.Count;
-        public override Esprit.GraphicObject this[int Index] => Items[Index - 1];
+        public override int Count => items.Count;
+        public override Esprit.GraphicObject this[int Index] => items[Index - 1];
     }
 }

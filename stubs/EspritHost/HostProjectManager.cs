@@ -32,7 +32,7 @@ namespace EspritHost
         public override Esprit.PMTab Add(int HWND, string Caption, int Icon, object Order)
         {
             var form = (Form)Control.FromHandle(new IntPtr(HWND));
-            var page = new TabPage(Caption);
+            var page = new TabPage(Caption) { Tag = HWND };
             form.TopLevel = false;
             form.FormBorderStyle = FormBorderStyle.None;
             form.Dock = DockStyle.Fill;
@@ -42,15 +42,18 @@ namespace EspritHost
             return new HostPMTab(page);
         }
 
-        public override void Remove(int HWND)
+        TabPage PageOf(int HWND)
         {
             foreach (TabPage page in tabs.TabPages)
-                if (new HostPMTab(page).HWND == HWND)
-                {
-                    page.Controls.Clear();
-                    tabs.TabPages.Remove(page);
-                    return;
-                }
+                if (new HostPMTab(page).HWND == HWND) return page;
+            return null;
+        }
+
+        public override void Remove(int HWND)
+        {
+            TabPage page = PageOf(HWND);
+            page?.Controls.Clear();
+            tabs.TabPages.Remove(page);
         }
 
         public override int Count => tabs.TabCount;
@@ -61,21 +64,22 @@ namespace EspritHost
         public override Esprit.PMTab ActiveTab
         {
             get => new HostPMTab(tabs.SelectedTab);
-            set => tabs.SelectedTab = ((HostPMTab)value).Page;
+            set => tabs.SelectedTab = PageOf(value.HWND);
         }
     }
 
     class HostPMTab : Esprit.PMTabClass
     {
-        public readonly TabPage Page;
+        readonly TabPage page;
 
-        public HostPMTab(TabPage page) => Page = page;
+        public HostPMTab(TabPage page) => this.page = page;
 
-        public override string Caption => Page.Text;
+        public override string Caption => page.Text;
 
         /// <summary>
-        /// The handle of the window shown in the tab, the one given to Add.
+        /// The handle given to Add (the form gets a new one as it becomes a child), or that of the
+        /// host's own window in the tab.
         /// </summary>
-        public override int HWND => Page.Controls[0].Handle.ToInt32();
+        public override int HWND => (int?)page.Tag ?? page.Controls[0].Handle.ToInt32();
     }
 }

@@ -34,10 +34,20 @@ namespace EspritHost
             AddIn.OnConnection(Application, ext_ConnectMode.ext_cm_Startup, Application.AddIn, ref custom);
         }
 
+        /// <summary>
+        /// A failure of the add-in is reported and goes no further, as a failed HRESULT would.
+        /// </summary>
         public void Disconnect()
         {
             Array custom = new object[0];
-            AddIn.OnDisconnection(ext_DisconnectMode.ext_dm_HostShutdown, ref custom);
+            try
+            {
+                AddIn.OnDisconnection(ext_DisconnectMode.ext_dm_HostShutdown, ref custom);
+            }
+            catch (Exception e)
+            {
+                Console.Error.WriteLine("OnDisconnection failed: " + e.Message);
+            }
         }
 
         [STAThread]
