@@ -12,13 +12,6 @@ Public Class RenroRaEngineTests
 
     Private ReadOnly m_Dir As String = Path.Combine(Path.GetTempPath(), "RenroRaEngineTests-" & Guid.NewGuid().ToString("N"))
 
-    ' xunit runs shadow copies of the assemblies, without the native stand-in beside the add-in: put it there.
-    Shared Sub New()
-        Dim addin = GetType(RenroraParameters).Assembly, engines = "libRenroRaEngines.so"
-        Dim built = Path.GetDirectoryName(New Uri(addin.CodeBase).LocalPath), loaded = Path.GetDirectoryName(addin.Location)
-        If Not File.Exists(Path.Combine(loaded, engines)) Then File.Copy(Path.Combine(built, engines), Path.Combine(loaded, engines))
-    End Sub
-
     Public Sub New()
         Directory.CreateDirectory(m_Dir)
     End Sub
