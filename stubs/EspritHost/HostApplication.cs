@@ -14,7 +14,7 @@ namespace EspritHost
         readonly HostToolBars toolBars;
         readonly HostProjectManager projectManager;
         readonly string tempDir;
-        Esprit.Document document;
+        readonly Esprit.Document document;
 
         public HostApplication(HostWindow window, string tempDir)
         {
@@ -34,11 +34,14 @@ namespace EspritHost
         public override Esprit.ProjectManager ProjectManager => projectManager;
         public override string TempDir => tempDir;
 
+        // The events the add-in handles: its WithEvents subscribe to them as it connects.
+#pragma warning disable CS0067
         public override event Esprit._IApplicationEvents_AfterDocumentOpenEventHandler AfterDocumentOpen;
         public override event Esprit._IApplicationEvents_AfterNewDocumentOpenEventHandler AfterNewDocumentOpen;
         public override event Esprit._IApplicationEvents_AfterTemplateOpenEventHandler AfterTemplateOpen;
         public override event Esprit._IApplicationEvents_AfterDocumentCloseEventHandler AfterDocumentClose;
         public override event Esprit._IApplicationEvents_BeforeQuitEventHandler BeforeQuit;
+#pragma warning restore CS0067
     }
 
     /// <summary>

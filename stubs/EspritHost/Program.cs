@@ -14,7 +14,6 @@ namespace EspritHost
     {
         public const string AddInProgId = "ESPRITRenroRaAddin.Connect";
 
-        public readonly HostWindow Window;
         public readonly Esprit.Application Application;
         public readonly IDTExtensibility2 AddIn;
 
@@ -26,7 +25,6 @@ namespace EspritHost
         {
             MonoCom.RegisterStandIns(typeof(Host).Assembly);
             MonoCom.Factory(typeof(EspritTechnology.TechnologyUtilityClass), () => new FreeTechnologyUtility());
-            Window = window;
             Application = new HostApplication(window, tempDir);
             Assembly.Load("ESPRITRenroRaAddin");
             AddIn = (IDTExtensibility2)Microsoft.VisualBasic.Interaction.CreateObject(AddInProgId);
@@ -68,11 +66,13 @@ namespace EspritHost
     [ComVisible(true), ClassInterface(ClassInterfaceType.None)]
     public class FreeTechnologyUtility : EspritTechnology._ITechnologyUtilityEvents_Event
     {
+#pragma warning disable CS0067
         public event EspritTechnology._ITechnologyUtilityEvents_OnEditEventHandler OnEdit;
         public event EspritTechnology._ITechnologyUtilityEvents_OnShutdownEventHandler OnShutdown;
         public event EspritTechnology._ITechnologyUtilityEvents_OnBeforeRebuildEventHandler OnBeforeRebuild;
         public event EspritTechnology._ITechnologyUtilityEvents_OnInitializeCompleteEventHandler OnInitializeComplete;
         public event EspritTechnology._ITechnologyUtilityEvents_OnBeforeCalculationEventHandler OnBeforeCalculation;
         public event EspritTechnology._ITechnologyUtilityEvents_ActionEventHandler Action;
+#pragma warning restore CS0067
     }
 }
