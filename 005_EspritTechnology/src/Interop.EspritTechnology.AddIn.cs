@@ -468,7 +468,7 @@ namespace EspritTechnology
     [ComVisible(false)]
     public delegate void _ITechnologyUtilityEvents_ActionEventHandler([In, MarshalAs(UnmanagedType.IDispatch)] object Technology);
 
-    [ComEventInterface(typeof(_ITechnologyUtilityEvents), typeof(_ITechnologyUtilityEvents_EventProvider)), TypeLibType((short) 16), ComVisible(false)]
+    [ComEventInterface(typeof(_ITechnologyUtilityEvents), typeof(_ITechnologyUtilityEvents_EventProvider)), TypeLibType((short) 16), ComVisible(false), Guid("5D3F0B8E-7C1A-4E2B-9A46-0B7E2C9F1D34")]
     public interface _ITechnologyUtilityEvents_Event
     {
         event _ITechnologyUtilityEvents_OnEditEventHandler OnEdit;
@@ -551,11 +551,11 @@ namespace EspritTechnology
         public virtual extern double GetDrillChamferDepth([In, MarshalAs(UnmanagedType.Interface)] ITechnology pToolTechnology, [In] double Diameter);
         [DispId(0x1c), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern bool IsEnumeration([In] EspritConstants.espTechnologyCodeType codeType);
-        public virtual extern event _ITechnologyUtilityEvents_OnEditEventHandler OnEdit;
-        public virtual extern event _ITechnologyUtilityEvents_OnShutdownEventHandler OnShutdown;
-        public virtual extern event _ITechnologyUtilityEvents_OnBeforeRebuildEventHandler OnBeforeRebuild;
-        public virtual extern event _ITechnologyUtilityEvents_OnInitializeCompleteEventHandler OnInitializeComplete;
-        public virtual extern event _ITechnologyUtilityEvents_OnBeforeCalculationEventHandler OnBeforeCalculation;
-        public virtual extern event _ITechnologyUtilityEvents_ActionEventHandler Action;
+        [method: MethodImpl(MethodImplOptions.InternalCall)] public virtual extern event _ITechnologyUtilityEvents_OnEditEventHandler OnEdit;
+        [method: MethodImpl(MethodImplOptions.InternalCall)] public virtual extern event _ITechnologyUtilityEvents_OnShutdownEventHandler OnShutdown;
+        [method: MethodImpl(MethodImplOptions.InternalCall)] public virtual extern event _ITechnologyUtilityEvents_OnBeforeRebuildEventHandler OnBeforeRebuild;
+        [method: MethodImpl(MethodImplOptions.InternalCall)] public virtual extern event _ITechnologyUtilityEvents_OnInitializeCompleteEventHandler OnInitializeComplete;
+        [method: MethodImpl(MethodImplOptions.InternalCall)] public virtual extern event _ITechnologyUtilityEvents_OnBeforeCalculationEventHandler OnBeforeCalculation;
+        [method: MethodImpl(MethodImplOptions.InternalCall)] public virtual extern event _ITechnologyUtilityEvents_ActionEventHandler Action;
     }
 }
