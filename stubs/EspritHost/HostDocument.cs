@@ -5,7 +5,7 @@ namespace EspritHost
     using System;
     using System.Collections.Generic;
 
-    class HostDocument : Esprit.DocumentClass
+    partial class HostDocument : Esprit.DocumentClass
     {
         readonly HostGroup group = new HostGroup();
 

@@ -6,7 +6,7 @@ namespace EspritHost
     using System.Drawing;
     using System.Windows.Forms;
 
-    public class HostWindow : Form
+    public partial class HostWindow : Form
     {
         public readonly MenuStrip MenuBar = new MenuStrip();
         public readonly ToolStripMenuItem Machining = new ToolStripMenuItem("&Machining");
