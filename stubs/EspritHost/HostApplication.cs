@@ -14,7 +14,7 @@ namespace EspritHost
         readonly HostToolBars toolBars;
         readonly HostProjectManager projectManager;
         readonly string tempDir;
-        readonly Esprit.Document document;
+        HostDocument document;
 
         public HostApplication(HostWindow window, string tempDir)
         {
@@ -24,7 +24,13 @@ namespace EspritHost
             menus = new HostMenus(window.MenuBar, addIn);
             toolBars = new HostToolBars(window.ToolBarPanel, addIn);
             projectManager = new HostProjectManager(window.ProjectManager);
-            document = new HostDocument();
+            document = new HostDocument(this);
+            window.Show(document, fileName =>
+            {
+                window.Show(document = new HostDocument(this));
+                document.Read(fileName);
+                AfterDocumentOpen?.Invoke(fileName);
+            });
         }
 
         public override Esprit.Document Document => document;

@@ -1,30 +1,52 @@
 // Stand-in for the CAM host program (part of stubs/EspritHost): its main window, with the menu bar,
-// the toolbars, the project manager's tabs (the first shows the features and operations) and a
-// status line. Nothing is drawn; the add-in's forms dock into the tabs.
+// the toolbars, the project manager's tabs (the first shows the document's features, solids and
+// operations in a tree) and a status line. Nothing is drawn; the add-in's forms dock into the tabs.
+// A click on a tree item picks it (Ctrl+click adds it to the group), F2 renames it, Esc ends a pick.
 namespace EspritHost
 {
+    using System;
     using System.Drawing;
+    using System.Linq;
     using System.Windows.Forms;
 
     public partial class HostWindow : Form
     {
         public readonly MenuStrip MenuBar = new MenuStrip();
+        public readonly ToolStripMenuItem FileMenu = new ToolStripMenuItem("&File");
         public readonly ToolStripMenuItem Machining = new ToolStripMenuItem("&Machining");
         public readonly ToolStripPanel ToolBarPanel = new ToolStripPanel { Dock = DockStyle.Top };
         public readonly TabControl ProjectManager = new TabControl { Dock = DockStyle.Left, Width = 480 };
-        public readonly TreeView Tree = new TreeView { Dock = DockStyle.Fill };
+        public readonly TreeView Tree = new TreeView { Dock = DockStyle.Fill, LabelEdit = true, HideSelection = false };
         public readonly ToolStripStatusLabel Status = new ToolStripStatusLabel("Ready");
+        HostDocument document;
+        Action<string> open;
 
         public HostWindow()
         {
             Text = "Host stand-in";
             ClientSize = new Size(1200, 800);
-            var file = new ToolStripMenuItem("&File");
-            file.DropDownItems.Add("E&xit", null, (s, e) => Close());
-            MenuBar.Items.AddRange(new ToolStripItem[] { file, Machining });
+            FileMenu.DropDownItems.Add("&Open…", null, (s, e) => OpenFromDialog());
+            OnCreated();
+            FileMenu.DropDownItems.Add("E&xit", null, (s, e) => Close());
+            MenuBar.Items.AddRange(new ToolStripItem[] { FileMenu, Machining });
             MainMenuStrip = MenuBar;
             Tree.Nodes.Add("Features");
+            Tree.Nodes.Add("Solids");
             Tree.Nodes.Add("Operations");
+            Tree.NodeMouseClick += (s, e) =>
+            {
+                if (e.Button == MouseButtons.Left && e.Node.Tag is Esprit.GraphicObject item) document.Pick(item, (ModifierKeys & Keys.Control) != 0);
+            };
+            Tree.BeforeLabelEdit += (s, e) => e.CancelEdit = e.Node.Tag == null;
+            Tree.AfterLabelEdit += (s, e) =>
+            {
+                if (e.Label != null) document.Rename(e.Node.Tag, e.Label);
+            };
+            Tree.KeyDown += (s, e) =>
+            {
+                if (e.KeyCode == Keys.Escape) document.AbortPick();
+                if (e.KeyCode == Keys.F2) Tree.SelectedNode?.BeginEdit();
+            };
             var page = new TabPage("Project");
             page.Controls.Add(Tree);
             ProjectManager.TabPages.Add(page);
@@ -32,5 +54,80 @@ namespace EspritHost
             statusLine.Items.Add(Status);
             Controls.AddRange(new Control[] { ProjectManager, ToolBarPanel, MenuBar, statusLine });
         }
+
+        /// <summary>The other parts' additions to the window (menu items, handlers), at its making.</summary>
+        partial void OnCreated();
+
+        /// <summary>Fills the "Operations" node of the tree with the document's operations.</summary>
+        partial void ListOperations(TreeNode operations);
+
+        /// <summary>
+        /// Shows the document in the tree; open reads a part file into a new document and
+        /// raises AfterDocumentOpen.
+        /// </summary>
+        internal void Show(HostDocument document, Action<string> open = null)
+        {
+            this.document = document;
+            this.open = open ?? this.open;
+            document.Changed += () => { if (this.document == document) RefreshTree(); };
+            document.Prompt = text => Status.Text = text;
+            RefreshTree();
+        }
+
+        internal HostDocument Document => document;
+
+        /// <summary>
+        /// Opens the part file (DXF or STL) as the document, as File › Open does.
+        /// </summary>
+        public void Open(string fileName)
+        {
+            open(fileName);
+            Status.Text = "Opened " + fileName;
+        }
+
+        void OpenFromDialog()
+        {
+            using (var dialog = new OpenFileDialog { Filter = "Part files (*.dxf;*.stl)|*.dxf;*.stl|All files (*.*)|*.*" })
+            {
+                if (dialog.ShowDialog(this) != DialogResult.OK) return;
+                try
+                {
+                    Open(dialog.FileName);
+                }
+                catch (Exception e)
+                {
+                    Status.Text = "Open failed: " + e.Message;
+                    Console.Error.WriteLine(e);
+                }
+            }
+        }
+
+        /// <summary>
+        /// Lists the feature chains, feature sets and free-form features, the solids and the
+        /// operations; grouped items are highlighted.
+        /// </summary>
+        public void RefreshTree()
+        {
+            Tree.BeginUpdate();
+            TreeNode features = Tree.Nodes[0], solids = Tree.Nodes[1], operations = Tree.Nodes[2];
+            foreach (TreeNode node in Tree.Nodes) node.Nodes.Clear();
+            foreach (Esprit.GraphicObject item in document.Objects)
+            {
+                switch (item)
+                {
+                    case Esprit.FeatureChain chain: features.Nodes.Add(Node(chain.Name, item)); break;
+                    case Esprit.FeatureSet set: features.Nodes.Add(Node(set.Name, item)); break;
+                    case Esprit.FreeFormFeature freeForm: features.Nodes.Add(Node(freeForm.Name, item)); break;
+                    case HostSolid solid: solids.Nodes.Add(Node(solid.Name, item)); break;
+                }
+            }
+            ListOperations(operations);
+            foreach (TreeNode node in Tree.Nodes.Cast<TreeNode>().SelectMany(n => n.Nodes.Cast<TreeNode>()))
+                if (node.Tag is Esprit.GraphicObject item && document.IsGrouped(item)) { node.BackColor = SystemColors.Highlight; node.ForeColor = SystemColors.HighlightText; }
+            Tree.ExpandAll();
+            Tree.EndUpdate();
+        }
+
+        static TreeNode Node(string text, object item) => new TreeNode(text) { Tag = item };
     }
 }
