@@ -107,7 +107,7 @@ namespace EspritHost
                     case "LWPOLYLINE":
                         var vertices = new List<double[]>();
                         var bulges = new List<double>();
-                        foreach (KeyValuePair<int, string> c in codes)
+                        foreach (KeyValuePair<int, string> c in codes.Where(c => c.Key == 10 || c.Key == 20 || c.Key == 42))
                         {
                             double v = double.Parse(c.Value, CultureInfo.InvariantCulture);
                             if (c.Key == 10) { vertices.Add(new[] { v, 0, Value(38) }); bulges.Add(0); }

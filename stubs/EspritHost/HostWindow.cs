@@ -15,7 +15,7 @@ namespace EspritHost
         public readonly ToolStripMenuItem FileMenu = new ToolStripMenuItem("&File");
         public readonly ToolStripMenuItem Machining = new ToolStripMenuItem("&Machining");
         public readonly ToolStripPanel ToolBarPanel = new ToolStripPanel { Dock = DockStyle.Top };
-        public readonly TabControl ProjectManager = new TabControl { Dock = DockStyle.Left, Width = 480 };
+        public readonly TabControl ProjectManager = new TabControl { Dock = DockStyle.Left, Width = 700 };
         public readonly TreeView Tree = new TreeView { Dock = DockStyle.Fill, LabelEdit = true, HideSelection = false };
         public readonly ToolStripStatusLabel Status = new ToolStripStatusLabel("Ready");
         HostDocument document;
@@ -104,26 +104,39 @@ namespace EspritHost
 
         /// <summary>
         /// Lists the feature chains, feature sets and free-form features, the solids and the
-        /// operations; grouped items are highlighted.
+        /// operations (a list that hasn't changed is kept, so a pick or rename keeps its node);
+        /// grouped items are highlighted.
         /// </summary>
         public void RefreshTree()
         {
-            Tree.BeginUpdate();
-            TreeNode features = Tree.Nodes[0], solids = Tree.Nodes[1], operations = Tree.Nodes[2];
-            foreach (TreeNode node in Tree.Nodes) node.Nodes.Clear();
+            TreeNode[] lists = { new TreeNode(), new TreeNode(), new TreeNode() };
             foreach (Esprit.GraphicObject item in document.Objects)
             {
                 switch (item)
                 {
-                    case Esprit.FeatureChain chain: features.Nodes.Add(Node(chain.Name, item)); break;
-                    case Esprit.FeatureSet set: features.Nodes.Add(Node(set.Name, item)); break;
-                    case Esprit.FreeFormFeature freeForm: features.Nodes.Add(Node(freeForm.Name, item)); break;
-                    case HostSolid solid: solids.Nodes.Add(Node(solid.Name, item)); break;
+                    case Esprit.FeatureChain chain: lists[0].Nodes.Add(Node(chain.Name, item)); break;
+                    case Esprit.FeatureSet set: lists[0].Nodes.Add(Node(set.Name, item)); break;
+                    case Esprit.FreeFormFeature freeForm: lists[0].Nodes.Add(Node(freeForm.Name, item)); break;
+                    case HostSolid solid: lists[1].Nodes.Add(Node(solid.Name, item)); break;
                 }
             }
-            ListOperations(operations);
+            ListOperations(lists[2]);
+            Tree.BeginUpdate();
+            for (int i = 0; i < lists.Length; i++)
+            {
+                TreeNodeCollection shown = Tree.Nodes[i].Nodes;
+                TreeNode[] wanted = lists[i].Nodes.Cast<TreeNode>().ToArray();
+                if (wanted.Length == shown.Count && wanted.Select((n, k) => n.Tag == shown[k].Tag && n.Text == shown[k].Text).All(same => same)) continue;
+                lists[i].Nodes.Clear();
+                shown.Clear();
+                shown.AddRange(wanted);
+            }
             foreach (TreeNode node in Tree.Nodes.Cast<TreeNode>().SelectMany(n => n.Nodes.Cast<TreeNode>()))
-                if (node.Tag is Esprit.GraphicObject item && document.IsGrouped(item)) { node.BackColor = SystemColors.Highlight; node.ForeColor = SystemColors.HighlightText; }
+            {
+                bool grouped = node.Tag is Esprit.GraphicObject item && document.IsGrouped(item);
+                node.BackColor = grouped ? SystemColors.Highlight : Tree.BackColor;
+                node.ForeColor = grouped ? SystemColors.HighlightText : Tree.ForeColor;
+            }
             Tree.ExpandAll();
             Tree.EndUpdate();
         }
