@@ -72,7 +72,15 @@ namespace EspritGeometryBase
     }
 
     [ComImport, Guid("C1AA8D6F-7FF7-4BDA-A450-BE7FA6AA1921"), InterfaceType(ComInterfaceType.InterfaceIsDual)]
-    public interface IComArc { }
+    public interface IComArc
+    {
+        [DispId(40)] IComPoint CenterPoint { [return: MarshalAs(UnmanagedType.Interface)] get; [param: In, MarshalAs(UnmanagedType.Interface)] set; }
+        [DispId(41)] double Radius { get; [param: In] set; }
+        [DispId(42)] IComVector U { [return: MarshalAs(UnmanagedType.Interface)] get; [param: In, MarshalAs(UnmanagedType.Interface)] set; }
+        [DispId(43)] IComVector V { [return: MarshalAs(UnmanagedType.Interface)] get; [param: In, MarshalAs(UnmanagedType.Interface)] set; }
+        [DispId(44)] double StartAngle { get; [param: In] set; }
+        [DispId(45)] double EndAngle { get; [param: In] set; }
+    }
 
     [ComImport, Guid("6B10E648-47DF-4C9A-9BA0-82319297BD76"), InterfaceType(ComInterfaceType.InterfaceIsDual)]
     public interface IComCircle
@@ -118,7 +126,14 @@ namespace EspritGeometryBase
     public interface IComLine { }
 
     [ComImport, Guid("3A5FE6B7-5CA8-4EC7-BCF7-F26D9F2C588A"), InterfaceType(ComInterfaceType.InterfaceIsDual)]
-    public interface IComMatrix { }
+    public interface IComMatrix
+    {
+        [DispId(1)] IComPoint P { [return: MarshalAs(UnmanagedType.Interface)] get; [param: In, MarshalAs(UnmanagedType.Interface)] set; }
+        [DispId(2)] IComVector U { [return: MarshalAs(UnmanagedType.Interface)] get; [param: In, MarshalAs(UnmanagedType.Interface)] set; }
+        [DispId(3)] IComVector V { [return: MarshalAs(UnmanagedType.Interface)] get; [param: In, MarshalAs(UnmanagedType.Interface)] set; }
+        [DispId(4)] IComVector W { [return: MarshalAs(UnmanagedType.Interface)] get; [param: In, MarshalAs(UnmanagedType.Interface)] set; }
+        [DispId(7)] [return: MarshalAs(UnmanagedType.Interface)] IComMatrix Inverse();
+    }
 
     [ComImport, Guid("A140F468-4214-48C5-A303-C1FFC2AA4F47"), InterfaceType(ComInterfaceType.InterfaceIsDual)]
     public interface IComPoint
@@ -141,7 +156,11 @@ namespace EspritGeometryBase
     }
 
     [ComImport, Guid("9A7D0AA1-8146-47E1-854D-767EF7CCC0DF"), InterfaceType(ComInterfaceType.InterfaceIsDual)]
-    public interface IComSegment { }
+    public interface IComSegment
+    {
+        [DispId(40)] IComPoint StartPoint { [return: MarshalAs(UnmanagedType.Interface)] get; [param: In, MarshalAs(UnmanagedType.Interface)] set; }
+        [DispId(41)] IComPoint EndPoint { [return: MarshalAs(UnmanagedType.Interface)] get; [param: In, MarshalAs(UnmanagedType.Interface)] set; }
+    }
 
     [ComImport, Guid("64CACBC6-5FFE-440C-9653-97FC5DC6F929"), InterfaceType(ComInterfaceType.InterfaceIsDual)]
     public interface IComVector

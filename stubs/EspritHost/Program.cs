@@ -25,6 +25,7 @@ namespace EspritHost
         {
             MonoCom.RegisterStandIns(typeof(Host).Assembly);
             MonoCom.Factory(typeof(EspritTechnology.TechnologyUtilityClass), () => new FreeTechnologyUtility());
+            HostGeometry.Register();
             Application = new HostApplication(window, tempDir);
             Assembly.Load("ESPRITRenroRaAddin");
             AddIn = (IDTExtensibility2)Microsoft.VisualBasic.Interaction.CreateObject(AddInProgId);
