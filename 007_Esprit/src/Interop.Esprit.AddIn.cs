@@ -498,6 +498,12 @@ namespace Esprit
         double Axis1Uy { [DispId(42369), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
         [DispId(42370)]
         double Axis1Uz { [DispId(42370), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
+        [DispId(42371)]
+        double Axis1Xp { [DispId(42371), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
+        [DispId(42372)]
+        double Axis1Yp { [DispId(42372), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
+        [DispId(42373)]
+        double Axis1Zp { [DispId(42373), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
     }
 
     public partial class AnnotationClass
@@ -844,6 +850,12 @@ namespace Esprit
         public virtual extern double Axis1Uy { [DispId(42369), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
         [DispId(42370)]
         public virtual extern double Axis1Uz { [DispId(42370), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
+        [DispId(42371)]
+        public virtual extern double Axis1Xp { [DispId(42371), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
+        [DispId(42372)]
+        public virtual extern double Axis1Yp { [DispId(42372), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
+        [DispId(42373)]
+        public virtual extern double Axis1Zp { [DispId(42373), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
     }
 
     public partial class OperationClass

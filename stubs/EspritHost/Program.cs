@@ -25,6 +25,7 @@ namespace EspritHost
         {
             MonoCom.RegisterStandIns(typeof(Host).Assembly);
             MonoCom.Factory(typeof(EspritTechnology.TechnologyUtilityClass), () => new FreeTechnologyUtility());
+            MonoCom.Factory(typeof(Esprit.KBMManagerUI.UIManagerClass), () => new HostToolLibrary(() => ((HostDocument)Application.Document).HostTools));
             HostGeometry.Register();
             Application = new HostApplication(window, tempDir);
             Assembly.Load("ESPRITRenroRaAddin");
