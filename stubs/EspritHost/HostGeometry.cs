@@ -23,31 +23,6 @@ namespace EspritHost
             MonoCom.Factory(typeof(ComComplexArcClass), () => new HostComComplexArc());
         }
 
-        /// <summary>
-        /// A copy of the geometry a tool-path item holds: the add-in refills one point, segment or
-        /// arc for every item it inserts, so the tool path keeps copies.
-        /// </summary>
-        public static object Copy(object data)
-        {
-            switch (data)
-            {
-                case ComPoint p:
-                    return new HostComPoint { X = p.X, Y = p.Y, Z = p.Z };
-                case ComSegment s:
-                    return new HostComSegment { StartPoint = s.StartPoint, EndPoint = s.EndPoint };
-                case ComArc a:
-                    return new HostComArc { CenterPoint = a.CenterPoint, Radius = a.Radius, U = a.U, V = a.V, StartAngle = a.StartAngle, EndAngle = a.EndAngle };
-                case ComComplexArc c:
-                    return new HostComComplexArc
-                    {
-                        CenterPoint = c.CenterPoint, U = c.U, V = c.V, StartParameter = c.StartParameter, EndParameter = c.EndParameter,
-                        MajorRadius = c.MajorRadius, MinorRadius = c.MinorRadius, DeltaZ = c.DeltaZ,
-                    };
-                default:
-                    return data;
-            }
-        }
-
         internal static HostComVector Vector(double x, double y, double z) => new HostComVector { X = x, Y = y, Z = z };
 
         static double[] Cross(IComVector a, IComVector b) => new[] { a.Y * b.Z - a.Z * b.Y, a.Z * b.X - a.X * b.Z, a.X * b.Y - a.Y * b.X };
