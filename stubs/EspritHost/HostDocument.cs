@@ -97,8 +97,11 @@ namespace EspritHost
         {
             if (!FileName.EndsWith(".stl", StringComparison.OrdinalIgnoreCase)) throw new NotSupportedException("Only STL copies are written: " + FileName);
             HostFiles.WriteStl(FileName, Path.GetFileNameWithoutExtension(FileName),
-                group.Items.OfType<HostSolid>().SelectMany(s => s.Body.Corners).ToList(), true);
+                group.Items.Select(Body).Where(b => b != null).SelectMany(b => b.Corners).ToList(), true);
         }
+
+        /// <summary>The triangles of a solid or of its STL facets, or null.</summary>
+        internal static HostSolidBody Body(object item) => (item as HostSolid)?.Body ?? (item as HostFacets)?.Body;
 
         espGraphicObjectType[] pickTypes;
         Esprit.GraphicObject picked;
@@ -530,12 +533,23 @@ namespace EspritHost
         }
 
         /// <summary>
-        /// Moves the solids into the plane's frame (align) or back out of it (unalign).
+        /// Moves the solids and facets into the plane's frame (align) or back out of it (unalign).
         /// </summary>
         public override void AlignPlane(Esprit.Plane pIPlane, espAlignPlaneMode Mode, object vNumberOfCopies)
         {
-            foreach (HostSolid solid in items.OfType<HostSolid>())
-                solid.Body.Align((HostPlane)pIPlane, Mode != espAlignPlaneMode.espUnalignPlane);
+            foreach (HostSolidBody body in items.Select(HostDocument.Body).Where(b => b != null))
+                body.Align((HostPlane)pIPlane, Mode != espAlignPlaneMode.espUnalignPlane);
+        }
+
+        /// <summary>
+        /// With CreateSTL, adds the STL facets of each solid of the set to the document (the
+        /// triangles read from STL are the facets; the tolerances change nothing).
+        /// </summary>
+        public override void Smash(bool CreateWireFrame, bool CreateSurfaces, bool CreateSTL, espWireFrameElementType Wireframe, double Tolerance, double MinimumFaceAngle)
+        {
+            if (!CreateSTL) return;
+            foreach (HostSolid solid in items.OfType<HostSolid>().ToList())
+                document.Register(new HostFacets(document, solid.Body));
         }
 
 #pragma warning disable CS0067

@@ -124,22 +124,21 @@ namespace EspritHost
     }
 
     /// <summary>
-    /// A circular arc: centre, radius, the axes U and V of its plane (W = U x V) and the start and
-    /// end angles in radians from U towards V. An arc run clockwise in XY has W pointing down.
+    /// A circular arc in the XY plane: centre, radius, the axes U = X and V = ±Y (W = U x V) and the
+    /// start and end angles in radians from U towards V. An arc run clockwise has V = -Y, W down.
     /// GraphicObjectType is the raw 5 the add-in tests for an arc.
     /// </summary>
     class HostArc : Esprit.ArcClass, Esprit.GraphicObject
     {
         readonly GraphicTag tag;
         readonly double[] centre;
-        readonly double vx, vy;
+        readonly double vy;
 
         public HostArc(HostDocument document, double[] centre, double radius, double startAngle, double endAngle, bool clockwise)
         {
             tag = new GraphicTag(document);
             this.centre = centre;
             Radius = radius;
-            Ux = 1;
             vy = clockwise ? -1 : 1;
             StartAngle = clockwise ? -startAngle : startAngle;
             EndAngle = clockwise ? -endAngle : endAngle;
@@ -152,13 +151,13 @@ namespace EspritHost
         public override double StartAngle { get; }
         public override double EndAngle { get; }
         public override double Length => Radius * (EndAngle - StartAngle);
-        public override double Ux { get; }
+        public override double Ux => 1;
         public override double Uy => 0;
-        public override double Vx => vx;
+        public override double Vx => 0;
         public override double Vy => vy;
-        public override double Wz => Ux * vy - Uy * vx;
+        public override double Wz => vy;
 
-        internal double[] At(double angle) => new[] { centre[0] + Radius * (Math.Cos(angle) * Ux + Math.Sin(angle) * vx), centre[1] + Radius * (Math.Cos(angle) * Uy + Math.Sin(angle) * vy), centre[2] };
+        internal double[] At(double angle) => new[] { centre[0] + Radius * Math.Cos(angle), centre[1] + Radius * Math.Sin(angle) * vy, centre[2] };
 
         public override Esprit.Point PointAlong(double Length)
         {
@@ -187,7 +186,7 @@ namespace EspritHost
     /// A chain of segments and arcs, each running from the end of the one before; a closed chain
     /// is a pocket wall or an island, lying in its plane, cut down to Depth below its top.
     /// </summary>
-    class HostFeatureChain : Esprit.FeatureChainClass, Esprit.GraphicObject
+    class HostFeatureChain : Esprit.FeatureChainClass, Esprit.GraphicObject, EspritFeatures.ComFeature
     {
         readonly GraphicTag tag;
         readonly List<Esprit.GraphicObject> elements = new List<Esprit.GraphicObject>();
@@ -264,6 +263,22 @@ namespace EspritHost
         public void GetElement(double[] Ele) => throw new NotImplementedException();
         public void SetElement(double[] Ele) => throw new NotImplementedException();
         public void FireProgrammableEvent() => throw new NotImplementedException();
+
+        // The feature view of the chain, which the add-in casts it to before reading its elements'
+        // custom properties (late bound, under On Error Resume Next); the chain has none.
+        public object Clone() => throw new NotSupportedException();
+        public void SetBeforeModify() { }
+        public void SetModified() { }
+        public void PutPropertyValue(EspritProperties.espReservedCustomPropertyType eType, object v) => throw new NotSupportedException();
+        public object GetPropertyValue(EspritProperties.espReservedCustomPropertyType eType) => throw new NotSupportedException();
+        public void Add(EspritFeatures.ComFeatureElement pIComFeatureElement) => throw new NotSupportedException();
+        public void Remove(int Index) => elements.RemoveAt(Index - 1);
+        public void RemoveAll() => elements.Clear();
+        public System.Collections.IEnumerator GetEnumerator() => elements.ToList().GetEnumerator();
+        public void Insert(int InsertBeforeIndex, EspritFeatures.ComFeatureElement pIComFeatureElement) => throw new NotSupportedException();
+        public void FixTangencies() { }
+        public EspritGeometryBase.IComPoint ExtremityPoint(EspritGeometryBase.geoExtremityType ExtModif) => throw new NotSupportedException();
+        public EspritGeometryBase.IComPoint SnapPoint(EspritGeometryBase.geoSnapType ExtModif) => throw new NotSupportedException();
     }
 
     class HostFeatureSet : Esprit.FeatureSetClass, Esprit.GraphicObject
@@ -301,8 +316,11 @@ namespace EspritHost
         {
             tag = new GraphicTag(document);
             Name = name;
+            Solid = solid;
             element = new HostFreeFormElement(solid);
         }
+
+        internal HostSolid Solid { get; }
 
         public override string Name { get; set; }
         public override int Count => 1;
@@ -353,6 +371,27 @@ namespace EspritHost
         internal HostSolidBody Body => body;
         public override object SolidBody => body;
         public override espGraphicObjectType GraphicObjectType => espGraphicObjectType.espSolid;
+        public override int GraphicsCollectionIndex => tag.Document.IndexOf(this);
+        public override bool Grouped { get => tag.Document.IsGrouped(this); set => tag.Document.SetGrouped(this, value); }
+        public override string Key => tag.Key;
+        public override Esprit.Layer Layer { get => tag.Layer; set => tag.Layer = value; }
+    }
+
+    /// <summary>
+    /// The STL facets a solid is smashed into: its triangles, as a graphic object of their own.
+    /// </summary>
+    class HostFacets : Esprit.GraphicObjectClass
+    {
+        readonly GraphicTag tag;
+
+        public HostFacets(HostDocument document, HostSolidBody body)
+        {
+            tag = new GraphicTag(document);
+            Body = new HostSolidBody(body.Corners.Select(c => (double[])c.Clone()).ToList(), document.NewTag());
+        }
+
+        internal HostSolidBody Body { get; }
+        public override espGraphicObjectType GraphicObjectType => espGraphicObjectType.espSolidFacet;
         public override int GraphicsCollectionIndex => tag.Document.IndexOf(this);
         public override bool Grouped { get => tag.Document.IsGrouped(this); set => tag.Document.SetGrouped(this, value); }
         public override string Key => tag.Key;

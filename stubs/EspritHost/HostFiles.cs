@@ -237,12 +237,15 @@ namespace EspritHost
         }
 
         /// <summary>
-        /// A copy of a solid or feature chain, on the document's active layer.
+        /// A copy of a solid (of a free-form feature: of its solid) or of a feature chain, on the
+        /// document's active layer.
         /// </summary>
         public static Esprit.GraphicObject Copy(HostDocument document, Esprit.GraphicObject item)
         {
             switch (item)
             {
+                case HostFreeFormFeature freeForm:
+                    return Copy(document, freeForm.Solid);
                 case HostSolid solid:
                     return new HostSolid(document, solid.Name, solid.Body.Corners.Select(c => (double[])c.Clone()).ToList());
                 case HostFeatureChain chain:
@@ -250,7 +253,7 @@ namespace EspritHost
                     for (int i = 1; i <= chain.Count; i++) copy.Add(chain[i]);
                     return copy;
                 default:
-                    throw new NotSupportedException("Copies are made of solids and feature chains only");
+                    throw new NotSupportedException("Copies are made of solids, free-form features and feature chains only");
             }
         }
     }
