@@ -15,7 +15,7 @@ namespace EspritGeometry
     /// (angles), with radii MajorRadius along U and MinorRadius along V, rising by DeltaZ along
     /// the plane's normal over its length.
     /// </summary>
-    [ComImport, Guid("42621211-C3D3-4C6F-AF6D-AC4DDBFC6B07"), TypeLibType(TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
+    [ComImport, Guid("6A10AA68-3499-41CA-8CBE-99DBAD92A8BF"), TypeLibType(TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IComComplexArc
     {
         [DispId(10)]
@@ -36,7 +36,7 @@ namespace EspritGeometry
         double DeltaZ { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] [param: In] set; }
     }
 
-    [ComImport, Guid("42621211-C3D3-4C6F-AF6D-AC4DDBFC6B07"), CoClass(typeof(ComComplexArcClass))]
+    [ComImport, Guid("6A10AA68-3499-41CA-8CBE-99DBAD92A8BF"), CoClass(typeof(ComComplexArcClass))]
     public interface ComComplexArc : IComComplexArc
     {
     }
