@@ -2133,7 +2133,6 @@ Partial Class frm2dMillPocket
         'frm2dMillPocket
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.AutoScroll = False
         Me.ClientSize = New System.Drawing.Size(778, 912)
         Me.ControlBox = False
         Me.Controls.Add(Me.pnlTabStrip)
