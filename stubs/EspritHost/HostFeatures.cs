@@ -73,26 +73,29 @@ namespace EspritHost
         }
     }
 
-    class HostPoint : Esprit.PointClass, Esprit.GraphicObject
+    /// <summary>
+    /// A point of the document, which is also a geometry point: the add-in reads a transformed
+    /// point back as one and hands it to geometry objects, so it is a plain COM-visible object.
+    /// </summary>
+    [ComVisible(true), ClassInterface(ClassInterfaceType.None)]
+    public class HostPoint : HostComPoint, Esprit.Point, Esprit.GraphicObject
     {
         readonly GraphicTag tag;
 
-        public HostPoint(HostDocument document, double x, double y, double z)
+        internal HostPoint(HostDocument document, double x, double y, double z)
         {
             tag = new GraphicTag(document);
-            X = x;
-            Y = y;
-            Z = z;
+            SetXyz(x, y, z);
         }
 
-        public override double X { get; set; }
-        public override double Y { get; set; }
-        public override double Z { get; set; }
-        public override espGraphicObjectType GraphicObjectType => espGraphicObjectType.espPoint;
-        public override int GraphicsCollectionIndex => tag.Document.IndexOf(this);
-        public override bool Grouped { get => tag.Document.IsGrouped(this); set => tag.Document.SetGrouped(this, value); }
-        public override string Key => tag.Key;
-        public override Esprit.Layer Layer { get => tag.Layer; set => tag.Layer = value; }
+        public espGraphicObjectType GraphicObjectType => espGraphicObjectType.espPoint;
+        public int GraphicsCollectionIndex => tag.Document.IndexOf(this);
+        public bool Grouped { get => tag.Document.IsGrouped(this); set => tag.Document.SetGrouped(this, value); }
+        public string Key => tag.Key;
+        public Esprit.Layer Layer { get => tag.Layer; set => tag.Layer = value; }
+        public void GetElement(double[] Ele) => throw new NotImplementedException();
+        public void SetElement(double[] Ele) => throw new NotImplementedException();
+        public void FireProgrammableEvent() => throw new NotImplementedException();
     }
 
     /// <summary>

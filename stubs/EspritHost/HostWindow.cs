@@ -20,6 +20,7 @@ namespace EspritHost
         public readonly ToolStripStatusLabel Status = new ToolStripStatusLabel("Ready");
         HostDocument document;
         Action<string> open;
+        bool refreshing;
 
         public HostWindow()
         {
@@ -62,14 +63,20 @@ namespace EspritHost
         partial void ListOperations(TreeNode operations);
 
         /// <summary>
-        /// Shows the document in the tree; open reads a part file into a new document and
-        /// raises AfterDocumentOpen.
+        /// Shows the document in the tree, refreshed once the changes in hand are done; open reads
+        /// a part file into a new document and raises AfterDocumentOpen.
         /// </summary>
         internal void Show(HostDocument document, Action<string> open = null)
         {
             this.document = document;
             this.open = open ?? this.open;
-            document.Changed += () => { if (this.document == document) RefreshTree(); };
+            document.Changed += () =>
+            {
+                if (this.document != document || refreshing) return;
+                if (!IsHandleCreated) { RefreshTree(); return; }
+                refreshing = true;
+                BeginInvoke((Action)(() => { refreshing = false; RefreshTree(); }));
+            };
             document.Prompt = text => Status.Text = text;
             RefreshTree();
         }
