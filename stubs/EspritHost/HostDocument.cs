@@ -123,6 +123,9 @@ namespace EspritHost
             return picked ?? throw new COMException("The pick was cancelled", unchecked((int)0x80004004));
         }
 
+        /// <summary>A GetAnyElement pick, or a selection set's, is going on.</summary>
+        internal bool PickPending => picking || !string.IsNullOrEmpty((activeSelectionSet as HostSelectionSet)?.DigitizePrompt);
+
         /// <summary>
         /// A click on an object: it ends a GetAnyElement pick of its type, goes to the active
         /// selection set while that set prompts for a pick (raising its OnAdd), or else becomes
@@ -137,9 +140,9 @@ namespace EspritHost
                 picking = false;
                 return;
             }
-            if (activeSelectionSet is HostSelectionSet set && !string.IsNullOrEmpty(set.DigitizePrompt))
+            if (PickPending)
             {
-                set.Add(item, null);
+                activeSelectionSet.Add(item, null);
                 return;
             }
             if (!extend) group.Clear();
@@ -533,12 +536,20 @@ namespace EspritHost
         }
 
         /// <summary>
-        /// Moves the solids and facets into the plane's frame (align) or back out of it (unalign).
+        /// Moves the points, solids and facets into the plane's frame (align) or back out of it
+        /// (unalign).
         /// </summary>
         public override void AlignPlane(Esprit.Plane pIPlane, espAlignPlaneMode Mode, object vNumberOfCopies)
         {
+            var plane = (HostPlane)pIPlane;
+            bool inverse = Mode != espAlignPlaneMode.espUnalignPlane;
             foreach (HostSolidBody body in items.Select(HostDocument.Body).Where(b => b != null))
-                body.Align((HostPlane)pIPlane, Mode != espAlignPlaneMode.espUnalignPlane);
+                body.Align(plane, inverse);
+            foreach (HostPoint point in items.OfType<HostPoint>())
+            {
+                double[] p = plane.Map(new[] { point.X, point.Y, point.Z }, inverse);
+                point.SetXyz(p[0], p[1], p[2]);
+            }
         }
 
         /// <summary>

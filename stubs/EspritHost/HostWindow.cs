@@ -1,7 +1,9 @@
 // Stand-in for the CAM host program (part of stubs/EspritHost): its main window, with the menu bar,
-// the toolbars, the project manager's tabs (the first shows the document's features, solids and
-// operations in a tree) and a status line. Nothing is drawn; the add-in's forms dock into the tabs.
-// A click on a tree item picks it (Ctrl+click adds it to the group), F2 renames it, Esc ends a pick.
+// the toolbars, the project manager's tabs (the add-in's forms dock into them), the tree of the
+// document's features, solids and operations beside them, where the graphics would be, and a
+// status line.
+// A click on a tree item picks it (Ctrl+click adds it to the group), F2 or a second click renames
+// it, Esc ends a pick.
 namespace EspritHost
 {
     using System;
@@ -16,7 +18,7 @@ namespace EspritHost
         public readonly ToolStripMenuItem Machining = new ToolStripMenuItem("&Machining");
         public readonly ToolStripPanel ToolBarPanel = new ToolStripPanel { Dock = DockStyle.Top };
         public readonly TabControl ProjectManager = new TabControl { Dock = DockStyle.Left, Width = 700 };
-        public readonly TreeView Tree = new TreeView { Dock = DockStyle.Fill, LabelEdit = true, HideSelection = false };
+        public readonly TreeView Tree = new PickTree { Dock = DockStyle.Top, Height = 220, LabelEdit = true, HideSelection = false };
         public readonly ToolStripStatusLabel Status = new ToolStripStatusLabel("Ready");
         HostDocument document;
         Action<string> open;
@@ -34,9 +36,10 @@ namespace EspritHost
             Tree.Nodes.Add("Features");
             Tree.Nodes.Add("Solids");
             Tree.Nodes.Add("Operations");
-            Tree.NodeMouseClick += (s, e) =>
+            ((PickTree)Tree).PickPending = () => document.PickPending;
+            ((PickTree)Tree).Picked += node =>
             {
-                if (e.Button == MouseButtons.Left && e.Node.Tag is Esprit.GraphicObject item) document.Pick(item, (ModifierKeys & Keys.Control) != 0);
+                if (node.Tag is Esprit.GraphicObject item) document.Pick(item, (ModifierKeys & Keys.Control) != 0);
             };
             Tree.BeforeLabelEdit += (s, e) => e.CancelEdit = e.Node.Tag == null;
             Tree.AfterLabelEdit += (s, e) =>
@@ -48,12 +51,9 @@ namespace EspritHost
                 if (e.KeyCode == Keys.Escape) document.AbortPick();
                 if (e.KeyCode == Keys.F2) Tree.SelectedNode?.BeginEdit();
             };
-            var page = new TabPage("Project");
-            page.Controls.Add(Tree);
-            ProjectManager.TabPages.Add(page);
             var statusLine = new StatusStrip();
             statusLine.Items.Add(Status);
-            Controls.AddRange(new Control[] { ProjectManager, ToolBarPanel, MenuBar, statusLine });
+            Controls.AddRange(new Control[] { Tree, ProjectManager, ToolBarPanel, MenuBar, statusLine });
         }
 
         /// <summary>The other parts' additions to the window (menu items, handlers), at its making.</summary>
@@ -141,13 +141,40 @@ namespace EspritHost
             foreach (TreeNode node in Tree.Nodes.Cast<TreeNode>().SelectMany(n => n.Nodes.Cast<TreeNode>()))
             {
                 bool grouped = node.Tag is Esprit.GraphicObject item && document.IsGrouped(item);
-                node.BackColor = grouped ? SystemColors.Highlight : Tree.BackColor;
-                node.ForeColor = grouped ? SystemColors.HighlightText : Tree.ForeColor;
+                node.BackColor = grouped ? Color.LightSkyBlue : Tree.BackColor;
             }
             Tree.ExpandAll();
             Tree.EndUpdate();
         }
 
         static TreeNode Node(string text, object item) => new TreeNode(text) { Tag = item };
+    }
+
+    /// <summary>
+    /// The tree, whose click on an item picks it without taking the focus, as a click in the
+    /// host's graphics does: a docked form's field keeps the focus while its pick is going on.
+    /// A click on the selected item, with no pick going on, is the tree's own (a rename).
+    /// </summary>
+    class PickTree : TreeView
+    {
+        const int LeftButtonDown = 0x201;
+
+        public event Action<TreeNode> Picked;
+        public Func<bool> PickPending = () => false;
+
+        protected override void WndProc(ref Message m)
+        {
+            if (m.Msg == LeftButtonDown)
+            {
+                TreeNode node = GetNodeAt(new Point((short)(m.LParam.ToInt64() & 0xFFFF), (short)((m.LParam.ToInt64() >> 16) & 0xFFFF)));
+                if (node?.Tag != null && (node != SelectedNode || PickPending()))
+                {
+                    SelectedNode = node;
+                    Picked?.Invoke(node);
+                    return;
+                }
+            }
+            base.WndProc(ref m);
+        }
     }
 }
