@@ -78,7 +78,7 @@ namespace EspritHost
             this.operations = operations;
             this.document = document;
             Technology = technology;
-            Feature = feature as Esprit.IFeature;
+            Feature = feature as Esprit.IFeature ?? new HostFeature(document, feature);
             Key = document.NewKey();
             Name = string.IsNullOrEmpty(technology.OperationName) ? "Operation " + Key : technology.OperationName;
             ToolPath = new HostToolPath(operations);
@@ -147,15 +147,57 @@ namespace EspritHost
     }
 
     /// <summary>
+    /// An operation's feature (a chain or a set) as a feature: its place in the graphics collection
+    /// and its name.
+    /// </summary>
+    [ComVisible(true), ClassInterface(ClassInterfaceType.None)]
+    public class HostFeature : Esprit.IFeature
+    {
+        readonly HostDocument document;
+        readonly Esprit.IGraphicObject feature;
+
+        internal HostFeature(HostDocument document, Esprit.IGraphicObject feature)
+        {
+            this.document = document;
+            this.feature = feature;
+        }
+
+        public int GraphicsCollectionIndex => document.IndexOf(feature);
+        public espGraphicObjectType GraphicObjectType => feature.GraphicObjectType;
+        public string Key => feature.Key;
+        public bool Grouped { get => feature.Grouped; set => feature.Grouped = value; }
+        public Esprit.Layer Layer { get => feature.Layer; set => feature.Layer = value; }
+
+        public string Name
+        {
+            get => feature is Esprit.FeatureSet set ? set.Name : ((Esprit.FeatureChain)feature).Name;
+            set
+            {
+                if (feature is Esprit.FeatureSet set) set.Name = value;
+                else ((Esprit.FeatureChain)feature).Name = value;
+            }
+        }
+
+        void Esprit.IGraphicObject.GetElement(double[] Ele) => throw StandIn.Missing();
+        void Esprit.IGraphicObject.SetElement(double[] Ele) => throw StandIn.Missing();
+        void Esprit.IGraphicObject.FireProgrammableEvent() => throw StandIn.Missing();
+        void Esprit.IFeature.GetElement(double[] Ele) => throw StandIn.Missing();
+        void Esprit.IFeature.SetElement(double[] Ele) => throw StandIn.Missing();
+        void Esprit.IFeature.FireProgrammableEvent() => throw StandIn.Missing();
+    }
+
+    /// <summary>
     /// An operation's tool path: items counted from 1. Insert puts an item before the one at Index
-    /// (past the end: last). The host keeps a copy of each item's geometry (the add-in refills one
-    /// object for every move) and the points the view draws.
+    /// (past the end: last). The host keeps each item's geometry (point, segment, arc or helical
+    /// complex arc) as numbers, since the add-in refills one object for every move, and makes a new
+    /// object of them for each ItemCopy; it also keeps the points the view draws.
     /// </summary>
     [ComVisible(true), ClassInterface(ClassInterfaceType.None)]
     public class HostToolPath : Esprit.ToolPath
     {
         readonly HostOperations operations;
         readonly List<Esprit.ToolPathItem> items = new List<Esprit.ToolPathItem>();
+        readonly List<double[]> shapes = new List<double[]>();
         readonly List<List<double[]>> points = new List<List<double[]>>();
 
         internal HostToolPath(HostOperations operations) => this.operations = operations;
@@ -168,68 +210,85 @@ namespace EspritHost
         static double[] Xyz(EspritGeometryBase.IComPoint p) => new[] { p.X, p.Y, p.Z };
         static double[] Xyz(EspritGeometryBase.IComVector v) => new[] { v.X, v.Y, v.Z };
 
-        /// <summary>
-        /// A copy of the item's geometry (point, segment, arc or helical complex arc) and its points.
-        /// </summary>
-        static Esprit.ToolPathItem Copy(Esprit.ToolPathItem item, List<double[]> along)
+        // The numbers of a shape: its kind (1 point, 2 segment, 3 arc, 4 complex arc), then
+        // point: x y z; segment: start, end; arc: centre, U, V, radius, start and end angle;
+        // complex arc: centre, U, V, major and minor radius, start and end parameter, delta Z.
+        static double[] Shape(object data)
         {
-            item.ElementData = (double[])item.ElementData?.Clone();
-            switch (item.data)
+            switch (data)
             {
-                case EspritGeometryBase.IComPoint p:
-                    var point = new EspritGeometry.ComPointClass();
-                    point.SetXyz(p.X, p.Y, p.Z);
-                    item.data = point;
-                    along.Add(Xyz(p));
-                    break;
-                case EspritGeometryBase.IComSegment s:
-                    var segment = new EspritGeometry.ComSegmentClass();
-                    segment.StartPoint.SetXyz(s.StartPoint.X, s.StartPoint.Y, s.StartPoint.Z);
-                    segment.EndPoint.SetXyz(s.EndPoint.X, s.EndPoint.Y, s.EndPoint.Z);
-                    item.data = segment;
-                    along.Add(Xyz(s.StartPoint));
-                    along.Add(Xyz(s.EndPoint));
-                    break;
+                case EspritGeometryBase.IComPoint p: return new double[] { 1 }.Concat(Xyz(p)).ToArray();
+                case EspritGeometryBase.IComSegment s: return new double[] { 2 }.Concat(Xyz(s.StartPoint)).Concat(Xyz(s.EndPoint)).ToArray();
                 case EspritGeometryBase.IComArc a:
-                    var arc = new EspritGeometry.ComArcClass();
-                    arc.CenterPoint.SetXyz(a.CenterPoint.X, a.CenterPoint.Y, a.CenterPoint.Z);
-                    arc.U.SetXyz(a.U.X, a.U.Y, a.U.Z);
-                    arc.V.SetXyz(a.V.X, a.V.Y, a.V.Z);
-                    arc.Radius = a.Radius;
-                    arc.StartAngle = a.StartAngle;
-                    arc.EndAngle = a.EndAngle;
-                    item.data = arc;
-                    Sweep(along, Xyz(a.CenterPoint), Xyz(a.U), Xyz(a.V), a.Radius, a.Radius, a.StartAngle, a.EndAngle, 0);
-                    break;
+                    return new double[] { 3 }.Concat(Xyz(a.CenterPoint)).Concat(Xyz(a.U)).Concat(Xyz(a.V))
+                        .Concat(new[] { a.Radius, a.StartAngle, a.EndAngle }).ToArray();
                 case EspritGeometry.IComComplexArc c:
-                    var helix = new EspritGeometry.ComComplexArcClass();
-                    helix.CenterPoint.SetXyz(c.CenterPoint.X, c.CenterPoint.Y, c.CenterPoint.Z);
-                    helix.U.SetXyz(c.U.X, c.U.Y, c.U.Z);
-                    helix.V.SetXyz(c.V.X, c.V.Y, c.V.Z);
-                    helix.MajorRadius = c.MajorRadius;
-                    helix.MinorRadius = c.MinorRadius;
-                    helix.StartParameter = c.StartParameter;
-                    helix.EndParameter = c.EndParameter;
-                    helix.DeltaZ = c.DeltaZ;
-                    item.data = helix;
-                    Sweep(along, Xyz(c.CenterPoint), Xyz(c.U), Xyz(c.V), c.MajorRadius, c.MinorRadius, c.StartParameter, c.EndParameter, c.DeltaZ);
-                    break;
+                    return new double[] { 4 }.Concat(Xyz(c.CenterPoint)).Concat(Xyz(c.U)).Concat(Xyz(c.V))
+                        .Concat(new[] { c.MajorRadius, c.MinorRadius, c.StartParameter, c.EndParameter, c.DeltaZ }).ToArray();
+                default: return null;
             }
-            return item;
+        }
+
+        static object Geometry(double[] v)
+        {
+            switch (v?[0])
+            {
+                case 1:
+                    var point = new EspritGeometry.ComPointClass();
+                    point.SetXyz(v[1], v[2], v[3]);
+                    return point;
+                case 2:
+                    var segment = new EspritGeometry.ComSegmentClass();
+                    segment.StartPoint.SetXyz(v[1], v[2], v[3]);
+                    segment.EndPoint.SetXyz(v[4], v[5], v[6]);
+                    return segment;
+                case 3:
+                    var arc = new EspritGeometry.ComArcClass();
+                    arc.CenterPoint.SetXyz(v[1], v[2], v[3]);
+                    arc.U.SetXyz(v[4], v[5], v[6]);
+                    arc.V.SetXyz(v[7], v[8], v[9]);
+                    arc.Radius = v[10];
+                    arc.StartAngle = v[11];
+                    arc.EndAngle = v[12];
+                    return arc;
+                case 4:
+                    var helix = new EspritGeometry.ComComplexArcClass();
+                    helix.CenterPoint.SetXyz(v[1], v[2], v[3]);
+                    helix.U.SetXyz(v[4], v[5], v[6]);
+                    helix.V.SetXyz(v[7], v[8], v[9]);
+                    helix.MajorRadius = v[10];
+                    helix.MinorRadius = v[11];
+                    helix.StartParameter = v[12];
+                    helix.EndParameter = v[13];
+                    helix.DeltaZ = v[14];
+                    return helix;
+                default: return null;
+            }
         }
 
         /// <summary>
-        /// Points along centre + a cos(t) U + b sin(t) V from t0 to t1, rising dz along W = U x V.
+        /// The points along a shape: its point, the segment's ends, or the arc swept in steps of
+        /// at most 5 degrees (centre + a cos t U + b sin t V, rising delta Z along W = U x V).
         /// </summary>
-        static void Sweep(List<double[]> along, double[] c, double[] u, double[] v, double a, double b, double t0, double t1, double dz)
+        static List<double[]> Along(double[] v)
         {
-            double[] w = { u[1] * v[2] - u[2] * v[1], u[2] * v[0] - u[0] * v[2], u[0] * v[1] - u[1] * v[0] };
+            var along = new List<double[]>();
+            if (v == null) return along;
+            if (v[0] <= 2)
+            {
+                for (int i = 1; i < v.Length; i += 3) along.Add(new[] { v[i], v[i + 1], v[i + 2] });
+                return along;
+            }
+            bool helix = v[0] == 4;
+            double a = v[10], b = helix ? v[11] : a, t0 = v[helix ? 12 : 11], t1 = v[helix ? 13 : 12], dz = helix ? v[14] : 0;
+            double[] w = { v[5] * v[9] - v[6] * v[8], v[6] * v[7] - v[4] * v[9], v[4] * v[8] - v[5] * v[7] };
             int steps = Math.Max(2, (int)(Math.Abs(t1 - t0) / (Math.PI / 36)));
             for (int i = 0; i <= steps; i++)
             {
                 double f = (double)i / steps, t = t0 + (t1 - t0) * f, x = a * Math.Cos(t), y = b * Math.Sin(t);
-                along.Add(Enumerable.Range(0, 3).Select(k => c[k] + x * u[k] + y * v[k] + f * dz * w[k]).ToArray());
+                along.Add(Enumerable.Range(0, 3).Select(k => v[1 + k] + x * v[4 + k] + y * v[7 + k] + f * dz * w[k]).ToArray());
             }
+            return along;
         }
 
         public int Count => items.Count;
@@ -238,6 +297,7 @@ namespace EspritHost
         {
             Esprit.ToolPathItem item = items[Index - 1];
             item.ElementData = (double[])item.ElementData?.Clone();
+            item.data = shapes[Index - 1] != null ? Geometry(shapes[Index - 1]) : item.data;
             return item;
         }
 
@@ -246,15 +306,20 @@ namespace EspritHost
         public void Insert(int Index, ref Esprit.ToolPathItem pToolPathItem)
         {
             int at = Math.Min(Math.Max(Index, 1), items.Count + 1) - 1;
-            var along = new List<double[]>();
-            items.Insert(at, Copy(pToolPathItem, along));
-            points.Insert(at, along);
+            Esprit.ToolPathItem item = pToolPathItem;
+            double[] shape = Shape(item.data);
+            item.ElementData = (double[])item.ElementData?.Clone();
+            if (shape != null) item.data = null;
+            items.Insert(at, item);
+            shapes.Insert(at, shape);
+            points.Insert(at, Along(shape));
         }
 
         public void Remove(int Index, int NumberOfItems)
         {
             int count = Math.Min(NumberOfItems, items.Count - Index + 1);
             items.RemoveRange(Index - 1, count);
+            shapes.RemoveRange(Index - 1, count);
             points.RemoveRange(Index - 1, count);
         }
 
