@@ -101,7 +101,8 @@ namespace EspritHost
         }
 
         /// <summary>The triangles of a solid or of its STL facets, or null.</summary>
-        internal static HostSolidBody Body(object item) => (item as HostSolid)?.Body ?? (item as HostFacets)?.Body;
+        internal static HostSolidBody Body(object item) =>
+            View.Is<HostSolid>(item) ? ((HostSolid)item).Body : View.Is<HostFacets>(item) ? ((HostFacets)item).Body : null;
 
         espGraphicObjectType[] pickTypes;
         Esprit.GraphicObject picked;
@@ -124,7 +125,7 @@ namespace EspritHost
         }
 
         /// <summary>A GetAnyElement pick, or a selection set's, is going on.</summary>
-        internal bool PickPending => picking || !string.IsNullOrEmpty((activeSelectionSet as HostSelectionSet)?.DigitizePrompt);
+        internal bool PickPending => picking || !string.IsNullOrEmpty(activeSelectionSet?.DigitizePrompt);
 
         /// <summary>
         /// A click on an object: it ends a GetAnyElement pick of its type, goes to the active
@@ -156,7 +157,7 @@ namespace EspritHost
         internal void AbortPick()
         {
             picking = false;
-            (activeSelectionSet as HostSelectionSet)?.Abort();
+            if (activeSelectionSet != null) ((HostSelectionSet)activeSelectionSet).Abort();
             Prompt("");
         }
 
@@ -284,11 +285,13 @@ namespace EspritHost
     }
 
     /// <summary>
-    /// A view of the graphics collection holding only objects of type T, indexed from 1.
+    /// A view of the graphics collection holding only objects of type T, indexed from 1. The type
+    /// is compared as it stands: on Mono, is/as of a stand-in class can answer for another one.
     /// </summary>
     static class View
     {
-        public static List<T> Of<T>(HostDocument document) => document.Objects.OfType<T>().ToList();
+        public static bool Is<T>(object item) => item != null && item.GetType() == typeof(T);
+        public static List<T> Of<T>(HostDocument document) => document.Objects.Where(Is<T>).Cast<T>().ToList();
 
         public static void Remove<T>(HostDocument document, object index)
         {
@@ -545,7 +548,7 @@ namespace EspritHost
             bool inverse = Mode != espAlignPlaneMode.espUnalignPlane;
             foreach (HostSolidBody body in items.Select(HostDocument.Body).Where(b => b != null))
                 body.Align(plane, inverse);
-            foreach (HostPoint point in items.OfType<HostPoint>())
+            foreach (HostPoint point in items.Where(View.Is<HostPoint>).Cast<HostPoint>())
             {
                 double[] p = plane.Map(new[] { point.X, point.Y, point.Z }, inverse);
                 point.SetXyz(p[0], p[1], p[2]);
@@ -559,7 +562,7 @@ namespace EspritHost
         public override void Smash(bool CreateWireFrame, bool CreateSurfaces, bool CreateSTL, espWireFrameElementType Wireframe, double Tolerance, double MinimumFaceAngle)
         {
             if (!CreateSTL) return;
-            foreach (HostSolid solid in items.OfType<HostSolid>().ToList())
+            foreach (HostSolid solid in items.Where(View.Is<HostSolid>).Cast<HostSolid>().ToList())
                 document.Register(new HostFacets(document, solid.Body));
         }
 

@@ -225,8 +225,9 @@ namespace EspritHost
             var points = new List<double[]>();
             foreach (Esprit.GraphicObject element in elements)
             {
-                if (element is HostArc arc)
+                if (View.Is<HostArc>(element))
                 {
+                    var arc = (HostArc)element;
                     int steps = Math.Max(1, (int)Math.Ceiling((arc.EndAngle - arc.StartAngle) / (Math.PI / 36)));
                     for (int i = 0; i <= steps; i++)
                         points.Add(arc.At(arc.StartAngle + (arc.EndAngle - arc.StartAngle) * i / steps));

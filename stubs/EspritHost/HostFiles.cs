@@ -242,19 +242,17 @@ namespace EspritHost
         /// </summary>
         public static Esprit.GraphicObject Copy(HostDocument document, Esprit.GraphicObject item)
         {
-            switch (item)
+            if (View.Is<HostFreeFormFeature>(item)) return Copy(document, ((HostFreeFormFeature)item).Solid);
+            if (View.Is<HostSolid>(item))
             {
-                case HostFreeFormFeature freeForm:
-                    return Copy(document, freeForm.Solid);
-                case HostSolid solid:
-                    return new HostSolid(document, solid.Name, solid.Body.Corners.Select(c => (double[])c.Clone()).ToList());
-                case HostFeatureChain chain:
-                    var copy = new HostFeatureChain(document, chain.Name, (HostPlane)chain.Plane) { Depth = chain.Depth, DraftAngle = chain.DraftAngle };
-                    for (int i = 1; i <= chain.Count; i++) copy.Add(chain[i]);
-                    return copy;
-                default:
-                    throw new NotSupportedException("Copies are made of solids, free-form features and feature chains only");
+                var solid = (HostSolid)item;
+                return new HostSolid(document, solid.Name, solid.Body.Corners.Select(c => (double[])c.Clone()).ToList());
             }
+            if (!View.Is<HostFeatureChain>(item)) throw new NotSupportedException("Copies are made of solids, free-form features and feature chains only");
+            var chain = (HostFeatureChain)item;
+            var copy = new HostFeatureChain(document, chain.Name, (HostPlane)chain.Plane) { Depth = chain.Depth, DraftAngle = chain.DraftAngle };
+            for (int i = 1; i <= chain.Count; i++) copy.Add(chain[i]);
+            return copy;
         }
     }
 }

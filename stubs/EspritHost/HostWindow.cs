@@ -119,13 +119,10 @@ namespace EspritHost
             TreeNode[] lists = { new TreeNode(), new TreeNode(), new TreeNode() };
             foreach (Esprit.GraphicObject item in document.Objects)
             {
-                switch (item)
-                {
-                    case Esprit.FeatureChain chain: lists[0].Nodes.Add(Node(chain.Name, item)); break;
-                    case Esprit.FeatureSet set: lists[0].Nodes.Add(Node(set.Name, item)); break;
-                    case Esprit.FreeFormFeature freeForm: lists[0].Nodes.Add(Node(freeForm.Name, item)); break;
-                    case HostSolid solid: lists[1].Nodes.Add(Node(solid.Name, item)); break;
-                }
+                if (View.Is<HostFeatureChain>(item)) lists[0].Nodes.Add(Node(((Esprit.FeatureChain)item).Name, item));
+                else if (View.Is<HostFeatureSet>(item)) lists[0].Nodes.Add(Node(((Esprit.FeatureSet)item).Name, item));
+                else if (View.Is<HostFreeFormFeature>(item)) lists[0].Nodes.Add(Node(((Esprit.FreeFormFeature)item).Name, item));
+                else if (View.Is<HostSolid>(item)) lists[1].Nodes.Add(Node(((HostSolid)item).Name, item));
             }
             ListOperations(lists[2]);
             Tree.BeginUpdate();
