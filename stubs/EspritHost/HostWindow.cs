@@ -2,8 +2,8 @@
 // the toolbars, the project manager's tabs (the add-in's forms dock into them), the tree of the
 // document's features, solids and operations beside them, where the graphics would be, and a
 // status line.
-// A click on a tree item picks it (Ctrl+click adds it to the group), F2 or a second click renames
-// it, Esc ends a pick.
+// A click on a tree item picks it (Ctrl+click adds it to the group); a second click gives the tree
+// the focus, where F2 renames the item and Esc ends a pick.
 namespace EspritHost
 {
     using System;
@@ -150,7 +150,7 @@ namespace EspritHost
     /// <summary>
     /// The tree, whose click on an item picks it without taking the focus, as a click in the
     /// host's graphics does: a docked form's field keeps the focus while its pick is going on.
-    /// A click on the selected item, with no pick going on, is the tree's own (a rename).
+    /// A click on the selected item, with no pick going on, is the tree's own (it takes the focus).
     /// </summary>
     class PickTree : TreeView
     {
