@@ -115,7 +115,8 @@ namespace EspritHost
             if (all.Count == 0) return;
             double minX = all.Min(p => p[0]), maxX = all.Max(p => p[0]), minY = all.Min(p => p[1]), maxY = all.Max(p => p[1]);
             double scale = Math.Min((Width - 40) / Math.Max(maxX - minX, 1e-9), (Height - 40) / Math.Max(maxY - minY, 1e-9));
-            PointF At(double[] p) => new PointF((float)(20 + (p[0] - minX) * scale), (float)(Height - 20 - (p[1] - minY) * scale));
+            double left = (Width - (maxX - minX) * scale) / 2, bottom = (Height + (maxY - minY) * scale) / 2;
+            PointF At(double[] p) => new PointF((float)(left + (p[0] - minX) * scale), (float)(bottom - (p[1] - minY) * scale));
             e.Graphics.SmoothingMode = SmoothingMode.AntiAlias;
             using (var edge = new Pen(Color.Black, 2f))
                 foreach (List<double[]> chain in chains) e.Graphics.DrawLines(edge, chain.Select(At).ToArray());
