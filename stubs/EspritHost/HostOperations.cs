@@ -78,7 +78,7 @@ namespace EspritHost
             this.operations = operations;
             this.document = document;
             Technology = technology;
-            Feature = feature as Esprit.IFeature ?? new HostFeature(document, feature);
+            Feature = new HostFeature(document, feature);
             Key = document.NewKey();
             Name = string.IsNullOrEmpty(technology.OperationName) ? "Operation " + Key : technology.OperationName;
             ToolPath = new HostToolPath(operations);
@@ -147,8 +147,8 @@ namespace EspritHost
     }
 
     /// <summary>
-    /// An operation's feature (a chain or a set) as a feature: its place in the graphics collection
-    /// and its name.
+    /// An operation's feature (a chain or a set) as the add-in reads it: its place in the graphics
+    /// collection and its name.
     /// </summary>
     [ComVisible(true), ClassInterface(ClassInterfaceType.None)]
     public class HostFeature : Esprit.IFeature
@@ -170,10 +170,10 @@ namespace EspritHost
 
         public string Name
         {
-            get => feature is Esprit.FeatureSet set ? set.Name : ((Esprit.FeatureChain)feature).Name;
+            get => View.Is<HostFeatureSet>(feature) ? ((Esprit.FeatureSet)feature).Name : ((Esprit.FeatureChain)feature).Name;
             set
             {
-                if (feature is Esprit.FeatureSet set) set.Name = value;
+                if (View.Is<HostFeatureSet>(feature)) ((Esprit.FeatureSet)feature).Name = value;
                 else ((Esprit.FeatureChain)feature).Name = value;
             }
         }

@@ -110,7 +110,7 @@ namespace EspritHost
             base.OnPaint(e);
             if (Document == null) return;
             var paths = Document.HostOperations.List.Select(o => (Operation: o, Path: (HostToolPath)o.ToolPath)).ToList();
-            var chains = Document.Objects.OfType<HostFeatureChain>().Select(c => c.Outline()).Where(o => o.Count > 1).ToList();
+            var chains = View.Of<HostFeatureChain>(Document).Select(c => c.Outline()).Where(o => o.Count > 1).ToList();
             var all = paths.SelectMany(p => p.Path.Points.SelectMany(points => points)).Concat(chains.SelectMany(c => c)).ToList();
             if (all.Count == 0) return;
             double minX = all.Min(p => p[0]), maxX = all.Max(p => p[0]), minY = all.Min(p => p[1]), maxY = all.Max(p => p[1]);
