@@ -364,13 +364,14 @@ namespace EspritHost
     }
 
     /// <summary>
-    /// A mill with its first rotary axis along X through the origin.
+    /// A mill with its first rotary axis along Z through the origin (features drawn in XY wrap
+    /// around it).
     /// </summary>
     class HostMillMachineSetup : Esprit.MillMachineSetupClass
     {
-        public override double Axis1Ux => 1;
+        public override double Axis1Ux => 0;
         public override double Axis1Uy => 0;
-        public override double Axis1Uz => 0;
+        public override double Axis1Uz => 1;
         public override double Axis1Xp => 0;
         public override double Axis1Yp => 0;
         public override double Axis1Zp => 0;
