@@ -101,29 +101,37 @@ namespace EspritHost
     /// <summary>
     /// A line segment; its GraphicObjectType is the raw 4 the add-in tests for a span.
     /// </summary>
-    class HostSegment : Esprit.SegmentClass, Esprit.GraphicObject
+    [ComVisible(true), ClassInterface(ClassInterfaceType.None)]
+    public class HostSegment : Esprit.Segment, Esprit.GraphicObject
     {
         readonly GraphicTag tag;
 
-        public HostSegment(HostDocument document, double[] start, double[] end)
+        internal HostSegment(HostDocument document, double[] start, double[] end)
         {
             tag = new GraphicTag(document);
             XStart = start[0]; YStart = start[1]; ZStart = start[2];
             XEnd = end[0]; YEnd = end[1]; ZEnd = end[2];
         }
 
-        public override double XStart { get; set; }
-        public override double YStart { get; set; }
-        public override double ZStart { get; set; }
-        public override double XEnd { get; set; }
-        public override double YEnd { get; set; }
-        public override double ZEnd { get; set; }
-        public override uint Color { get; set; }
-        public override espGraphicObjectType GraphicObjectType => (espGraphicObjectType)4;
-        public override int GraphicsCollectionIndex => tag.Document.IndexOf(this);
-        public override bool Grouped { get => tag.Document.IsGrouped(this); set => tag.Document.SetGrouped(this, value); }
-        public override string Key => tag.Key;
-        public override Esprit.Layer Layer { get => tag.Layer; set => tag.Layer = value; }
+        public double XStart { get; set; }
+        public double YStart { get; set; }
+        public double ZStart { get; set; }
+        public double XEnd { get; set; }
+        public double YEnd { get; set; }
+        public double ZEnd { get; set; }
+        public uint Color { get; set; }
+        public espGraphicObjectType GraphicObjectType => (espGraphicObjectType)4;
+        public int GraphicsCollectionIndex => tag.Document.IndexOf(this);
+        public bool Grouped { get => tag.Document.IsGrouped(this); set => tag.Document.SetGrouped(this, value); }
+        public string Key => tag.Key;
+        public Esprit.Layer Layer { get => tag.Layer; set => tag.Layer = value; }
+        public void GetElement(double[] Ele) => throw new NotImplementedException();
+        public void SetElement(double[] Ele) => throw new NotImplementedException();
+        public void FireProgrammableEvent() => throw new NotImplementedException();
+        public Esprit.Point Extremity(espExtremityType ExtModif) => throw new NotImplementedException();
+        public void Reverse() => throw new NotImplementedException();
+        public double LengthAlong(Esprit.Point Pt) => throw new NotImplementedException();
+        public Esprit.Point PointAlong(double Length) => throw new NotImplementedException();
     }
 
     /// <summary>
@@ -131,13 +139,14 @@ namespace EspritHost
     /// start and end angles in radians from U towards V. An arc run clockwise has V = -Y, W down.
     /// GraphicObjectType is the raw 5 the add-in tests for an arc.
     /// </summary>
-    class HostArc : Esprit.ArcClass, Esprit.GraphicObject
+    [ComVisible(true), ClassInterface(ClassInterfaceType.None)]
+    public class HostArc : Esprit.Arc, Esprit.GraphicObject
     {
         readonly GraphicTag tag;
         readonly double[] centre;
         readonly double vy;
 
-        public HostArc(HostDocument document, double[] centre, double radius, double startAngle, double endAngle, bool clockwise)
+        internal HostArc(HostDocument document, double[] centre, double radius, double startAngle, double endAngle, bool clockwise)
         {
             tag = new GraphicTag(document);
             this.centre = centre;
@@ -148,31 +157,37 @@ namespace EspritHost
             while (EndAngle <= StartAngle) EndAngle += 2 * Math.PI;
         }
 
-        public override Esprit.Point CenterPoint => new HostPoint(tag.Document, centre[0], centre[1], centre[2]);
-        public override espClockDirection Direction => Wz < 0 ? espClockDirection.espClockCW : 0;
-        public override double Radius { get; }
-        public override double StartAngle { get; }
-        public override double EndAngle { get; }
-        public override double Length => Radius * (EndAngle - StartAngle);
-        public override double Ux => 1;
-        public override double Uy => 0;
-        public override double Vx => 0;
-        public override double Vy => vy;
-        public override double Wz => vy;
+        public Esprit.Point CenterPoint => new HostPoint(tag.Document, centre[0], centre[1], centre[2]);
+        public espClockDirection Direction => Wz < 0 ? espClockDirection.espClockCW : 0;
+        public double Radius { get; }
+        public double StartAngle { get; }
+        public double EndAngle { get; }
+        public double Length => Radius * (EndAngle - StartAngle);
+        public double Ux => 1;
+        public double Uy => 0;
+        public double Vx => 0;
+        public double Vy => vy;
+        public double Wz => vy;
 
         internal double[] At(double angle) => new[] { centre[0] + Radius * Math.Cos(angle), centre[1] + Radius * Math.Sin(angle) * vy, centre[2] };
 
-        public override Esprit.Point PointAlong(double Length)
+        public Esprit.Point PointAlong(double Length)
         {
             double[] p = At(StartAngle + Length / Radius);
             return new HostPoint(tag.Document, p[0], p[1], p[2]);
         }
 
-        public override espGraphicObjectType GraphicObjectType => (espGraphicObjectType)5;
-        public override int GraphicsCollectionIndex => tag.Document.IndexOf(this);
-        public override bool Grouped { get => tag.Document.IsGrouped(this); set => tag.Document.SetGrouped(this, value); }
-        public override string Key => tag.Key;
-        public override Esprit.Layer Layer { get => tag.Layer; set => tag.Layer = value; }
+        public espGraphicObjectType GraphicObjectType => (espGraphicObjectType)5;
+        public int GraphicsCollectionIndex => tag.Document.IndexOf(this);
+        public bool Grouped { get => tag.Document.IsGrouped(this); set => tag.Document.SetGrouped(this, value); }
+        public string Key => tag.Key;
+        public Esprit.Layer Layer { get => tag.Layer; set => tag.Layer = value; }
+        public void GetElement(double[] Ele) => throw new NotImplementedException();
+        public void SetElement(double[] Ele) => throw new NotImplementedException();
+        public void FireProgrammableEvent() => throw new NotImplementedException();
+        public Esprit.Point Extremity(espExtremityType ExtModif) => throw new NotImplementedException();
+        public void Reverse() => throw new NotImplementedException();
+        public double LengthAlong(Esprit.Point Pt) => throw new NotImplementedException();
     }
 
     class HostWorkCoordinate : Esprit.WorkCoordinateClass
@@ -189,33 +204,34 @@ namespace EspritHost
     /// A chain of segments and arcs, each running from the end of the one before; a closed chain
     /// is a pocket wall or an island, lying in its plane, cut down to Depth below its top.
     /// </summary>
-    class HostFeatureChain : Esprit.FeatureChainClass, Esprit.GraphicObject, EspritFeatures.ComFeature
+    [ComVisible(true), ClassInterface(ClassInterfaceType.None)]
+    public class HostFeatureChain : Esprit.FeatureChain, Esprit.GraphicObject, EspritFeatures.ComFeature
     {
         readonly GraphicTag tag;
         readonly List<Esprit.GraphicObject> elements = new List<Esprit.GraphicObject>();
         readonly HostPlane plane;
 
-        public HostFeatureChain(HostDocument document, string name, HostPlane plane)
+        internal HostFeatureChain(HostDocument document, string name, HostPlane plane)
         {
             tag = new GraphicTag(document);
             Name = name;
             this.plane = plane;
         }
 
-        public override string Name { get; set; }
-        public override string Key => tag.Key;
-        public override int Count => elements.Count;
-        public override Esprit.GraphicObject this[int Index] => elements[Index - 1];
-        public override void Add(object Element) => elements.Add((Esprit.GraphicObject)Element);
-        public override uint Color { get; set; }
-        public override espOffsetSide CutSide { get; set; }
-        public override espMaterialRemoval MaterialRemoval { get; set; }
-        public override double Depth { get; set; }
-        public override double DraftAngle { get; set; }
-        public override espFeatureType Type { get; set; }
-        public override espLineWeight LineWeight { get; set; }
-        public override Esprit.Plane Plane => plane;
-        public override Esprit.WorkCoordinate WorkCoordinate => new HostWorkCoordinate(() => plane.Value);
+        public string Name { get; set; }
+        public string Key => tag.Key;
+        public int Count => elements.Count;
+        public Esprit.GraphicObject this[int Index] => elements[Index - 1];
+        public void Add(object Element) => elements.Add((Esprit.GraphicObject)Element);
+        public uint Color { get; set; }
+        public espOffsetSide CutSide { get; set; }
+        public espMaterialRemoval MaterialRemoval { get; set; }
+        public double Depth { get; set; }
+        public double DraftAngle { get; set; }
+        public espFeatureType Type { get; set; }
+        public espLineWeight LineWeight { get; set; }
+        public Esprit.Plane Plane => plane;
+        public Esprit.WorkCoordinate WorkCoordinate => new HostWorkCoordinate(() => plane.Value);
 
         /// <summary>
         /// Points along the chain, arcs in steps of at most 5 degrees, in chain order.
@@ -244,7 +260,7 @@ namespace EspritHost
         /// <summary>
         /// The area the closed chain encloses (shoelace over its outline, arcs as chords).
         /// </summary>
-        public override double Area
+        public double Area
         {
             get
             {
@@ -256,8 +272,8 @@ namespace EspritHost
             }
         }
 
-        public override double MaxZ => Outline().Select(p => p[2]).DefaultIfEmpty().Max();
-        public override double MinZ => Outline().Select(p => p[2]).DefaultIfEmpty().Min();
+        public double MaxZ => Outline().Select(p => p[2]).DefaultIfEmpty().Max();
+        public double MinZ => Outline().Select(p => p[2]).DefaultIfEmpty().Min();
 
         // The graphic object members, which the interop's FeatureChain interface lacks.
         public espGraphicObjectType GraphicObjectType => espGraphicObjectType.espFeatureChain;
@@ -285,38 +301,43 @@ namespace EspritHost
         public EspritGeometryBase.IComPoint SnapPoint(EspritGeometryBase.geoSnapType ExtModif) => throw new NotSupportedException();
     }
 
-    class HostFeatureSet : Esprit.FeatureSetClass, Esprit.GraphicObject
+    [ComVisible(true), ClassInterface(ClassInterfaceType.None)]
+    public class HostFeatureSet : Esprit.FeatureSet, Esprit.GraphicObject
     {
         readonly GraphicTag tag;
         readonly List<Esprit.GraphicObject> members = new List<Esprit.GraphicObject>();
 
-        public HostFeatureSet(HostDocument document, string name)
+        internal HostFeatureSet(HostDocument document, string name)
         {
             tag = new GraphicTag(document);
             Name = name;
         }
 
-        public override string Name { get; set; }
-        public override int Count => members.Count;
-        public override Esprit.GraphicObject this[int Index] => members[Index - 1];
-        public override void Add(Esprit.IGraphicObject pIGraphicObject) => members.Add((Esprit.GraphicObject)pIGraphicObject);
-        public override void Remove(int Index) => members.RemoveAt(Index - 1);
-        public override espGraphicObjectType GraphicObjectType => espGraphicObjectType.espFeatureSet;
-        public override int GraphicsCollectionIndex => tag.Document.IndexOf(this);
-        public override bool Grouped { get => tag.Document.IsGrouped(this); set => tag.Document.SetGrouped(this, value); }
-        public override string Key => tag.Key;
-        public override Esprit.Layer Layer { get => tag.Layer; set => tag.Layer = value; }
+        public string Name { get; set; }
+        public int Count => members.Count;
+        public Esprit.GraphicObject this[int Index] => members[Index - 1];
+        public void Add(Esprit.IGraphicObject pIGraphicObject) => members.Add((Esprit.GraphicObject)pIGraphicObject);
+        public void Remove(int Index) => members.RemoveAt(Index - 1);
+        public espGraphicObjectType GraphicObjectType => espGraphicObjectType.espFeatureSet;
+        public int GraphicsCollectionIndex => tag.Document.IndexOf(this);
+        public bool Grouped { get => tag.Document.IsGrouped(this); set => tag.Document.SetGrouped(this, value); }
+        public string Key => tag.Key;
+        public Esprit.Layer Layer { get => tag.Layer; set => tag.Layer = value; }
+        public void GetElement(double[] Ele) => throw new NotImplementedException();
+        public void SetElement(double[] Ele) => throw new NotImplementedException();
+        public void FireProgrammableEvent() => throw new NotImplementedException();
     }
 
     /// <summary>
     /// A free-form feature over a solid read from an STL file: one finish-part element, the solid.
     /// </summary>
-    class HostFreeFormFeature : Esprit.FreeFormFeatureClass, Esprit.GraphicObject
+    [ComVisible(true), ClassInterface(ClassInterfaceType.None)]
+    public class HostFreeFormFeature : Esprit.FreeFormFeature, Esprit.GraphicObject
     {
         readonly GraphicTag tag;
         readonly HostFreeFormElement element;
 
-        public HostFreeFormFeature(HostDocument document, string name, HostSolid solid)
+        internal HostFreeFormFeature(HostDocument document, string name, HostSolid solid)
         {
             tag = new GraphicTag(document);
             Name = name;
@@ -326,15 +347,22 @@ namespace EspritHost
 
         internal HostSolid Solid { get; }
 
-        public override string Name { get; set; }
-        public override int Count => 1;
-        public override EspritFeatures.ComFreeFormFeatureElement Item(int Index) => Index == 1 ? element : throw new ArgumentOutOfRangeException(nameof(Index));
-        public override Esprit.WorkCoordinate WorkCoordinate => new HostWorkCoordinate(() => new HostPlane("XYZ").Value);
-        public override espGraphicObjectType GraphicObjectType => espGraphicObjectType.espFreeFormFeature;
-        public override int GraphicsCollectionIndex => tag.Document.IndexOf(this);
-        public override bool Grouped { get => tag.Document.IsGrouped(this); set => tag.Document.SetGrouped(this, value); }
-        public override string Key => tag.Key;
-        public override Esprit.Layer Layer { get => tag.Layer; set => tag.Layer = value; }
+        public string Name { get; set; }
+        public int Count => 1;
+        public EspritFeatures.ComFreeFormFeatureElement Item(int Index) => Index == 1 ? element : throw new ArgumentOutOfRangeException(nameof(Index));
+        public Esprit.WorkCoordinate WorkCoordinate => new HostWorkCoordinate(() => new HostPlane("XYZ").Value);
+        public espGraphicObjectType GraphicObjectType => espGraphicObjectType.espFreeFormFeature;
+        public int GraphicsCollectionIndex => tag.Document.IndexOf(this);
+        public bool Grouped { get => tag.Document.IsGrouped(this); set => tag.Document.SetGrouped(this, value); }
+        public string Key => tag.Key;
+        public Esprit.Layer Layer { get => tag.Layer; set => tag.Layer = value; }
+        public void GetElement(double[] Ele) => throw new NotImplementedException();
+        public void SetElement(double[] Ele) => throw new NotImplementedException();
+        public void FireProgrammableEvent() => throw new NotImplementedException();
+        public System.Collections.IEnumerator GetEnumerator() => throw new NotImplementedException();
+        public EspritFeatures.ComFreeFormFeatureElement Add(object Element, espFreeFormElementType Type) => throw new NotImplementedException();
+        public void Remove(int Index) => throw new NotImplementedException();
+        public void RemoveAll() => throw new NotImplementedException();
     }
 
     /// <summary>
@@ -359,12 +387,13 @@ namespace EspritHost
     /// <summary>
     /// A solid read from an STL file: its triangles (three corners each), in world coordinates.
     /// </summary>
-    class HostSolid : Esprit.SolidClass, Esprit.GraphicObject
+    [ComVisible(true), ClassInterface(ClassInterfaceType.None)]
+    public class HostSolid : Esprit.Solid, Esprit.GraphicObject
     {
         readonly GraphicTag tag;
         readonly HostSolidBody body;
 
-        public HostSolid(HostDocument document, string name, List<double[]> corners)
+        internal HostSolid(HostDocument document, string name, List<double[]> corners)
         {
             tag = new GraphicTag(document);
             Name = name;
@@ -373,33 +402,41 @@ namespace EspritHost
 
         internal string Name { get; }
         internal HostSolidBody Body => body;
-        public override object SolidBody => body;
-        public override espGraphicObjectType GraphicObjectType => espGraphicObjectType.espSolid;
-        public override int GraphicsCollectionIndex => tag.Document.IndexOf(this);
-        public override bool Grouped { get => tag.Document.IsGrouped(this); set => tag.Document.SetGrouped(this, value); }
-        public override string Key => tag.Key;
-        public override Esprit.Layer Layer { get => tag.Layer; set => tag.Layer = value; }
+        public object SolidBody => body;
+        public espGraphicObjectType GraphicObjectType => espGraphicObjectType.espSolid;
+        public int GraphicsCollectionIndex => tag.Document.IndexOf(this);
+        public bool Grouped { get => tag.Document.IsGrouped(this); set => tag.Document.SetGrouped(this, value); }
+        public string Key => tag.Key;
+        public Esprit.Layer Layer { get => tag.Layer; set => tag.Layer = value; }
+        public void GetElement(double[] Ele) => throw new NotImplementedException();
+        public void SetElement(double[] Ele) => throw new NotImplementedException();
+        public void FireProgrammableEvent() => throw new NotImplementedException();
+        public Array LineIntersect(EspritGeometryBase.IComLine Line) => throw new NotImplementedException();
     }
 
     /// <summary>
     /// The STL facets a solid is smashed into: its triangles, as a graphic object of their own.
     /// </summary>
-    class HostFacets : Esprit.GraphicObjectClass
+    [ComVisible(true), ClassInterface(ClassInterfaceType.None)]
+    public class HostFacets : Esprit.GraphicObject
     {
         readonly GraphicTag tag;
 
-        public HostFacets(HostDocument document, HostSolidBody body)
+        internal HostFacets(HostDocument document, HostSolidBody body)
         {
             tag = new GraphicTag(document);
             Body = new HostSolidBody(body.Corners.Select(c => (double[])c.Clone()).ToList(), document.NewTag());
         }
 
         internal HostSolidBody Body { get; }
-        public override espGraphicObjectType GraphicObjectType => espGraphicObjectType.espSolidFacet;
-        public override int GraphicsCollectionIndex => tag.Document.IndexOf(this);
-        public override bool Grouped { get => tag.Document.IsGrouped(this); set => tag.Document.SetGrouped(this, value); }
-        public override string Key => tag.Key;
-        public override Esprit.Layer Layer { get => tag.Layer; set => tag.Layer = value; }
+        public espGraphicObjectType GraphicObjectType => espGraphicObjectType.espSolidFacet;
+        public int GraphicsCollectionIndex => tag.Document.IndexOf(this);
+        public bool Grouped { get => tag.Document.IsGrouped(this); set => tag.Document.SetGrouped(this, value); }
+        public string Key => tag.Key;
+        public Esprit.Layer Layer { get => tag.Layer; set => tag.Layer = value; }
+        public void GetElement(double[] Ele) => throw new NotImplementedException();
+        public void SetElement(double[] Ele) => throw new NotImplementedException();
+        public void FireProgrammableEvent() => throw new NotImplementedException();
     }
 
     [ComVisible(true)]
