@@ -55,6 +55,10 @@ Partial Public Class frm2dMillPocket
         XY_StockToLeave.Text = Defaults.getParameter(VMU_Parameter.XY_StockToLeave)
         Z_StockToLeave.Text = Defaults.getParameter(VMU_Parameter.Z_StockToLeave)
         RotaryMachineTolerance.Text = Defaults.getParameter(VMU_Parameter.Cut_Tolerance)
+        ' The stepover is the master of its pair until the user types a percent: a percent of 0
+        ' would be clamped to 0.001 % of the tool when a tool is picked.
+        Stepover_PCT.Text = "" : Side_mill_Stepover_PCT.Text = ""
+        MakeMasterSlaveControl(Stepover, Stepover_PCT) : MakeMasterSlaveControl(Side_mill_Stepover, Side_mill_Stepover_PCT)
 
         Return True
     End Function

@@ -208,6 +208,10 @@ Partial Public Class frm3AxisMillRough
         CheckClearance.Text = m_VMUParameters.getParameter(VMU_Parameter.Check_Clearance)
         StockToLeave.Text = m_VMUParameters.getParameter(VMU_Parameter.StockToLeave)
         FinalStepHeight.Text = m_VMUParameters.getParameter(VMU_Parameter.Final_Step_Height)
+        ' The stepover is the master of its pair until the user types a percent: a percent of 0
+        ' would be clamped to 0.001 % of the tool when a tool is picked.
+        Stepover_PCT.Text = "" : Side_mill_Stepover_PCT.Text = ""
+        MakeMasterSlaveControl(Stepover, Stepover_PCT) : MakeMasterSlaveControl(Side_mill_Stepover, Side_mill_Stepover_PCT)
 
         Return True
     End Function

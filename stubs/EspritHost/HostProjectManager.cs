@@ -35,6 +35,7 @@ namespace EspritHost
             var page = new TabPage(Caption) { Tag = HWND };
             form.TopLevel = false;
             form.FormBorderStyle = FormBorderStyle.None;
+            form.AutoSize = false; // the pane sizes the docked window, as the host's pane does
             form.Dock = DockStyle.Fill;
             page.Controls.Add(form);
             tabs.TabPages.Add(page);

@@ -92,7 +92,10 @@ Public Class HostDocumentTests
 
         window.Machining.DropDownItems.OfType(Of ToolStripMenuItem)().First(Function(i) i.Text = "RenroRa Pocketing").PerformClick()
         Dim form = DockedForm(window)
-        form.Controls.Find("ToolName", True).Single().Text = "EM10"
+        ' The tool is picked from the tool list, as a user does, so the feeds and the stepover percent follow it.
+        Dim tool = CType(form.Controls.Find("ToolName", True).Single(), ComboBox)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tool, {EventArgs.Empty})
+        tool.SelectedItem = "EM10"
         form.Controls.Find("Stepover", True).Single().Text = "5"
         Dim islands = form.Controls.Find("lbxIslandFeatures", True).Single()
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(islands, {EventArgs.Empty})
