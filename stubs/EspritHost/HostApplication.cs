@@ -14,11 +14,13 @@ namespace EspritHost
         readonly HostToolBars toolBars;
         readonly HostProjectManager projectManager;
         readonly string tempDir;
+        readonly ToolStripStatusLabel status;
         HostDocument document;
 
         public HostApplication(HostWindow window, string tempDir)
         {
             this.tempDir = tempDir;
+            status = window.Status;
             Directory.CreateDirectory(Path.Combine(tempDir, "USER"));
             addIn = new HostAddIn(window.Status);
             menus = new HostMenus(window.MenuBar, addIn);
@@ -39,6 +41,12 @@ namespace EspritHost
         public override Esprit.ToolBars ToolBars => toolBars;
         public override Esprit.ProjectManager ProjectManager => projectManager;
         public override string TempDir => tempDir;
+
+        /// <summary>
+        /// A host command the add-in runs (Cut All, the cutting simulation): there is no simulation
+        /// here, so the command only names itself on the status line.
+        /// </summary>
+        public override void RunCommand(object Command) => status.Text = "Host command " + Command + ": no simulation in the stand-in";
 
         // The events the add-in handles: its WithEvents subscribe to them as it connects.
 #pragma warning disable CS0067
