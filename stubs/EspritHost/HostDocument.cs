@@ -19,7 +19,7 @@ namespace EspritHost
         readonly HostGroup group;
         readonly HostGraphicsCollection graphics;
         readonly HostSelectionSets selectionSets;
-        readonly HostLayers layers = new HostLayers();
+        readonly HostLayers layers;
         readonly HostPlanes planes = new HostPlanes();
         int keys, tags;
 
@@ -29,6 +29,7 @@ namespace EspritHost
             group = new HostGroup(this);
             graphics = new HostGraphicsCollection(this);
             selectionSets = new HostSelectionSets(this);
+            layers = new HostLayers(this);
             ActiveLayer = layers.Add("Default");
             ActivePlane = planes["XYZ"];
         }
@@ -45,6 +46,13 @@ namespace EspritHost
         internal Esprit.GraphicObject Register(Esprit.GraphicObject item) => graphics.Append(item);
         internal int IndexOf(object item) => graphics.Items.IndexOf((Esprit.GraphicObject)item) + 1;
         internal bool IsGrouped(object item) => group.IndexOf(item) > 0;
+
+        /// <summary>Removes the objects on a layer, as removing the layer does.</summary>
+        internal void RemoveObjectsOn(string layer)
+        {
+            for (int i = graphics.Items.Count; i >= 1; i--)
+                if (graphics.Items[i - 1].Layer?.Name == layer) graphics.Remove(i);
+        }
 
         internal void SetGrouped(object item, bool grouped)
         {
@@ -384,7 +392,10 @@ namespace EspritHost
 
     class HostLayers : Esprit.LayersClass
     {
+        readonly HostDocument document;
         readonly List<Esprit.Layer> items = new List<Esprit.Layer>();
+
+        public HostLayers(HostDocument document) => this.document = document;
 
         public override Esprit.Layer Add(string Name)
         {
@@ -396,7 +407,10 @@ namespace EspritHost
         public override void Remove(object Index)
         {
             int i = Named.Find(items, Index, l => l.Name);
-            if (i >= 0) items.RemoveAt(i);
+            if (i < 0) return;
+            string name = items[i].Name;
+            items.RemoveAt(i);
+            document.RemoveObjectsOn(name);
         }
 
         public override int Count => items.Count;
