@@ -208,9 +208,13 @@ Partial Public Class frm3AxisMillRough
         CheckClearance.Text = m_VMUParameters.getParameter(VMU_Parameter.Check_Clearance)
         StockToLeave.Text = m_VMUParameters.getParameter(VMU_Parameter.StockToLeave)
         FinalStepHeight.Text = m_VMUParameters.getParameter(VMU_Parameter.Final_Step_Height)
-        ' The stepover is the master of its pair until the user types a percent: a percent of 0
-        ' would be clamped to 0.001 % of the tool when a tool is picked.
-        Stepover_PCT.Text = "" : Side_mill_Stepover_PCT.Text = ""
+        ' The surface speed, the XY and Z per-tooth feeds and the stepover percents start empty, so the RPM,
+        ' the per-minute feeds and the stepovers are the masters of their pairs when a tool is
+        ' picked (MakeMasterSlaveControl makes the empty control the slave); a 0 there would be
+        ' taken as the master and zero its partner (a stepover of 0.001 % of the tool).
+        For Each Slave As Control In {Spindle_Speed_SPM, Feedrate_PT, Ramp_Feedrate_PT, Stepover_PCT, Side_mill_Stepover_PCT}
+            Slave.Text = ""
+        Next
         MakeMasterSlaveControl(Stepover, Stepover_PCT) : MakeMasterSlaveControl(Side_mill_Stepover, Side_mill_Stepover_PCT)
 
         Return True
