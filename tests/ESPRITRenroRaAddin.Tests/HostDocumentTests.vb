@@ -9,8 +9,6 @@ Imports ESPRITRenroRaAddin
 ' made is then rebuilt and edited as the host asks.
 Public Class HostDocumentTests
 
-    Private Shared ReadOnly Examples As String = Path.Combine(Path.GetDirectoryName(GetType(HostDocumentTests).Assembly.Location), "..", "..", "..", "..", "..", "stubs", "EspritHost", "examples")
-
     ' RenroRa Pocketing: with the pocket chain of the example part grouped, its island picked into the form's
     ' island list and a tool of the tool table set, OK makes one RenroRa operation of the chain, whose tool
     ' path cuts inside the pocket (100 x 60) and off the island (radius 12 at 50, 30), at least the tool
@@ -45,7 +43,7 @@ Public Class HostDocumentTests
             Dim operation = document.Operations(1)
             document.Group.Add(operation)
 
-            window.FileMenu.DropDownItems.OfType(Of ToolStripMenuItem)().First(Function(i) i.Text = "&Rebuild").PerformClick()
+            PickMenu(window.FileMenu, "&Rebuild")
 
             Assert.Equal(1, document.Operations.Count)
             Dim rebuilt = document.Operations(1)
@@ -66,9 +64,9 @@ Public Class HostDocumentTests
 
             GetType(TreeView).GetMethod("OnNodeMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).
                 Invoke(window.Tree, {New TreeNodeMouseClickEventArgs(node, MouseButtons.Left, 2, 0, 0)})
-            Dim form = DockedForm(window)
-            Assert.Equal("EM10", form.Controls.Find("ToolName", True).Single().Text)
-            form.Controls.Find("Stepover", True).Single().Text = "2.5"
+            Dim form = DockedForm(Of frm2dMillPocket)(window)
+            Assert.Equal("EM10", Field(form, "ToolName").Text)
+            Field(form, "Stepover").Text = "2.5"
             form.ExecuteTheProcess()
 
             Assert.Equal(1, document.Operations.Count)
@@ -77,46 +75,5 @@ Public Class HostDocumentTests
             Assert.True(FeedMoveEnds(edited).Count > FeedMoveEnds(operation).Count)
         End Using
     End Sub
-
-    ''' <summary>
-    ''' Opens the example part and tool table in the host, groups the pocket chain and runs RenroRa Pocketing
-    ''' with the island picked, tool EM10 and a stepover of half its diameter.
-    ''' </summary>
-    Private Shared Function MakePocket(window As EspritHost.HostWindow) As Esprit.Document
-        Dim host As New EspritHost.Host(window, Path.Combine(Path.GetTempPath(), Path.GetRandomFileName()) & Path.DirectorySeparatorChar)
-        window.Open(Path.Combine(Examples, "pocket.dxf"))
-        Dim document = host.Application.Document
-        CType(document.Tools, EspritHost.HostTools).LoadTools(Path.Combine(Examples, "tools.txt"))
-        Dim chains = document.FeatureChains.Cast(Of Esprit.FeatureChain)().OrderByDescending(Function(c) c.Area).ToList()
-        document.Group.Add(chains(0))
-
-        window.Machining.DropDownItems.OfType(Of ToolStripMenuItem)().First(Function(i) i.Text = "RenroRa Pocketing").PerformClick()
-        Dim form = DockedForm(window)
-        ' The tool is picked from the tool list, as a user does, so the feeds and the stepover percent follow it.
-        Dim tool = CType(form.Controls.Find("ToolName", True).Single(), ComboBox)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tool, {EventArgs.Empty})
-        tool.SelectedItem = "EM10"
-        form.Controls.Find("Stepover", True).Single().Text = "5"
-        Dim islands = form.Controls.Find("lbxIslandFeatures", True).Single()
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(islands, {EventArgs.Empty})
-        document.ActiveSelectionSet.Add(chains(1))
-        form.ExecuteTheProcess()
-        Return document
-    End Function
-
-    Private Shared Function DockedForm(window As EspritHost.HostWindow) As frm2dMillPocket
-        Return window.ProjectManager.TabPages.Cast(Of TabPage)().SelectMany(Function(p) p.Controls.OfType(Of frm2dMillPocket)()).Single()
-    End Function
-
-    Private Shared Function OperationId(operation As Esprit.Operation) As Object
-        Return operation.CustomProperties("vmlOperationID").Value
-    End Function
-
-    ''' <summary>The end points of the operation's feed moves.</summary>
-    Private Shared Function FeedMoveEnds(operation As Esprit.Operation) As List(Of EspritGeometryBase.IComPoint)
-        Return Enumerable.Range(1, operation.ToolPath.Count).Select(Function(i) operation.ToolPath.ItemCopy(i)).
-            Where(Function(t) t.Type = EspritConstants.espToolPathItemType.espLINEARMOVE).
-            Select(Function(t) CType(t.data, EspritGeometry.ComSegment).EndPoint).ToList()
-    End Function
 
 End Class

@@ -1,0 +1,93 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+
+' What the host tests share: the example files, a user's clicks on the host's menus and on a docked
+' form's controls, the form docked in the project manager, and the results read off an operation.
+Friend Module HostSupport
+
+    Friend ReadOnly Examples As String = Path.Combine(Path.GetDirectoryName(GetType(HostSupport).Assembly.Location), "..", "..", "..", "..", "..", "stubs", "EspritHost", "examples")
+
+    ''' <summary>A new empty folder in the temporary folder, ending in a separator (the host's TempDir).</summary>
+    Friend Function NewFolder() As String
+        Dim folder = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName()) & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(folder)
+        Return folder
+    End Function
+
+    ''' <summary>Picks the menu item of the menu by its text, as a user does.</summary>
+    Friend Sub PickMenu(menu As ToolStripMenuItem, text As String)
+        menu.DropDownItems.OfType(Of ToolStripMenuItem)().First(Function(i) i.Text = text).PerformClick()
+    End Sub
+
+    ''' <summary>A click on a control of a docked form (the form's handlers start picks on it).</summary>
+    Friend Sub Click(control As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>The control of the form by its name.</summary>
+    Friend Function Field(form As Form, name As String) As Control
+        Return form.Controls.Find(name, True).Single()
+    End Function
+
+    ''' <summary>The form of type T docked in the host's project manager.</summary>
+    Friend Function DockedForm(Of T As Form)(window As EspritHost.HostWindow) As T
+        Return window.ProjectManager.TabPages.Cast(Of TabPage)().SelectMany(Function(p) p.Controls.OfType(Of T)()).Single()
+    End Function
+
+    Friend Function OperationId(operation As Esprit.Operation) As Object
+        Return operation.CustomProperties("vmlOperationID").Value
+    End Function
+
+    ''' <summary>The end points of the operation's feed moves.</summary>
+    Friend Function FeedMoveEnds(operation As Esprit.Operation) As List(Of EspritGeometryBase.IComPoint)
+        Return Enumerable.Range(1, operation.ToolPath.Count).Select(Function(i) operation.ToolPath.ItemCopy(i)).
+            Where(Function(t) t.Type = EspritConstants.espToolPathItemType.espLINEARMOVE).
+            Select(Function(t) CType(t.data, EspritGeometry.ComSegment).EndPoint).ToList()
+    End Function
+
+    ''' <summary>
+    ''' Opens the example part and tool table in the host, groups the pocket chain and runs RenroRa Pocketing
+    ''' with the island picked, tool EM10 and a stepover of half its diameter.
+    ''' </summary>
+    Friend Function MakePocket(window As EspritHost.HostWindow) As Esprit.Document
+        Dim host As New EspritHost.Host(window, NewFolder())
+        window.Open(Path.Combine(Examples, "pocket.dxf"))
+        Dim document = host.Application.Document
+        CType(document.Tools, EspritHost.HostTools).LoadTools(Path.Combine(Examples, "tools.txt"))
+        Dim chains = document.FeatureChains.Cast(Of Esprit.FeatureChain)().OrderByDescending(Function(c) c.Area).ToList()
+        document.Group.Add(chains(0))
+
+        PickMenu(window.Machining, "RenroRa Pocketing")
+        Dim form = DockedForm(Of frm2dMillPocket)(window)
+        ' The tool is picked from the tool list, as a user does, so the feeds and the stepover percent follow it.
+        Dim tool = CType(Field(form, "ToolName"), ComboBox)
+        Click(tool)
+        tool.SelectedItem = "EM10"
+        Field(form, "Stepover").Text = "5"
+        Click(Field(form, "lbxIslandFeatures"))
+        document.ActiveSelectionSet.Add(chains(1))
+        form.ExecuteTheProcess()
+        Return document
+    End Function
+
+    ''' <summary>A closed box from the origin to (x, y, z) as ASCII STL, two facets a side.</summary>
+    Friend Sub WriteBlock(fileName As String, x As Double, y As Double, z As Double)
+        Dim v = Function(i As Integer) $"{If((i And 1) = 0, 0, x)} {If((i And 2) = 0, 0, y)} {If((i And 4) = 0, 0, z)}"
+        Dim sides = {({0, 2, 3, 1}), ({4, 5, 7, 6}), ({0, 1, 5, 4}), ({2, 6, 7, 3}), ({0, 4, 6, 2}), ({1, 3, 7, 5})}
+        Using stl As New StreamWriter(fileName)
+            stl.WriteLine("solid block")
+            For Each s In sides
+                For Each t In {({s(0), s(1), s(2)}), ({s(0), s(2), s(3)})}
+                    stl.WriteLine(" facet normal 0 0 0" & vbLf & "  outer loop")
+                    For Each i In t
+                        stl.WriteLine("   vertex " & v(i))
+                    Next
+                    stl.WriteLine("  endloop" & vbLf & " endfacet")
+                Next
+            Next
+            stl.WriteLine("endsolid block")
+        End Using
+    End Sub
+
+End Module
