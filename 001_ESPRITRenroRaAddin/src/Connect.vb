@@ -39,9 +39,12 @@ Partial Public Class Connect
     End Function
     Private Sub ReleaseComObjects()
         ' ReleaseComObject returns the remaining count, so the loop repeats until the wrapper
-        ' holds no references at all.
-        Do While (System.Runtime.InteropServices.Marshal.ReleaseComObject(Document) > 0)
-        Loop
+        ' holds no references at all. Document is Nothing before a document is opened and after
+        ' each command, so it is released only when set, as OnCommand does.
+        If Not (Document Is Nothing) Then
+            Do While (System.Runtime.InteropServices.Marshal.ReleaseComObject(Document) > 0)
+            Loop
+        End If
         Do While (System.Runtime.InteropServices.Marshal.ReleaseComObject(ApplicationManager.Application) > 0)
         Loop
     End Sub
