@@ -29,10 +29,26 @@ namespace EspritHost
             document = new HostDocument(this);
             window.Show(document, fileName =>
             {
+                AfterDocumentClose?.Invoke();
                 window.Show(document = new HostDocument(this));
                 document.Read(fileName);
                 AfterDocumentOpen?.Invoke(fileName);
+            }, () =>
+            {
+                AfterDocumentClose?.Invoke();
+                window.Show(document = new HostDocument(this));
+                AfterTemplateOpen?.Invoke("");
+                AfterNewDocumentOpen?.Invoke();
             });
+        }
+
+        /// <summary>
+        /// The host quits: BeforeQuit, then the document closes.
+        /// </summary>
+        internal void Quit()
+        {
+            BeforeQuit?.Invoke();
+            AfterDocumentClose?.Invoke();
         }
 
         public override Esprit.Document Document => document;
@@ -48,14 +64,14 @@ namespace EspritHost
         /// </summary>
         public override void RunCommand(object Command) => status.Text = "Host command " + Command + ": no simulation in the stand-in";
 
-        // The events the add-in handles: its WithEvents subscribe to them as it connects.
-#pragma warning disable CS0067
+        // The events the add-in handles: its WithEvents subscribe to them as it connects. The
+        // document open replaces the document, File › New replaces it by an empty one made from
+        // the template (there is no template file here, so its name is empty).
         public override event Esprit._IApplicationEvents_AfterDocumentOpenEventHandler AfterDocumentOpen;
         public override event Esprit._IApplicationEvents_AfterNewDocumentOpenEventHandler AfterNewDocumentOpen;
         public override event Esprit._IApplicationEvents_AfterTemplateOpenEventHandler AfterTemplateOpen;
         public override event Esprit._IApplicationEvents_AfterDocumentCloseEventHandler AfterDocumentClose;
         public override event Esprit._IApplicationEvents_BeforeQuitEventHandler BeforeQuit;
-#pragma warning restore CS0067
     }
 
     /// <summary>

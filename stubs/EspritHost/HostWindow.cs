@@ -22,12 +22,14 @@ namespace EspritHost
         public readonly ToolStripStatusLabel Status = new ToolStripStatusLabel("Ready");
         HostDocument document;
         Action<string> open;
+        Action create;
         bool refreshing;
 
         public HostWindow()
         {
             Text = "Host stand-in";
             ClientSize = new Size(1200, 800);
+            FileMenu.DropDownItems.Add("&New", null, (s, e) => { create(); Status.Text = "New document"; });
             FileMenu.DropDownItems.Add("&Open…", null, (s, e) => OpenFromDialog());
             OnCreated();
             FileMenu.DropDownItems.Add("E&xit", null, (s, e) => Close());
@@ -64,12 +66,14 @@ namespace EspritHost
 
         /// <summary>
         /// Shows the document in the tree, refreshed once the changes in hand are done; open reads
-        /// a part file into a new document and raises AfterDocumentOpen.
+        /// a part file into a new document and raises AfterDocumentOpen, create makes a new empty
+        /// document (File › New).
         /// </summary>
-        internal void Show(HostDocument document, Action<string> open = null)
+        internal void Show(HostDocument document, Action<string> open = null, Action create = null)
         {
             this.document = document;
             this.open = open ?? this.open;
+            this.create = create ?? this.create;
             document.Changed += () =>
             {
                 if (this.document != document || refreshing) return;

@@ -1,6 +1,6 @@
 // Stand-in for the CAM host program (stubs/EspritHost): it opens its window with a document, loads the
-// add-in by its ProgId, connects it with the stand-in Application and disconnects it when the window
-// closes. Run it with Mono: MONO_IOMAP=all mono EspritHost.exe
+// add-in by its ProgId, connects it with the stand-in Application and, when the window closes, quits
+// and disconnects it. Run it with Mono: MONO_IOMAP=all mono EspritHost.exe
 namespace EspritHost
 {
     using System;
@@ -35,11 +35,20 @@ namespace EspritHost
         }
 
         /// <summary>
-        /// A failure of the add-in is reported and goes no further, as a failed HRESULT would.
+        /// The host quits (BeforeQuit, the document closes) and disconnects the add-in. A failure
+        /// of the add-in is reported and goes no further, as a failed HRESULT would.
         /// </summary>
         public void Disconnect()
         {
             Array custom = new object[0];
+            try
+            {
+                ((HostApplication)Application).Quit();
+            }
+            catch (Exception e)
+            {
+                Console.Error.WriteLine("Quitting failed: " + e.Message);
+            }
             try
             {
                 AddIn.OnDisconnection(ext_DisconnectMode.ext_dm_HostShutdown, ref custom);
