@@ -32,6 +32,7 @@ namespace EspritHost
             FileMenu.DropDownItems.Add("&New", null, (s, e) => { create(); Status.Text = "New document"; });
             FileMenu.DropDownItems.Add("&Open…", null, (s, e) => OpenFromDialog());
             OnCreated();
+            FileMenu.DropDownItems.Add("Run &Macro…", null, (s, e) => RunMacroFromDialog());
             FileMenu.DropDownItems.Add("E&xit", null, (s, e) => Close());
             MenuBar.Items.AddRange(new ToolStripItem[] { FileMenu, Machining });
             MainMenuStrip = MenuBar;
@@ -111,6 +112,18 @@ namespace EspritHost
                     Console.Error.WriteLine(e);
                 }
             }
+        }
+
+        /// <summary>
+        /// The host's macro facility, set by the host: runs the connected add-in's macro of the
+        /// name and says what ran or why not.
+        /// </summary>
+        public Func<string, string> RunMacro = name => "No add-in is connected";
+
+        void RunMacroFromDialog()
+        {
+            string name = Microsoft.VisualBasic.Interaction.InputBox("Name of the add-in's macro to run:", "Run Macro");
+            if (name != "") Status.Text = RunMacro(name);
         }
 
         /// <summary>

@@ -1,6 +1,7 @@
 // Stand-in for the CAM host program (stubs/EspritHost): it opens its window with a document, loads the
-// add-in by its ProgId, connects it with the stand-in Application and, when the window closes, quits
-// and disconnects it. Run it with Mono: MONO_IOMAP=all mono EspritHost.exe
+// add-in by its ProgId, connects it with the stand-in Application, runs its macros by name (File › Run
+// Macro…) and, when the window closes, quits and disconnects it. Run it with Mono:
+// MONO_IOMAP=all mono EspritHost.exe
 namespace EspritHost
 {
     using System;
@@ -32,6 +33,29 @@ namespace EspritHost
             AddIn = (IDTExtensibility2)Microsoft.VisualBasic.Interaction.CreateObject(AddInProgId);
             Array custom = new object[0];
             AddIn.OnConnection(Application, ext_ConnectMode.ext_cm_Startup, Application.AddIn, ref custom);
+            window.RunMacro = RunMacro;
+        }
+
+        /// <summary>
+        /// The host's macro facility: calls the public method without arguments of that name of the
+        /// connected add-in (late bound, so the case of the name doesn't matter), and says what
+        /// ran or why not.
+        /// </summary>
+        public string RunMacro(string name)
+        {
+            try
+            {
+                AddIn.GetType().InvokeMember(name, BindingFlags.InvokeMethod | BindingFlags.Public | BindingFlags.Instance | BindingFlags.IgnoreCase, null, AddIn, null);
+                return "Macro " + name + " ran";
+            }
+            catch (MissingMethodException)
+            {
+                return "The add-in has no macro " + name;
+            }
+            catch (TargetInvocationException e)
+            {
+                return "Macro " + name + " failed: " + e.InnerException.Message;
+            }
         }
 
         /// <summary>
