@@ -22,14 +22,17 @@ namespace EspritHost
         public readonly ToolStripStatusLabel Status = new ToolStripStatusLabel("Ready");
         HostDocument document;
         Action<string> open;
+        Action create;
         bool refreshing;
 
         public HostWindow()
         {
             Text = "Host stand-in";
             ClientSize = new Size(1200, 800);
+            FileMenu.DropDownItems.Add("&New", null, (s, e) => { create(); Status.Text = "New document"; });
             FileMenu.DropDownItems.Add("&Open…", null, (s, e) => OpenFromDialog());
             OnCreated();
+            FileMenu.DropDownItems.Add("Run &Macro…", null, (s, e) => RunMacroFromDialog());
             FileMenu.DropDownItems.Add("E&xit", null, (s, e) => Close());
             MenuBar.Items.AddRange(new ToolStripItem[] { FileMenu, Machining });
             MainMenuStrip = MenuBar;
@@ -64,12 +67,14 @@ namespace EspritHost
 
         /// <summary>
         /// Shows the document in the tree, refreshed once the changes in hand are done; open reads
-        /// a part file into a new document and raises AfterDocumentOpen.
+        /// a part file into a new document and raises AfterDocumentOpen, create makes a new empty
+        /// document (File › New).
         /// </summary>
-        internal void Show(HostDocument document, Action<string> open = null)
+        internal void Show(HostDocument document, Action<string> open = null, Action create = null)
         {
             this.document = document;
             this.open = open ?? this.open;
+            this.create = create ?? this.create;
             document.Changed += () =>
             {
                 if (this.document != document || refreshing) return;
@@ -107,6 +112,18 @@ namespace EspritHost
                     Console.Error.WriteLine(e);
                 }
             }
+        }
+
+        /// <summary>
+        /// The host's macro facility, set by the host: runs the connected add-in's macro of the
+        /// name and says what ran or why not.
+        /// </summary>
+        public Func<string, string> RunMacro = name => "No add-in is connected";
+
+        void RunMacroFromDialog()
+        {
+            string name = Microsoft.VisualBasic.Interaction.InputBox("Name of the add-in's macro to run:", "Run Macro");
+            if (name != "") Status.Text = RunMacro(name);
         }
 
         /// <summary>

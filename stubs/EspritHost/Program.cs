@@ -1,6 +1,7 @@
 // Stand-in for the CAM host program (stubs/EspritHost): it opens its window with a document, loads the
-// add-in by its ProgId, connects it with the stand-in Application and disconnects it when the window
-// closes. Run it with Mono: MONO_IOMAP=all mono EspritHost.exe
+// add-in by its ProgId, connects it with the stand-in Application, runs its macros by name (File › Run
+// Macro…) and, when the window closes, quits and disconnects it. Run it with Mono:
+// MONO_IOMAP=all mono EspritHost.exe
 namespace EspritHost
 {
     using System;
@@ -32,14 +33,46 @@ namespace EspritHost
             AddIn = (IDTExtensibility2)Microsoft.VisualBasic.Interaction.CreateObject(AddInProgId);
             Array custom = new object[0];
             AddIn.OnConnection(Application, ext_ConnectMode.ext_cm_Startup, Application.AddIn, ref custom);
+            window.RunMacro = RunMacro;
         }
 
         /// <summary>
-        /// A failure of the add-in is reported and goes no further, as a failed HRESULT would.
+        /// The host's macro facility: calls the public method without arguments of that name of the
+        /// connected add-in (late bound, so the case of the name doesn't matter), and says what
+        /// ran or why not.
+        /// </summary>
+        public string RunMacro(string name)
+        {
+            try
+            {
+                AddIn.GetType().InvokeMember(name, BindingFlags.InvokeMethod | BindingFlags.Public | BindingFlags.Instance | BindingFlags.IgnoreCase, null, AddIn, null);
+                return "Macro " + name + " ran";
+            }
+            catch (MissingMethodException)
+            {
+                return "The add-in has no macro " + name;
+            }
+            catch (TargetInvocationException e)
+            {
+                return "Macro " + name + " failed: " + e.InnerException.Message;
+            }
+        }
+
+        /// <summary>
+        /// The host quits (BeforeQuit, the document closes) and disconnects the add-in. A failure
+        /// of the add-in is reported and goes no further, as a failed HRESULT would.
         /// </summary>
         public void Disconnect()
         {
             Array custom = new object[0];
+            try
+            {
+                ((HostApplication)Application).Quit();
+            }
+            catch (Exception e)
+            {
+                Console.Error.WriteLine("Quitting failed: " + e.Message);
+            }
             try
             {
                 AddIn.OnDisconnection(ext_DisconnectMode.ext_dm_HostShutdown, ref custom);
