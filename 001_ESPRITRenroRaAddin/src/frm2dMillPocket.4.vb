@@ -142,8 +142,9 @@ Partial Public Class frm2dMillPocket
                             ConvertedWrapAxis = Utilities_Math.ConvertWorkPlane(FeatureChain.WorkCoordinate)
                             TestVector = ConvertedWrapAxis
                             ' Only the converted work-plane direction is compared, so any wrap
-                            ' angle on the chain does not affect the test.
-                            If Utilities_Math.Vec_Parallel(TestVector, WrapAxis, Utilities_Math.vmlTolerance_Zero) = False Then
+                            ' angle on the chain does not affect the test. It must be square to the
+                            ' wrap axis, so that the chain's plane runs along the axis.
+                            If Not Utilities_Math.IsZero(Utilities_Math.Dot(TestVector, WrapAxis)) Then
                                 MsgBox(" ERROR: Features must be parallel to Wrap Axis")
                                 Geometry = Nothing
                                 Exit For

@@ -364,14 +364,14 @@ namespace EspritHost
     }
 
     /// <summary>
-    /// A mill with its first rotary axis along Z through the origin (features drawn in XY wrap
-    /// around it).
+    /// A mill with its first rotary axis along X through the origin: features drawn in XY lie
+    /// along it and wrap around it (flat X along the axis, Y round it, Z the radius).
     /// </summary>
     class HostMillMachineSetup : Esprit.MillMachineSetupClass
     {
-        public override double Axis1Ux => 0;
+        public override double Axis1Ux => 1;
         public override double Axis1Uy => 0;
-        public override double Axis1Uz => 1;
+        public override double Axis1Uz => 0;
         public override double Axis1Xp => 0;
         public override double Axis1Yp => 0;
         public override double Axis1Zp => 0;
