@@ -1,6 +1,7 @@
 // Stand-in for the CAM host program (part of stubs/EspritHost): reads the part files a user opens
 // (DXF: LINE, ARC, CIRCLE, LWPOLYLINE; STL, ASCII or binary) into the document, and writes STL.
-// A closed loop of the DXF becomes a feature chain in the XYZ plane, its depth the entities'
+// A closed loop of the DXF becomes a feature chain in the XYZ plane (a loop of LINEs with an
+// extrusion direction, groups 210/220/230, in a plane across it), its depth the entities'
 // thickness (group 39); an STL file becomes a solid with a free-form feature over it.
 namespace EspritHost
 {
@@ -21,13 +22,13 @@ namespace EspritHost
         /// </summary>
         class Piece
         {
-            public double[] Start, End, Centre;
+            public double[] Start, End, Centre, Normal;
             public double Radius, A0, A1, Thickness;
             public bool Reversed;
 
             public Piece Reverse() => new Piece
             {
-                Start = End, End = Start, Centre = Centre, Radius = Radius, A0 = A0, A1 = A1, Thickness = Thickness, Reversed = !Reversed,
+                Start = End, End = Start, Centre = Centre, Normal = Normal, Radius = Radius, A0 = A0, A1 = A1, Thickness = Thickness, Reversed = !Reversed,
             };
 
             public Esprit.GraphicObject Element(HostDocument document) => Centre == null
@@ -96,7 +97,7 @@ namespace EspritHost
                 switch (type)
                 {
                     case "LINE":
-                        loose.Add(new Piece { Start = centre, End = new[] { Value(11), Value(21), Value(31) }, Thickness = thickness });
+                        loose.Add(new Piece { Start = centre, End = new[] { Value(11), Value(21), Value(31) }, Normal = new[] { Value(210), Value(220), Value(230, 1) }, Thickness = thickness });
                         break;
                     case "ARC":
                         loose.Add(Arc(centre, Value(40), Value(50) * Math.PI / 180, Value(51) * Math.PI / 180, thickness));
@@ -128,10 +129,31 @@ namespace EspritHost
             {
                 List<Esprit.GraphicObject> elements = chain.Select(p => document.Register(p.Element(document))).ToList();
                 if (!Same(chain[0].Start, chain[chain.Count - 1].End)) continue;
+                Esprit.Plane active = document.ActivePlane;
+                if (chain[0].Normal != null && !Same(chain[0].Normal, new double[] { 0, 0, 1 }))
+                    document.ActivePlane = Across(document, chain[0].Normal);
                 var feature = (HostFeatureChain)document.FeatureChains.Add(null);
+                document.ActivePlane = active;
                 foreach (Esprit.GraphicObject element in elements) feature.Add(element);
                 feature.Depth = chain.Max(p => p.Thickness);
             }
+        }
+
+        /// <summary>
+        /// A new plane of the document through the origin across the extrusion direction n (its W),
+        /// U and V by the DXF's arbitrary axis rule.
+        /// </summary>
+        static Esprit.Plane Across(HostDocument document, double[] n)
+        {
+            double l = Math.Sqrt(n[0] * n[0] + n[1] * n[1] + n[2] * n[2]);
+            double[] w = n.Select(c => c / l).ToArray(), origin = new double[3];
+            double[] u = Normal(origin, Math.Abs(w[0]) < 1.0 / 64 && Math.Abs(w[1]) < 1.0 / 64 ? new double[] { 0, 1, 0 } : new double[] { 0, 0, 1 }, w);
+            double[] v = Normal(origin, w, u);
+            var plane = (HostPlane)document.Planes.Add("Plane " + (document.Planes.Count + 1));
+            plane.Ux = u[0]; plane.Uy = u[1]; plane.Uz = u[2];
+            plane.Vx = v[0]; plane.Vy = v[1]; plane.Vz = v[2];
+            plane.Wx = w[0]; plane.Wy = w[1]; plane.Wz = w[2];
+            return plane;
         }
 
         /// <summary>
