@@ -8,7 +8,7 @@ Imports ESPRITRenroRaAddin
 Public Class HostWrapTests
 
     ' Two flat pockets 3 deep (10..50 x 5..25 and 70..90 x -20..20) grouped, tool EM6 and a working diameter
-    ' of 100: two wrap operations whose move ends lie 47..52 from the axis (50 less the depth, plus the
+    ' of 100: two wrap operations whose feed moves lie 47.2..52 from the axis (50 less the depth, plus the
     ' clearance), along the axis within each pocket's X less the tool radius (3), and round it within its Y
     ' (as arc length at radius 50) less the tool radius.
     <Fact>
