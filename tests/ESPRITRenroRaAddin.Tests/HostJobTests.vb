@@ -4,8 +4,8 @@ Imports System.Windows.Forms
 Imports Xunit
 Imports ESPRITRenroRaAddin
 
-' The jobs beyond pocketing through the host stand-in and the add-in's own code: the roughing commands from
-' a part opened in the host.
+' The jobs beyond pocketing through the host stand-in and the add-in's own code: the roughing, rotary face and
+' mill-turn commands from a part opened in the host.
 Public Class HostJobTests
 
     ' RenroRa Roughing: a part of 60 x 40 x 10 with a step 30 wide up to 20, tool EM10 and an incremental
@@ -57,6 +57,81 @@ Public Class HostJobTests
         End Using
     End Sub
 
+    ' RenroRa Rotary Face Pocketing: the grouped pocket (100 x 60, 10 deep) gives a face pocket operation whose
+    ' cuts stay the tool radius and the XY stock (0.2) inside it, at its depth less the Z stock (0.2).
+    <Fact>
+    Public Sub RotaryFacePocketingCutsInsideThePocketAtItsDepth()
+        Using window As New EspritHost.HostWindow()
+            Dim document = OpenPocket(window)
+            PickMenu(window.Machining, "RenroRa Rotary Face Pocketing")
+            Dim form = DockedForm(Of frm2dMillPocket)(window)
+            Choose(form, "ToolName", "EM10")
+            Field(form, "Stepover").Text = "5"
+            form.ExecuteTheProcess()
+
+            Dim operation = document.Operations(1)
+            Assert.Equal(EspritConstants.espTechnologyType.espTechMillWrapFacePocket, operation.Technology.TechnologyType)
+            Dim cuts = FeedMoveEnds(operation)
+            Assert.NotEmpty(cuts)
+            For Each p In cuts
+                Assert.InRange(p.X, 5.2 - 0.001, 94.8 + 0.001)
+                Assert.InRange(p.Y, 5.2 - 0.001, 54.8 + 0.001)
+                Assert.Equal(-9.8, p.Z, 3)
+            Next
+        End Using
+    End Sub
+
+    ' RenroRa MillTurn Pocketing: the grouped pocket with the sub spindle and the head picked gives a mill-turn
+    ' pocket operation on them, cutting at the pocket's depth.
+    <Fact>
+    Public Sub MillTurnPocketingMakesAnOperationOnThePickedSpindleAndHead()
+        Using window As New EspritHost.HostWindow()
+            Dim document = OpenPocket(window)
+            PickMenu(window.Machining, "RenroRa MillTurn Pocketing")
+            Dim form = DockedForm(Of frm2dMillPocket)(window)
+            Choose(form, "ToolName", "EM10")
+            Choose(form, "cboxSpindleName", "Sub")
+            Choose(form, "cboxHeadID", "Head- 1")
+            Field(form, "Stepover").Text = "5"
+            form.ExecuteTheProcess()
+
+            Dim operation = document.Operations(1)
+            Dim technology As EspritTechnology.TechLatheMillPocket2 = operation.Technology
+            Assert.Equal(EspritConstants.espTechnologyType.espTechLatheMillPocket2, technology.TechnologyType)
+            Assert.Equal((2, 1), (technology.SpindleID, technology.HeadID))
+            Assert.All(FeedMoveEnds(operation), Sub(p) Assert.Equal(-9.8, p.Z, 3))
+        End Using
+    End Sub
+
+    ' A mill-turn command in a document that holds a mill operation is refused with a message, and no form docks.
+    <Fact>
+    Public Sub MillTurnPocketingIsRefusedWhereAMillOperationExists()
+        Using window As New EspritHost.HostWindow()
+            Dim document = MakePocket(window)
+            document.Group.Add(document.FeatureChains.Cast(Of Esprit.FeatureChain)().OrderByDescending(Function(c) c.Area).First())
+            Dim messages As New List(Of String)
+
+            Answering(Sub(box)
+                          messages.Add(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
+                          box.Close()
+                      End Sub, Sub() PickMenu(window.Machining, "RenroRa MillTurn Pocketing"))
+
+            Assert.Equal({"Mill Operations are present, cannot process Turn operation"}, messages)
+            Assert.Empty(window.ProjectManager.TabPages)
+            Assert.Equal(1, document.Operations.Count)
+        End Using
+    End Sub
+
+    ''' <summary>Opens the example pocket and the tool table in the host and groups the pocket's chain.</summary>
+    Private Shared Function OpenPocket(window As EspritHost.HostWindow) As Esprit.Document
+        Dim host As New EspritHost.Host(window, NewFolder())
+        window.Open(Path.Combine(Examples, "pocket.dxf"))
+        Dim document = host.Application.Document
+        CType(document.Tools, EspritHost.HostTools).LoadTools(Path.Combine(Examples, "tools.txt"))
+        document.Group.Add(document.FeatureChains.Cast(Of Esprit.FeatureChain)().OrderByDescending(Function(c) c.Area).First())
+        Return document
+    End Function
+
     ''' <summary>
     ''' Opens a part of 60 x 40 x 10 with a step 30 wide up to 20 (two blocks in one STL) and the tool table
     ''' in the host, and groups the part's free-form feature.
@@ -81,6 +156,19 @@ Public Class HostJobTests
         Dim box = CType(Field(form, name), ComboBox)
         Click(box)
         box.SelectedItem = item
+    End Sub
+
+    ''' <summary>Runs the action, answering each modal window it opens (a message or file dialog) with answer.</summary>
+    Private Shared Sub Answering(answer As Action(Of Form), action As Action)
+        Using timer As New Timer With {.Interval = 50}
+            AddHandler timer.Tick, Sub()
+                                       For Each modal In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                                           answer(modal)
+                                       Next
+                                   End Sub
+            timer.Start()
+            action()
+        End Using
     End Sub
 
 End Class
