@@ -5,7 +5,8 @@ Imports Xunit
 Imports ESPRITRenroRaAddin
 
 ' The jobs beyond pocketing through the host stand-in and the add-in's own code: the roughing, rotary face and
-' mill-turn commands from a part opened in the host.
+' mill-turn commands from a part opened in the host, the rename of an operation in the tree, the toolbar, and
+' the 2-axis form's Save and Open of its parameters.
 Public Class HostJobTests
 
     ' RenroRa Roughing: a part of 60 x 40 x 10 with a step 30 wide up to 20, tool EM10 and an incremental
@@ -122,6 +123,68 @@ Public Class HostJobTests
         End Using
     End Sub
 
+    ' Rename (GraphicsCollection.OnModify): a RenroRa operation renamed in the tree gives its technology the
+    ' new operation name, by which a rebuild finds it.
+    <Fact>
+    Public Sub RenamingAnOperationInTheTreeRenamesItsTechnologysOperation()
+        Using window As New EspritHost.HostWindow()
+            Dim document = MakePocket(window)
+            Dim node = window.Tree.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "Operations").Nodes(0)
+
+            GetType(TreeView).GetMethod("OnAfterLabelEdit", BindingFlags.NonPublic Or BindingFlags.Instance).
+                Invoke(window.Tree, {New NodeLabelEditEventArgs(node, "Pocket A")})
+
+            Dim technology As EspritTechnology.TechMillPocket2 = document.Operations(1).Technology
+            Assert.Equal("Pocket A", technology.OperationName)
+        End Using
+    End Sub
+
+    ' The toolbar: each RenroRa button raises the command of the menu item its screen tip names (in an empty
+    ' document, where the commands ask for a selection or find nothing).
+    <Fact>
+    Public Sub EachToolbarButtonRaisesTheCommandOfItsMenuItem()
+        Using window As New EspritHost.HostWindow()
+            Dim host As New EspritHost.Host(window, NewFolder())
+            Dim raised As New List(Of String), fromMenu As New List(Of String), fromBar As New List(Of String)
+            AddHandler CType(host.Application.AddIn, EspritCommands.AddInClass).OnCommand, Sub(cookie, id) raised.Add($"{cookie}:{id}")
+            Dim bar = window.ToolBarPanel.Controls.OfType(Of ToolStrip)().Single(Function(t) t.Name = "RenroRa")
+
+            Answering(Sub(box) box.Close(),
+                      Sub()
+                          For Each item In window.Machining.DropDownItems.OfType(Of ToolStripMenuItem)()
+                              item.PerformClick()
+                              fromMenu.Add(raised.Last())
+                              bar.Items.OfType(Of ToolStripButton)().Single(Function(b) b.ToolTipText = item.Text).PerformClick()
+                              fromBar.Add(raised.Last())
+                          Next
+                      End Sub)
+
+            Assert.Equal(20, raised.Count)
+            Assert.Equal(10, fromMenu.Distinct().Count())
+            Assert.Equal(fromMenu, fromBar)
+        End Using
+    End Sub
+
+    ' The 2-axis form's Save and Open of its parameters (its menu under the light bulb): a stepover changed
+    ' after a save comes back when the saved file is opened; the file is named in the form's file dialogs.
+    <Fact>
+    Public Sub OpeningSavedParametersBringsBackTheSavedValues()
+        Using window As New EspritHost.HostWindow()
+            OpenPocket(window)
+            PickMenu(window.Machining, "RenroRa Pocketing")
+            Dim form = DockedForm(Of frm2dMillPocket)(window)
+            Dim menu = CType(form.GetType().GetProperty("ContextMenuStrip2", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form), ContextMenuStrip)
+            Dim file = NewFolder() & "pocket.prc"
+            Field(form, "Stepover").Text = "5"
+
+            Answering(Sub(dialog) NameFile(dialog, file), Sub() PickItem(menu, "Save..."))
+            Field(form, "Stepover").Text = "2"
+            Answering(Sub(dialog) NameFile(dialog, file), Sub() PickItem(menu, "Open..."))
+
+            Assert.Equal("5", Field(form, "Stepover").Text)
+        End Using
+    End Sub
+
     ''' <summary>Opens the example pocket and the tool table in the host and groups the pocket's chain.</summary>
     Private Shared Function OpenPocket(window As EspritHost.HostWindow) As Esprit.Document
         Dim host As New EspritHost.Host(window, NewFolder())
@@ -158,6 +221,10 @@ Public Class HostJobTests
         box.SelectedItem = item
     End Sub
 
+    Private Shared Sub PickItem(menu As ToolStrip, text As String)
+        menu.Items.OfType(Of ToolStripMenuItem)().First(Function(i) i.Text = text).PerformClick()
+    End Sub
+
     ''' <summary>Runs the action, answering each modal window it opens (a message or file dialog) with answer.</summary>
     Private Shared Sub Answering(answer As Action(Of Form), action As Action)
         Using timer As New Timer With {.Interval = 50}
@@ -169,6 +236,13 @@ Public Class HostJobTests
             timer.Start()
             action()
         End Using
+    End Sub
+
+    ''' <summary>Names the file in a file dialog and presses its Save or Open button.</summary>
+    Private Shared Sub NameFile(dialog As Form, fileName As String)
+        Dim controls = dialog.Controls.Cast(Of Control)().SelectMany(Function(c) c.Controls.Cast(Of Control)().Prepend(c))
+        controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
+        controls.OfType(Of Button)().First(Function(b) b.Text.EndsWith("Save") OrElse b.Text.EndsWith("Open")).PerformClick()
     End Sub
 
 End Class
