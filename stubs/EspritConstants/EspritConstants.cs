@@ -19,27 +19,29 @@ namespace EspritConstants
     /// Technology types. The add-in writes some as numbers: 277 mill pocket, 284 mill rest (2D and
     /// 3D), 219 3D mill rough, 311 3D lathe rough, 303 lathe rest, 385 the lathe pocket the host
     /// reports, 389 mill wrap pocket. Names it uses for the same kind share its value, and the
-    /// 3-axis form's kinds follow CUSTOMSETTING3 (284, 303) or the raw type (219, 311).
+    /// 3-axis form's kinds follow CUSTOMSETTING3 (284, 303) or the raw type (219, 311). The 2-axis
+    /// form's rest kinds are the mill rest (espMillSideMillInfo, after espMillSideMill) and the
+    /// mill-turn rest (espMillFinishInfo, after espMillRoughingInfo), as commands 2 and 8 open it;
+    /// a rest takes its chains from a mill or mill-turn pocket, a mill rest, or a mill or mill-turn
+    /// wrap (…RenroRa2Dm, each "Open…" name the mill-turn kind of the name before it).
     /// </summary>
     public enum espTechnologyType
     {
         espTechMill3DRough = 219, Tech3XRough = 219, ESPMill = 219, espROUGHRest = 219,
         espTechMillPocket2 = 277, espMillPocket2 = 277, TechMillPocket = 277, espMillPocketingType2Axis_Pocket = 277,
+        espMillSideMill = 277, espPocketOpenRenroRa2Dm = 277,
         espTechMillRestMaterial = 284, espTechMill2DRestMaterial = 284, espMill2DRestMaterial = 284,
-        espMillPocketingType2Axis_Rest = 284, ESPRenroRa = 284,
+        espMillPocketingType2Axis_Rest = 284, ESPRenroRa = 284, espMillSideMillInfo = 284, espIslandRenroRa2Dm = 284,
         espTechLatheRestMaterial = 303, espTechLatheMillRestMaterial = 303, espLatheMillRestMaterial = 303,
-        ESPCRenrora = 303, espCNC5Rest = 303,
+        ESPCRenrora = 303, espCNC5Rest = 303, espMillFinishInfo = 303,
         espTechLatheMill3DRough = 311, TechLathe3XRough = 311, ESPTurnAndMillRough = 311,
-        espTechLatheMillPocket2 = 385, espLatheMillPocket2 = 385,
+        espTechLatheMillPocket2 = 385, espLatheMillPocket2 = 385, espMillRoughingInfo = 385, espOpenPocketRenroRa2Dm = 385,
         espTechMillWrapPocket = 389, espMillWrapPocket = 389, espPOCKET_5X = 389, espWrapPocketRenroRa2Dm = 389,
-        espWrapRenroRa2Dm = 389, espMillWrapInfo = 389, espRotaryMill = 389,
+        espWrapRenroRa2Dm = 389, espMillWrapInfo = 389, espRotaryMill = 389, espCylindricalWrapRenroRa2Dm = 389,
         espTechMillWrapFacePocket = 1001, espMillWrapFacePocket = 1001,
         espTechMillWrapContour = 1002, espMillWrapContour = 1002,
-        espTechLatheMillWrapFacePocket = 1003, espLatheMillWrapFacePocket = 1003,
+        espTechLatheMillWrapFacePocket = 1003, espLatheMillWrapFacePocket = 1003, espOpenCylindricalWrapRenroRa2Dm = 1003,
         espMillPocketingType2Axis_Open = 1004, espMillPocketingType2Axis_Floor = 1005,
-        espPocketOpenRenroRa2Dm = 1006, espOpenPocketRenroRa2Dm = 1007, espIslandRenroRa2Dm = 1008,
-        espCylindricalWrapRenroRa2Dm = 1009, espOpenCylindricalWrapRenroRa2Dm = 1010,
-        espMillSideMill = 1011, espMillSideMillInfo = 1012, espMillRoughingInfo = 1013, espMillFinishInfo = 1014,
         espCircularMill = 1015,
     }
 
