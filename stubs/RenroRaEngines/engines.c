@@ -207,6 +207,35 @@ static int offset_row(const Segs *g, double y, double r, double *xs, double *fb,
     return m;
 }
 
+/* Rest: keeps of the row's tool-centre intervals (in, m doubles) those from which the tool reaches what the previous
+ * tool left. The previous centres lie rp (its radius and stock) from the chains, corners rounded by its smoothing
+ * radius s (the centres at rp + s, grown by s). Where the centres at rp + s lie within h = s + previous radius - radius,
+ * the tool lies wholly in the previous tool's reach; for h <= 0 that is where the centres at rp + s - h are. The band
+ * is gathered from 2n + 1 rows across [y - h, y + h], widened by the gap between them. Sizes in doubles: tmp
+ * 3 g->n + 1, cov 2n + 1 times that, out 2n + 2 times that. */
+static int rest_row(const Segs *g, double y, double rp, double h, double *xs, double *fb, double *tmp, double *cov,
+                    const double *in, int m, double *out)
+{
+    int n = h > 0 ? 32 : 0, nc = 0, k = 0;
+    double pad = n ? h * M_PI / (2 * n) : 0;
+    for (int i = -n; i <= n; i++) {
+        double a = n ? M_PI / 2 * i / n : 0, w = n ? h * cos(a) : 0;
+        int t = offset_row(g, y + (n ? h * sin(a) : 0), n ? rp : rp - h, xs, fb, tmp);
+        for (int q = 0; q < t; q += 2) cov[nc++] = tmp[q] - w - pad, cov[nc++] = tmp[q + 1] + w + pad;
+    }
+    qsort(cov, nc / 2, 2 * sizeof *cov, cmp_double);
+    for (int i = 0; i < m; i += 2) {
+        double cur = in[i], b = in[i + 1];
+        for (int q = 0; q < nc && cur < b && cov[q] < b; q += 2) {
+            if (cov[q + 1] <= cur) continue;
+            if (cov[q] - cur > 1e-9) out[k++] = cur, out[k++] = cov[q];
+            cur = fmax(cur, cov[q + 1]);
+        }
+        if (b - cur > 1e-9) out[k++] = cur, out[k++] = b;
+    }
+    return k;
+}
+
 /* ---------- paths ---------- */
 static int add_move(Path *p, int type, double x, double y, double z, double f)
 {
@@ -427,9 +456,10 @@ static int job_2d(Job *j)
     Params ps;
     Segs g = { 0 };
     int err = read_xml(j->xml, &ps), rows = 0;
-    double *xs = NULL, *fb = NULL, *out = NULL, *row = NULL, D, step, doc, top, bottom, r, pc, safe, feed, prev, eps;
-    double ymin = DBL_MAX, ymax = -DBL_MAX;
+    double *xs = NULL, *fb = NULL, *out = NULL, *row = NULL, *tmp = NULL, *cov = NULL, D, step, doc, top, bottom, r, pc;
+    double safe, feed, prev, eps, Dp, s, ymin = DBL_MAX, ymax = -DBL_MAX;
     if (err) return err;
+    Dp = param(&ps, "Previous Tool Diameter", 0), s = param(&ps, "Previous Smoothing Radius", 0);
     D = param(&ps, "Tool Diameter", 0), step = param(&ps, "Stepover", 0), doc = param(&ps, "Depth of Cut", 0);
     top = param(&ps, "Top Material Z", 0), feed = param(&ps, "Feedrate", 0), pc = param(&ps, "Plunge Clearance", 0);
     bottom = top - param(&ps, "Total Depth", 0) + param(&ps, "Z Stock to Leave", 0);
@@ -438,13 +468,17 @@ static int job_2d(Job *j)
     j->spindle = (int)param(&ps, "Spindle Speed", 0);
     err = D <= 0 ? E_TOOL : step <= 0 ? E_STEP : read_dxf(j->dxf, fmax(param(&ps, "Cut Tolerance", 0.001), 1e-6), &g);
     if (!err && (!(xs = malloc(sizeof(double) * (g.n + 1))) || !(fb = malloc(sizeof(double) * (2 * g.n + 1))) ||
-                 !(out = malloc(sizeof(double) * (3 * g.n + 1)))))
+                 !(out = malloc(sizeof(double) * 66 * (3 * g.n + 1))) || !(tmp = malloc(sizeof(double) * 2 * (3 * g.n + 1))) ||
+                 !(cov = malloc(sizeof(double) * 65 * (3 * g.n + 1)))))
         err = E_MEM;
     for (int i = 0; i < g.n; i++) ymin = fmin(ymin, fmin(g.s[i].y0, g.s[i].y1)), ymax = fmax(ymax, fmax(g.s[i].y0, g.s[i].y1));
     /* rows of intervals (y, count, pairs), from y = ymin + r up by the stepover, the last one at ymax - r */
     eps = 1e-9 * (1 + fabs(ymin) + fabs(ymax) + r);
     for (double y = ymin + r + eps; !err && y <= ymax - r - eps / 2; y = fmin(y + step, y < ymax - r - 2 * eps ? ymax - r - eps : DBL_MAX)) {
         int m = offset_row(&g, y, r, xs, fb, out);
+        if (Dp > 0) /* a rest job: only where the previous tool, with its stock and smoothing, did not reach */
+            m = rest_row(&g, y, Dp / 2 + param(&ps, "Previous XY Stock to Leave", 0) + s, s + (Dp - D) / 2, xs, fb,
+                         tmp + 3 * g.n + 1, cov, memcpy(tmp, out, sizeof(double) * m), m, out);
         if (!(row = realloc(row, sizeof(double) * (rows + 2 + m)))) err = E_MEM;
         else row[rows] = y, row[rows + 1] = m, memcpy(row + rows + 2, out, sizeof(double) * m), rows += 2 + m;
     }
@@ -456,7 +490,7 @@ static int job_2d(Job *j)
                 err = cut_run(&j->path, row[k + 2 + m], row[k + 3 + m], row[k], z, fmin(prev + pc, safe), safe, feed);
         j->progress = (top - z) / (top - bottom);
     }
-    free(xs), free(fb), free(out), free(row), free(g.s), free(ps.p);
+    free(xs), free(fb), free(out), free(row), free(tmp), free(cov), free(g.s), free(ps.p);
     return err;
 }
 
