@@ -128,6 +128,14 @@ Partial Public Class frm2dMillPocket
     End Sub
 
     ''' <summary>
+    ''' Keeps the previous operation's ID (none while it is negative) in lbxPrevious_OperationID too.
+    ''' </summary>
+    Private Sub Previous_OperationID_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Previous_OperationID.TextChanged
+        lbxPrevious_OperationID.Items.Clear()
+        If IsNumeric(Previous_OperationID.Text) AndAlso CInt(Previous_OperationID.Text) >= 0 Then lbxPrevious_OperationID.Items.Add(Previous_OperationID.Text)
+    End Sub
+
+    ''' <summary>
     ''' Starts a graphic pick: DisableSelects puts a new active selection set in place, which gets the
     ''' prompt; the caller keeps it in the WithEvents field whose OnAdd takes the picks.
     ''' </summary>

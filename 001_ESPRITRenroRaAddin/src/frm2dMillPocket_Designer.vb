@@ -14,6 +14,10 @@ Partial Class frm2dMillPocket
         End Try
     End Sub
 
+    ' The previous operation's ID as a list tagged "Operation_ID", from which SaveFormToTechnology
+    ' tells a rest (CUSTOMSETTING3); kept with Previous_OperationID by its TextChanged handler.
+    Friend WithEvents lbxPrevious_OperationID As System.Windows.Forms.ListBox
+
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
@@ -255,6 +259,7 @@ Partial Class frm2dMillPocket
         Me.Label12 = New System.Windows.Forms.Label()
         Me.btnChipControl = New System.Windows.Forms.Button()
         Me.Previous_OperationID = New System.Windows.Forms.TextBox()
+        Me.lbxPrevious_OperationID = New System.Windows.Forms.ListBox()
         Me.Previous_SmoothingRadius = New System.Windows.Forms.TextBox()
         Me.Previous_ToolDiameter = New System.Windows.Forms.TextBox()
         Me.Previous_XYStockToLeave = New System.Windows.Forms.TextBox()
@@ -2039,6 +2044,10 @@ Partial Class frm2dMillPocket
         Me.Previous_OperationID.Tag = "Integer"
         Me.Previous_OperationID.Text = "-666"
         Me.Previous_OperationID.Visible = False
+        'lbxPrevious_OperationID
+        Me.lbxPrevious_OperationID.Name = "lbxPrevious_OperationID"
+        Me.lbxPrevious_OperationID.Tag = "Operation_ID"
+        Me.lbxPrevious_OperationID.Visible = False
         'Previous_SmoothingRadius
         Me.Previous_SmoothingRadius.Location = New System.Drawing.Point(200, 0)
         Me.Previous_SmoothingRadius.Name = "Previous_SmoothingRadius"
@@ -2140,6 +2149,7 @@ Partial Class frm2dMillPocket
         Me.Controls.Add(Me.boxMillPocket_5)
         Me.Controls.Add(Me.tabMillPocketing)
         Me.Controls.Add(Me.Previous_OperationID)
+        Me.Controls.Add(Me.lbxPrevious_OperationID)
         Me.Controls.Add(Me.Previous_SmoothingRadius)
         Me.Controls.Add(Me.Previous_ToolDiameter)
         Me.Controls.Add(Me.Previous_XYStockToLeave)
