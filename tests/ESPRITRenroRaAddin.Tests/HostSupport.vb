@@ -48,25 +48,27 @@ Friend Module HostSupport
 
     ''' <summary>
     ''' Opens the example part and tool table in the host, groups the pocket chain and runs RenroRa Pocketing
-    ''' with the island picked, tool EM10 and a stepover of half its diameter.
+    ''' (or the command named) with the islands picked, tool EM10 and a stepover of half its diameter.
     ''' </summary>
-    Friend Function MakePocket(window As EspritHost.HostWindow) As Esprit.Document
+    Friend Function MakePocket(window As EspritHost.HostWindow, Optional part As String = "pocket.dxf", Optional command As String = "RenroRa Pocketing") As Esprit.Document
         Dim host As New EspritHost.Host(window, NewFolder())
-        window.Open(Path.Combine(Examples, "pocket.dxf"))
+        window.Open(Path.Combine(Examples, part))
         Dim document = host.Application.Document
         CType(document.Tools, EspritHost.HostTools).LoadTools(Path.Combine(Examples, "tools.txt"))
         Dim chains = document.FeatureChains.Cast(Of Esprit.FeatureChain)().OrderByDescending(Function(c) c.Area).ToList()
         document.Group.Add(chains(0))
 
-        PickMenu(window.Machining, "RenroRa Pocketing")
+        PickMenu(window.Machining, command)
         Dim form = DockedForm(Of frm2dMillPocket)(window)
         ' The tool is picked from the tool list, as a user does, so the feeds and the stepover percent follow it.
         Dim tool = CType(Field(form, "ToolName"), ComboBox)
         Click(tool)
         tool.SelectedItem = "EM10"
         Field(form, "Stepover").Text = "5"
-        Click(Field(form, "lbxIslandFeatures"))
-        document.ActiveSelectionSet.Add(chains(1))
+        For Each island In chains.Skip(1)
+            Click(Field(form, "lbxIslandFeatures"))
+            document.ActiveSelectionSet.Add(island)
+        Next
         form.ExecuteTheProcess()
         Return document
     End Function

@@ -1,0 +1,58 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+Imports ESPRITRenroRaAddin
+
+' Rest machining through the host: a pocket with two islands (islands.dxf: 100 x 60, radius 12 at 50, 30 and
+' radius 6 at 75, 30, 7 apart) cut with EM10, that operation grouped and the rest command run with EM4. The
+' rest cuts only where no 10 mm tool centre fits (radius and stock 5.2): nearer than that to two walls, or in
+' the gap between the islands.
+Public Class HostRestTests
+
+    Private Shared Function MakeRest(window As EspritHost.HostWindow, pocketCommand As String, restCommand As String) As Esprit.Operation
+        Dim document = MakePocket(window, "islands.dxf", pocketCommand)
+        document.Group.Add(document.Operations(1))
+        PickMenu(window.Machining, restCommand)
+        Dim form = DockedForm(Of frm2dMillPocket)(window)
+        Dim tool = CType(Field(form, "ToolName"), ComboBox)
+        Click(tool)
+        tool.SelectedItem = "EM4"
+        Field(form, "OperationName").Text = "Rest"
+        form.ExecuteTheProcess()
+
+        Assert.Equal(2, document.Operations.Count)
+        Dim rest = document.Operations(2)
+        Dim cuts = FeedMoveEnds(rest)
+        Dim inCorner = Function(p As EspritGeometryBase.IComPoint) Math.Min(p.X, 100 - p.X) < 5.2 AndAlso Math.Min(p.Y, 60 - p.Y) < 5.2
+        Dim inGap = Function(p As EspritGeometryBase.IComPoint) p.X > 62 AndAlso p.X < 69 AndAlso Math.Abs(p.Y - 30) < 6
+        Assert.All(cuts, Sub(p) Assert.True(inCorner(p) OrElse inGap(p), $"({p.X}, {p.Y}) lies where EM10 cut"))
+        Assert.Contains(cuts, Function(p) inCorner(p))
+        Assert.Contains(cuts, Function(p) inGap(p))
+        Return rest
+    End Function
+
+    <Fact>
+    Public Sub RestMachiningCutsOnlyWhereThePocketToolCouldNotReach()
+        Using window As New EspritHost.HostWindow()
+            Dim technology As EspritTechnology.Technology = MakeRest(window, "RenroRa Pocketing", "RenroRa Rest Machining").Technology
+            Assert.Equal(EspritConstants.espTechnologyType.espTechMill2DRestMaterial, technology.TechnologyType)
+            Assert.Equal("EM4", technology.ToolID)
+        End Using
+    End Sub
+
+    ' The mill-turn rest is stored as a rest (CUSTOMSETTING3 303 on the mill-turn pocket type), so a double-click
+    ' on it docks the rest form, which has no Pocket page.
+    <Fact>
+    Public Sub MillTurnRestMachiningCutsOnlyWhereThePocketToolCouldNotReachAndReadsBackAsARest()
+        Using window As New EspritHost.HostWindow()
+            Dim technology As EspritTechnology.Technology = MakeRest(window, "RenroRa MillTurn Pocketing", "RenroRa MillTurn Rest Machining").Technology
+            Assert.Equal(303, CInt(technology.Item("CustomSetting3").Value))
+
+            Dim node = window.Tree.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "Operations").Nodes(1)
+            GetType(TreeView).GetMethod("OnNodeMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).
+                Invoke(window.Tree, {New TreeNodeMouseClickEventArgs(node, MouseButtons.Left, 2, 0, 0)})
+            Assert.Empty(DockedForm(Of frm2dMillPocket)(window).Controls.Find("tabPocket_Pocket", True))
+        End Using
+    End Sub
+
+End Class
