@@ -1,4 +1,4 @@
-// Stand-in for the CAM host program (part of stubs/EspritHost): reads the part files a user opens
+// Stand-in for the CAM host program (part of stubs/EspritHost): reads the part files a user opens or merges
 // (DXF: LINE, ARC, CIRCLE, LWPOLYLINE; STL, ASCII or binary) into the document, and writes STL.
 // A closed loop of the DXF becomes a feature chain in the XYZ plane, its depth the entities'
 // thickness (group 39); an STL file becomes a solid with a free-form feature over it.

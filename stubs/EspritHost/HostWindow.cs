@@ -28,7 +28,8 @@ namespace EspritHost
         {
             Text = "Host stand-in";
             ClientSize = new Size(1200, 800);
-            FileMenu.DropDownItems.Add("&Open…", null, (s, e) => OpenFromDialog());
+            FileMenu.DropDownItems.Add("&Open…", null, (s, e) => OpenFromDialog("Open", Open));
+            FileMenu.DropDownItems.Add("&Merge…", null, (s, e) => OpenFromDialog("Merge", Merge));
             OnCreated();
             FileMenu.DropDownItems.Add("E&xit", null, (s, e) => Close());
             MenuBar.Items.AddRange(new ToolStripItem[] { FileMenu, Machining });
@@ -92,18 +93,28 @@ namespace EspritHost
             Status.Text = "Opened " + fileName;
         }
 
-        void OpenFromDialog()
+        /// <summary>
+        /// Reads the part file (DXF or STL) into the open document, beside what it holds, as
+        /// File › Merge does.
+        /// </summary>
+        public void Merge(string fileName)
         {
-            using (var dialog = new OpenFileDialog { Filter = "Part files (*.dxf;*.stl)|*.dxf;*.stl|All files (*.*)|*.*" })
+            document.Read(fileName);
+            Status.Text = "Merged " + fileName;
+        }
+
+        void OpenFromDialog(string title, Action<string> read)
+        {
+            using (var dialog = new OpenFileDialog { Title = title, Filter = "Part files (*.dxf;*.stl)|*.dxf;*.stl|All files (*.*)|*.*" })
             {
                 if (dialog.ShowDialog(this) != DialogResult.OK) return;
                 try
                 {
-                    Open(dialog.FileName);
+                    read(dialog.FileName);
                 }
                 catch (Exception e)
                 {
-                    Status.Text = "Open failed: " + e.Message;
+                    Status.Text = title + " failed: " + e.Message;
                     Console.Error.WriteLine(e);
                 }
             }
