@@ -1,6 +1,7 @@
 // Stand-in for the CAM host program (stubs/EspritHost): it opens its window with a document, loads the
 // add-in by its ProgId, connects it with the stand-in Application and disconnects it when the window
-// closes. Run it with Mono: MONO_IOMAP=all mono EspritHost.exe
+// closes; a failure in an event handler is reported on the status line. Run it with Mono:
+// MONO_IOMAP=all mono EspritHost.exe
 namespace EspritHost
 {
     using System;
@@ -57,6 +58,13 @@ namespace EspritHost
             var window = new HostWindow();
             var host = new Host(window, Path.Combine(Path.GetTempPath(), "EspritHost") + Path.DirectorySeparatorChar);
             window.FormClosed += (s, e) => host.Disconnect();
+            // A failure in an event handler (the add-in's forms) is reported and the host goes on,
+            // as a Windows Forms program does by default.
+            System.Windows.Forms.Application.ThreadException += (s, e) =>
+            {
+                window.Status.Text = "Failed: " + e.Exception.Message;
+                Console.Error.WriteLine(e.Exception);
+            };
             System.Windows.Forms.Application.Run(window);
         }
     }
