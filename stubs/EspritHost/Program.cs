@@ -64,8 +64,19 @@ namespace EspritHost
             {
                 window.Status.Text = "Failed: " + e.Exception.Message;
                 Console.Error.WriteLine(e.Exception);
+                ReleaseCapture(window);
             };
             System.Windows.Forms.Application.Run(window);
+        }
+
+        /// <summary>
+        /// Frees the mouse from the control whose click failed: Mono keeps it captured there
+        /// (Windows releases it as the button comes up), so every later click would go to it.
+        /// </summary>
+        static void ReleaseCapture(Control control)
+        {
+            if (control.Capture) control.Capture = false;
+            foreach (Control child in control.Controls) ReleaseCapture(child);
         }
     }
 
