@@ -1,4 +1,4 @@
-// Stand-in for the CAM host program (part of stubs/EspritHost): reads the part files a user opens
+// Stand-in for the CAM host program (part of stubs/EspritHost): reads the part files a user opens or merges
 // (DXF: LINE, ARC, CIRCLE, LWPOLYLINE; STL, ASCII or binary) into the document, and writes STL.
 // A closed loop of the DXF becomes a feature chain in the XYZ plane (a loop of LINEs with an
 // extrusion direction, groups 210/220/230, in a plane across it), its depth the entities'

@@ -1,6 +1,7 @@
 // Stand-in for the CAM host program (stubs/EspritHost): it opens its window with a document, loads the
 // add-in by its ProgId, connects it with the stand-in Application, runs its macros by name (File › Run
-// Macro…) and, when the window closes, quits and disconnects it. Run it with Mono:
+// Macro…) and, when the window closes, quits and disconnects it; a failure in an event handler is
+// reported on the status line. Run it with Mono:
 // MONO_IOMAP=all mono EspritHost.exe
 namespace EspritHost
 {
@@ -90,7 +91,25 @@ namespace EspritHost
             var window = new HostWindow();
             var host = new Host(window, Path.Combine(Path.GetTempPath(), "EspritHost") + Path.DirectorySeparatorChar);
             window.FormClosed += (s, e) => host.Disconnect();
+            // A failure in an event handler (the add-in's forms) is reported and the host goes on,
+            // as a Windows Forms program does by default.
+            System.Windows.Forms.Application.ThreadException += (s, e) =>
+            {
+                window.Status.Text = "Failed: " + e.Exception.Message;
+                Console.Error.WriteLine(e.Exception);
+                ReleaseCapture(window);
+            };
             System.Windows.Forms.Application.Run(window);
+        }
+
+        /// <summary>
+        /// Frees the mouse from the control whose click failed: Mono keeps it captured there
+        /// (Windows releases it as the button comes up), so every later click would go to it.
+        /// </summary>
+        static void ReleaseCapture(Control control)
+        {
+            if (control.Capture) control.Capture = false;
+            foreach (Control child in control.Controls) ReleaseCapture(child);
         }
     }
 
