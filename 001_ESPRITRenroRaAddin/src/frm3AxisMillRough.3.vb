@@ -97,6 +97,9 @@ Partial Public Class frm3AxisMillRough
             End If
         End If
 
+        ' A new rest lists the grouped operations it works from
+        InitializePreviousOperations()
+
         ' Save this form
         InitializeFormControls_Save(m_FormControls, m_FormControls_Save)
 
