@@ -574,9 +574,9 @@ Partial Public Class Connect
         MyTechnology = Operation.Technology
         MyProcessType = Utilities_API.GetMappedTechnologyType(MyTechnology)
         If Not (Utilities_API.IsRenroraTechnology(MyTechnology)) Then Exit Sub
-        ' m_InEdit is set by TechnologyUtility_OnEdit and cleared only by OnConnection, document
-        ' open and OnCommand. Until one of those runs, every RenroRa calculation returns here
-        ' with Override set and no rebuild.
+        ' m_InEdit is set by TechnologyUtility_OnEdit and cleared when the form it opens exits or
+        ' is cancelled (and by OnConnection, document open and OnCommand). While it is set,
+        ' every RenroRa calculation returns here with Override set and no rebuild.
         If (m_InEdit = True) Then
             Override = True
             Exit Sub

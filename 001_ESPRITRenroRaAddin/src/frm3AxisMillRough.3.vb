@@ -837,7 +837,10 @@ Partial Public Class frm3AxisMillRough
         ' Cancel button has been selected - so return highlighted objects and  close form
         '-------------------------------------------------------------------------------------------------------------------
         PictureBox_Cancel.Focus()
-        ' Cancel removes the tab and clears the selection set but does not close the form.
+        ' Cancel clears both edit flags, as ExitForm does, so later rebuilds run; it removes the tab
+        ' and clears the selection set but does not close the form.
+        m_InEdit = False
+        MyConnect.m_InEdit = False
         RemoveTab()
         ToolStripStatusLabel2.Text = "RenroRa has been cancelled"
         m_Document.Refresh()
