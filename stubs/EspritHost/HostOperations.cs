@@ -147,8 +147,8 @@ namespace EspritHost
     }
 
     /// <summary>
-    /// An operation's feature (a chain or a set) as the add-in reads it: its place in the graphics
-    /// collection and its name.
+    /// An operation's feature (a chain, a set or a free-form feature) as the add-in reads it: its
+    /// place in the graphics collection and its name.
     /// </summary>
     [ComVisible(true), ClassInterface(ClassInterfaceType.None)]
     public class HostFeature : Esprit.IFeature
@@ -170,10 +170,12 @@ namespace EspritHost
 
         public string Name
         {
-            get => View.Is<HostFeatureSet>(feature) ? ((Esprit.FeatureSet)feature).Name : ((Esprit.FeatureChain)feature).Name;
+            get => View.Is<HostFeatureSet>(feature) ? ((Esprit.FeatureSet)feature).Name
+                : View.Is<HostFreeFormFeature>(feature) ? ((Esprit.FreeFormFeature)feature).Name : ((Esprit.FeatureChain)feature).Name;
             set
             {
                 if (View.Is<HostFeatureSet>(feature)) ((Esprit.FeatureSet)feature).Name = value;
+                else if (View.Is<HostFreeFormFeature>(feature)) ((Esprit.FreeFormFeature)feature).Name = value;
                 else ((Esprit.FeatureChain)feature).Name = value;
             }
         }
