@@ -184,8 +184,8 @@ namespace EspritHost
         public int FinishOffsetRegisterValue { get => Get<int>(); set => Set(value); }
         public int OffsetRegisterNC { get => Get<int>(); set => Set(value); }
         public int OffsetRegisterValue { get => Get<int>(); set => Set(value); }
-        public double SpindleSpeedRPM { get => Get<double>(); set => Set(value); }
-        public double SpindleSpeedSPM { get => Get<double>(); set => Set(value); }
+        public int SpindleSpeedRPM { get => Get<int>(); set => Set(value); }
+        public int SpindleSpeedSPM { get => Get<int>(); set => Set(value); }
         public double XYFeedratePM { get => Get<double>(); set => Set(value); }
         public double XYFeedratePT { get => Get<double>(); set => Set(value); }
         public double ZFeedratePM { get => Get<double>(); set => Set(value); }
