@@ -71,11 +71,11 @@ Friend Module HostSupport
         Return document
     End Function
 
-    ''' <summary>A closed box from the origin to (x, y, z) as ASCII STL, two facets a side.</summary>
-    Friend Sub WriteBlock(fileName As String, x As Double, y As Double, z As Double)
-        Dim v = Function(i As Integer) $"{If((i And 1) = 0, 0, x)} {If((i And 2) = 0, 0, y)} {If((i And 4) = 0, 0, z)}"
+    ''' <summary>A closed box from the origin (or from x0 on X) to (x, y, z) as ASCII STL, two facets a side; appended to the file if asked.</summary>
+    Friend Sub WriteBlock(fileName As String, x As Double, y As Double, z As Double, Optional x0 As Double = 0, Optional append As Boolean = False)
+        Dim v = Function(i As Integer) $"{If((i And 1) = 0, x0, x)} {If((i And 2) = 0, 0, y)} {If((i And 4) = 0, 0, z)}"
         Dim sides = {({0, 2, 3, 1}), ({4, 5, 7, 6}), ({0, 1, 5, 4}), ({2, 6, 7, 3}), ({0, 4, 6, 2}), ({1, 3, 7, 5})}
-        Using stl As New StreamWriter(fileName)
+        Using stl As New StreamWriter(fileName, append)
             stl.WriteLine("solid block")
             For Each s In sides
                 For Each t In {({s(0), s(1), s(2)}), ({s(0), s(2), s(3)})}
