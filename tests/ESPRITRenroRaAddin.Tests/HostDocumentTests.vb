@@ -1,6 +1,4 @@
 Imports System.IO
-Imports System.Reflection
-Imports System.Windows.Forms
 Imports Xunit
 Imports ESPRITRenroRaAddin
 
@@ -41,15 +39,7 @@ Public Class HostDocumentTests
         Using window As New EspritHost.HostWindow()
             Dim document = MakePocket(window)
             Dim operation = document.Operations(1)
-            document.Group.Add(operation)
-
-            PickMenu(window.FileMenu, "&Rebuild")
-
-            Assert.Equal(1, document.Operations.Count)
-            Dim rebuilt = document.Operations(1)
-            Assert.NotSame(operation, rebuilt)
-            Assert.Equal(OperationId(operation), OperationId(rebuilt))
-            Assert.Equal(FeedMoveEnds(operation).Select(Function(p) (p.X, p.Y, p.Z)), FeedMoveEnds(rebuilt).Select(Function(p) (p.X, p.Y, p.Z)))
+            RebuildMakesAgain(window, document, operation)
         End Using
     End Sub
 
@@ -60,10 +50,8 @@ Public Class HostDocumentTests
         Using window As New EspritHost.HostWindow()
             Dim document = MakePocket(window)
             Dim operation = document.Operations(1)
-            Dim node = window.Tree.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "Operations").Nodes(0)
 
-            GetType(TreeView).GetMethod("OnNodeMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).
-                Invoke(window.Tree, {New TreeNodeMouseClickEventArgs(node, MouseButtons.Left, 2, 0, 0)})
+            DoubleClickOperation(window, 0)
             Dim form = DockedForm(Of frm2dMillPocket)(window)
             Assert.Equal("EM10", Field(form, "ToolName").Text)
             Field(form, "Stepover").Text = "2.5"

@@ -201,25 +201,10 @@ Public Class HostJobTests
     ''' </summary>
     Private Shared Function OpenSteppedPart(window As EspritHost.HostWindow) As Esprit.Document
         Dim folder = NewFolder()
-        WriteBlock(folder & "base.stl", 60, 40, 10)
-        WriteBlock(folder & "step.stl", 30, 40, 20)
-        File.WriteAllText(folder & "part.stl", File.ReadAllText(folder & "base.stl") & File.ReadAllText(folder & "step.stl"))
-        Dim host As New EspritHost.Host(window, folder)
-        window.Open(folder & "part.stl")
-        Dim document = host.Application.Document
-        CType(document.Tools, EspritHost.HostTools).LoadTools(Path.Combine(Examples, "tools.txt"))
-        For Each item As Esprit.GraphicObject In document.GraphicsCollection
-            If item.GraphicObjectType = EspritConstants.espGraphicObjectType.espFreeFormFeature Then document.Group.Add(item)
-        Next
-        Return document
+        WriteBlock(folder & "part.stl", 60, 40, 10)
+        WriteBlock(folder & "part.stl", 30, 40, 20, append:=True)
+        Return OpenPart(window, folder, folder & "part.stl")
     End Function
-
-    ''' <summary>Picks the item from the form's list box as a user does (a click fills the list).</summary>
-    Private Shared Sub Choose(form As Form, name As String, item As String)
-        Dim box = CType(Field(form, name), ComboBox)
-        Click(box)
-        box.SelectedItem = item
-    End Sub
 
     Private Shared Sub PickItem(menu As ToolStrip, text As String)
         menu.Items.OfType(Of ToolStripMenuItem)().First(Function(i) i.Text = text).PerformClick()

@@ -13,29 +13,21 @@ Public Class HostMergeTests
     <Fact>
     Public Sub RoughingWithPickedBoundaryAndIslandCutsInsideTheBoundaryAndOffTheIsland()
         Dim folder = NewFolder()
-        Dim part = Path.Combine(folder, "part.stl"), tower = Path.Combine(folder, "tower.stl")
+        Dim part = Path.Combine(folder, "part.stl")
         WriteBlock(part, 60, 40, 10)
-        WriteBlock(tower, 10, 10, 20)
-        File.AppendAllText(part, File.ReadAllText(tower))
+        WriteBlock(part, 10, 10, 20, append:=True)
         File.WriteAllText(Path.Combine(folder, "chains.dxf"), ("0|SECTION|2|ENTITIES|0|LWPOLYLINE|8|0|70|1|10|20|20|5|10|50|20|5|10|50|20|35|10|20|20|35|" &
             "0|CIRCLE|8|0|10|35|20|20|30|0|40|5|0|ENDSEC|0|EOF").Replace("|", vbLf))
         Using window As New EspritHost.HostWindow()
-            Dim host As New EspritHost.Host(window, folder)
-            window.Open(part)
+            Dim document = OpenPart(window, folder, part)
             window.Merge(Path.Combine(folder, "chains.dxf"))
-            Dim document = host.Application.Document
-            CType(document.Tools, EspritHost.HostTools).LoadTools(Path.Combine(Examples, "tools.txt"))
-            For Each item As Esprit.GraphicObject In document.GraphicsCollection
-                If item.GraphicObjectType = EspritConstants.espGraphicObjectType.espFreeFormFeature Then document.Group.Add(item)
-            Next
             Dim chains = document.FeatureChains.Cast(Of Esprit.FeatureChain)().OrderByDescending(Function(c) c.Area).ToList()
 
             PickMenu(window.Machining, "RenroRa Roughing")
             Dim form = DockedForm(Of frm3AxisMillRough)(window)
-            Dim tool = CType(Field(form, "ToolName"), ComboBox)
-            Click(tool)
-            tool.SelectedItem = "EM6"
+            Choose(form, "ToolName", "EM6")
             Field(form, "Depth_Of_Cut").Text = "5"
+            Field(form, "Stepover").Text = "2"
             Click(Field(form, "btnBoundaryFeature"))
             document.ActiveSelectionSet.Add(chains(0))
             Click(Field(form, "lbxBoundaryIslandFeatures"))

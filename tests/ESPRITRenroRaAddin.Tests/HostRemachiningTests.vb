@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
 Imports ESPRITRenroRaAddin
@@ -17,13 +16,7 @@ Public Class HostRemachiningTests
         WriteBlock(part, 60, 40, 10)
         WriteBlock(part, 20, 40, 20, append:=True)
         WriteBlock(part, 40, 40, 20, 30, True)
-        Dim host As New EspritHost.Host(window, NewFolder())
-        window.Open(part)
-        Dim document = host.Application.Document
-        CType(document.Tools, EspritHost.HostTools).LoadTools(Path.Combine(Examples, "tools.txt"))
-        For Each item As Esprit.GraphicObject In document.GraphicsCollection
-            If item.GraphicObjectType = EspritConstants.espGraphicObjectType.espFreeFormFeature Then document.Group.Add(item)
-        Next
+        Dim document = OpenPart(window, NewFolder(), part)
         Dock(window, command, "EM10").ExecuteTheProcess()
         Return document
     End Function
@@ -33,19 +26,14 @@ Public Class HostRemachiningTests
     Private Shared Function Dock(window As EspritHost.HostWindow, command As String, tool As String) As frm3AxisMillRough
         PickMenu(window.Machining, command)
         Dim form = DockedForm(Of frm3AxisMillRough)(window)
-        Dim tools = CType(Field(form, "ToolName"), ComboBox)
-        Click(tools)
-        tools.SelectedItem = tool
+        Choose(form, "ToolName", tool)
         Field(form, "Stepover").Text = "2"
         Field(form, "Depth_Of_Cut").Text = "5"
         Field(form, "Spindle_Speed_RPM").Text = "1200"
         Field(form, "OperationName").Text = command
         If command.Contains("MillTurn") Then ' the mill-turn forms' work setup: the spindle and head
-            For Each pick In {("cboxSpindleName", "Main"), ("cboxHeadID", "Head- 1")}
-                Dim box = CType(Field(form, pick.Item1), ComboBox)
-                Click(box)
-                box.SelectedItem = pick.Item2
-            Next
+            Choose(form, "cboxSpindleName", "Main")
+            Choose(form, "cboxHeadID", "Head- 1")
         End If
         Return form
     End Function
@@ -91,19 +79,10 @@ Public Class HostRemachiningTests
         Using window As New EspritHost.HostWindow()
             Dim document = Rough(window, "RenroRa Roughing")
             Dim operation = document.Operations(1)
-            Dim node = window.Tree.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "Operations").Nodes(0)
-            GetType(TreeView).GetMethod("OnNodeMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).
-                Invoke(window.Tree, {New TreeNodeMouseClickEventArgs(node, MouseButtons.Left, 2, 0, 0)})
+            DoubleClickOperation(window, 0)
             Click(Field(DockedForm(Of frm3AxisMillRough)(window), "PictureBox_Cancel"))
 
-            document.Group.Add(operation)
-            PickMenu(window.FileMenu, "&Rebuild")
-
-            Assert.Equal(1, document.Operations.Count)
-            Dim rebuilt = document.Operations(1)
-            Assert.NotSame(operation, rebuilt)
-            Assert.Equal(OperationId(operation), OperationId(rebuilt))
-            Assert.Equal(FeedMoveEnds(operation).Select(Function(p) (p.X, p.Y, p.Z)), FeedMoveEnds(rebuilt).Select(Function(p) (p.X, p.Y, p.Z)))
+            RebuildMakesAgain(window, document, operation)
         End Using
     End Sub
 

@@ -1,5 +1,3 @@
-Imports System.Reflection
-Imports System.Windows.Forms
 Imports Xunit
 Imports ESPRITRenroRaAddin
 
@@ -14,9 +12,7 @@ Public Class HostRestTests
         document.Group.Add(document.Operations(1))
         PickMenu(window.Machining, restCommand)
         Dim form = DockedForm(Of frm2dMillPocket)(window)
-        Dim tool = CType(Field(form, "ToolName"), ComboBox)
-        Click(tool)
-        tool.SelectedItem = "EM4"
+        Choose(form, "ToolName", "EM4")
         Field(form, "OperationName").Text = "Rest"
         form.ExecuteTheProcess()
 
@@ -48,9 +44,7 @@ Public Class HostRestTests
             Dim technology As EspritTechnology.Technology = MakeRest(window, "RenroRa MillTurn Pocketing", "RenroRa MillTurn Rest Machining").Technology
             Assert.Equal(303, CInt(technology.Item("CustomSetting3").Value))
 
-            Dim node = window.Tree.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "Operations").Nodes(1)
-            GetType(TreeView).GetMethod("OnNodeMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).
-                Invoke(window.Tree, {New TreeNodeMouseClickEventArgs(node, MouseButtons.Left, 2, 0, 0)})
+            DoubleClickOperation(window, 1)
             Assert.Empty(DockedForm(Of frm2dMillPocket)(window).Controls.Find("tabPocket_Pocket", True))
         End Using
     End Sub

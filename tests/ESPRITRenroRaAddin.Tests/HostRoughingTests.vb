@@ -14,12 +14,7 @@ Public Class HostRoughingTests
         Dim part = Path.Combine(folder, "block.stl")
         WriteBlock(part, 60, 40, 20)
         Using window As New EspritHost.HostWindow()
-            Dim host As New EspritHost.Host(window, folder)
-            window.Open(part)
-            Dim document = host.Application.Document
-            For Each item As Esprit.GraphicObject In document.GraphicsCollection
-                If item.GraphicObjectType = EspritConstants.espGraphicObjectType.espFreeFormFeature Then document.Group.Add(item)
-            Next
+            OpenPart(window, folder, part)
 
             PickMenu(window.Machining, "RenroRa Roughing")
 

@@ -1,6 +1,7 @@
 Imports System.IO
 Imports System.Reflection
 Imports System.Windows.Forms
+Imports Xunit
 
 ' What the host tests share: the example files, a user's clicks on the host's menus and on a docked
 ' form's controls, the form docked in the project manager, and the results read off an operation.
@@ -35,6 +36,35 @@ Friend Module HostSupport
         Return window.ProjectManager.TabPages.Cast(Of TabPage)().SelectMany(Function(p) p.Controls.OfType(Of T)()).Single()
     End Function
 
+    ''' <summary>Picks the item from the form's list box as a user does (a click fills the list).</summary>
+    Friend Sub Choose(form As Form, name As String, item As String)
+        Dim box = CType(Field(form, name), ComboBox)
+        Click(box)
+        box.SelectedItem = item
+    End Sub
+
+    ''' <summary>A double-click on the document's operation in the host's tree (counted from 0): the host asks the add-in to edit it.</summary>
+    Friend Sub DoubleClickOperation(window As EspritHost.HostWindow, index As Integer)
+        Dim node = window.Tree.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "Operations").Nodes(index)
+        GetType(TreeView).GetMethod("OnNodeMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).
+            Invoke(window.Tree, {New TreeNodeMouseClickEventArgs(node, MouseButtons.Left, 2, 0, 0)})
+    End Sub
+
+    ''' <summary>
+    ''' Starts the host on the folder, opens the part (STL) and the example tool table in it, and groups the
+    ''' part's free-form feature.
+    ''' </summary>
+    Friend Function OpenPart(window As EspritHost.HostWindow, folder As String, part As String) As Esprit.Document
+        Dim host As New EspritHost.Host(window, folder)
+        window.Open(part)
+        Dim document = host.Application.Document
+        CType(document.Tools, EspritHost.HostTools).LoadTools(Path.Combine(Examples, "tools.txt"))
+        For Each item As Esprit.GraphicObject In document.GraphicsCollection
+            If item.GraphicObjectType = EspritConstants.espGraphicObjectType.espFreeFormFeature Then document.Group.Add(item)
+        Next
+        Return document
+    End Function
+
     Friend Function OperationId(operation As Esprit.Operation) As Object
         Return operation.CustomProperties("vmlOperationID").Value
     End Function
@@ -45,6 +75,21 @@ Friend Module HostSupport
             Where(Function(t) t.Type = EspritConstants.espToolPathItemType.espLINEARMOVE).
             Select(Function(t) CType(t.data, EspritGeometry.ComSegment).EndPoint).ToList()
     End Function
+
+    ''' <summary>
+    ''' The operation, the document's only one, grouped and rebuilt with File › Rebuild: the add-in makes it
+    ''' again, a new operation with its id and the same tool path.
+    ''' </summary>
+    Friend Sub RebuildMakesAgain(window As EspritHost.HostWindow, document As Esprit.Document, operation As Esprit.Operation)
+        document.Group.Add(operation)
+        PickMenu(window.FileMenu, "&Rebuild")
+
+        Assert.Equal(1, document.Operations.Count)
+        Dim rebuilt = document.Operations(1)
+        Assert.NotSame(operation, rebuilt)
+        Assert.Equal(OperationId(operation), OperationId(rebuilt))
+        Assert.Equal(FeedMoveEnds(operation).Select(Function(p) (p.X, p.Y, p.Z)), FeedMoveEnds(rebuilt).Select(Function(p) (p.X, p.Y, p.Z)))
+    End Sub
 
     ''' <summary>
     ''' Opens the example part and tool table in the host, groups the pocket chain and runs RenroRa Pocketing
@@ -61,9 +106,7 @@ Friend Module HostSupport
         PickMenu(window.Machining, command)
         Dim form = DockedForm(Of frm2dMillPocket)(window)
         ' The tool is picked from the tool list, as a user does, so the feeds and the stepover percent follow it.
-        Dim tool = CType(Field(form, "ToolName"), ComboBox)
-        Click(tool)
-        tool.SelectedItem = "EM10"
+        Choose(form, "ToolName", "EM10")
         Field(form, "Stepover").Text = "5"
         For Each island In chains.Skip(1)
             Click(Field(form, "lbxIslandFeatures"))

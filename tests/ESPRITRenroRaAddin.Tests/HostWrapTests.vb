@@ -29,9 +29,7 @@ Public Class HostWrapTests
 
             PickMenu(window.Machining, "RenroRa Wrap Pocketing")
             Dim form = DockedForm(Of frm2dMillPocket)(window)
-            Dim tool = CType(Field(form, "ToolName"), ComboBox)
-            Click(tool)
-            tool.SelectedItem = "EM6"
+            Choose(form, "ToolName", "EM6")
             Field(form, "Stepover").Text = "3"
             Field(form, "tboxWorkingDiameter").Text = "100"
             form.ExecuteTheProcess()
