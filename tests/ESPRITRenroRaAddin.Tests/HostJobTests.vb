@@ -185,16 +185,6 @@ Public Class HostJobTests
         End Using
     End Sub
 
-    ''' <summary>Opens the example pocket and the tool table in the host and groups the pocket's chain.</summary>
-    Private Shared Function OpenPocket(window As EspritHost.HostWindow) As Esprit.Document
-        Dim host As New EspritHost.Host(window, NewFolder())
-        window.Open(Path.Combine(Examples, "pocket.dxf"))
-        Dim document = host.Application.Document
-        CType(document.Tools, EspritHost.HostTools).LoadTools(Path.Combine(Examples, "tools.txt"))
-        document.Group.Add(document.FeatureChains.Cast(Of Esprit.FeatureChain)().OrderByDescending(Function(c) c.Area).First())
-        Return document
-    End Function
-
     ''' <summary>
     ''' Opens a part of 60 x 40 x 10 with a step 30 wide up to 20 (two blocks in one STL) and the tool table
     ''' in the host, and groups the part's free-form feature.

@@ -91,17 +91,23 @@ Friend Module HostSupport
         Assert.Equal(FeedMoveEnds(operation).Select(Function(p) (p.X, p.Y, p.Z)), FeedMoveEnds(rebuilt).Select(Function(p) (p.X, p.Y, p.Z)))
     End Sub
 
-    ''' <summary>
-    ''' Opens the example part and tool table in the host, groups the pocket chain and runs RenroRa Pocketing
-    ''' (or the command named) with the islands picked, tool EM10 and a stepover of half its diameter.
-    ''' </summary>
-    Friend Function MakePocket(window As EspritHost.HostWindow, Optional part As String = "pocket.dxf", Optional command As String = "RenroRa Pocketing") As Esprit.Document
+    ''' <summary>Opens the example part (a pocket) and the tool table in the host and groups the pocket's chain.</summary>
+    Friend Function OpenPocket(window As EspritHost.HostWindow, Optional part As String = "pocket.dxf") As Esprit.Document
         Dim host As New EspritHost.Host(window, NewFolder())
         window.Open(Path.Combine(Examples, part))
         Dim document = host.Application.Document
         CType(document.Tools, EspritHost.HostTools).LoadTools(Path.Combine(Examples, "tools.txt"))
+        document.Group.Add(document.FeatureChains.Cast(Of Esprit.FeatureChain)().OrderByDescending(Function(c) c.Area).First())
+        Return document
+    End Function
+
+    ''' <summary>
+    ''' Opens the example part as OpenPocket does and runs RenroRa Pocketing
+    ''' (or the command named) with the islands picked, tool EM10 and a stepover of half its diameter.
+    ''' </summary>
+    Friend Function MakePocket(window As EspritHost.HostWindow, Optional part As String = "pocket.dxf", Optional command As String = "RenroRa Pocketing") As Esprit.Document
+        Dim document = OpenPocket(window, part)
         Dim chains = document.FeatureChains.Cast(Of Esprit.FeatureChain)().OrderByDescending(Function(c) c.Area).ToList()
-        document.Group.Add(chains(0))
 
         PickMenu(window.Machining, command)
         Dim form = DockedForm(Of frm2dMillPocket)(window)
