@@ -23,25 +23,28 @@ namespace EspritConstants
     /// form's rest kinds are the mill rest (espMillSideMillInfo, after espMillSideMill) and the
     /// mill-turn rest (espMillFinishInfo, after espMillRoughingInfo), as commands 2 and 8 open it;
     /// a rest takes its chains from a mill or mill-turn pocket, a mill rest, or a mill or mill-turn
-    /// wrap (…RenroRa2Dm, each "Open…" name the mill-turn kind of the name before it).
+    /// wrap (…RenroRa2Dm, each "Open…" name the mill-turn kind of the name before it). The 2-axis
+    /// form's pocketing kinds: _Pocket the mill-turn pocket (385) and _Rest the mill-turn rest (303),
+    /// whose Work Setup and Polar Interpolation it shows; _Open the mill pocket (277) and _Floor the
+    /// mill rest (284). All four rebuild their rest children.
     /// </summary>
     public enum espTechnologyType
     {
         espTechMill3DRough = 219, Tech3XRough = 219, ESPMill = 219, espROUGHRest = 219,
-        espTechMillPocket2 = 277, espMillPocket2 = 277, TechMillPocket = 277, espMillPocketingType2Axis_Pocket = 277,
+        espTechMillPocket2 = 277, espMillPocket2 = 277, TechMillPocket = 277, espMillPocketingType2Axis_Open = 277,
         espMillSideMill = 277, espPocketOpenRenroRa2Dm = 277,
         espTechMillRestMaterial = 284, espTechMill2DRestMaterial = 284, espMill2DRestMaterial = 284,
-        espMillPocketingType2Axis_Rest = 284, ESPRenroRa = 284, espMillSideMillInfo = 284, espIslandRenroRa2Dm = 284,
+        espMillPocketingType2Axis_Floor = 284, ESPRenroRa = 284, espMillSideMillInfo = 284, espIslandRenroRa2Dm = 284,
         espTechLatheRestMaterial = 303, espTechLatheMillRestMaterial = 303, espLatheMillRestMaterial = 303,
-        ESPCRenrora = 303, espCNC5Rest = 303, espMillFinishInfo = 303,
+        ESPCRenrora = 303, espCNC5Rest = 303, espMillFinishInfo = 303, espMillPocketingType2Axis_Rest = 303,
         espTechLatheMill3DRough = 311, TechLathe3XRough = 311, ESPTurnAndMillRough = 311,
         espTechLatheMillPocket2 = 385, espLatheMillPocket2 = 385, espMillRoughingInfo = 385, espOpenPocketRenroRa2Dm = 385,
+        espMillPocketingType2Axis_Pocket = 385,
         espTechMillWrapPocket = 389, espMillWrapPocket = 389, espPOCKET_5X = 389, espWrapPocketRenroRa2Dm = 389,
         espWrapRenroRa2Dm = 389, espMillWrapInfo = 389, espRotaryMill = 389, espCylindricalWrapRenroRa2Dm = 389,
         espTechMillWrapFacePocket = 1001, espMillWrapFacePocket = 1001,
         espTechMillWrapContour = 1002, espMillWrapContour = 1002,
         espTechLatheMillWrapFacePocket = 1003, espLatheMillWrapFacePocket = 1003, espOpenCylindricalWrapRenroRa2Dm = 1003,
-        espMillPocketingType2Axis_Open = 1004, espMillPocketingType2Axis_Floor = 1005,
         espCircularMill = 1015,
     }
 

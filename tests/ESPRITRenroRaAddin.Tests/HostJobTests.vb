@@ -82,14 +82,20 @@ Public Class HostJobTests
         End Using
     End Sub
 
-    ' RenroRa MillTurn Pocketing: the grouped pocket with the sub spindle and the head picked gives a mill-turn
-    ' pocket operation on them, cutting at the pocket's depth.
+    ' RenroRa MillTurn Pocketing: the form shows Work Setup and Polar Interpolation, and the grouped pocket with
+    ' the sub spindle and the head picked there gives a mill-turn pocket operation on them, cutting at its depth.
     <Fact>
     Public Sub MillTurnPocketingMakesAnOperationOnThePickedSpindleAndHead()
         Using window As New EspritHost.HostWindow()
+            window.Show()
             Dim document = OpenPocket(window)
             PickMenu(window.Machining, "RenroRa MillTurn Pocketing")
             Dim form = DockedForm(Of frm2dMillPocket)(window)
+            Assert.True(Field(form, "boxWorkSetup").Visible)
+            Dim tabs = CType(Field(form, "tabMillPocketing"), TabControl)
+            tabs.SelectedTab = tabs.TabPages("tabPocket_Strategy")
+            Assert.True(Field(form, "boxPolarInterpolation").Visible)
+            tabs.SelectedTab = tabs.TabPages("tabPocket_General")
             Choose(form, "ToolName", "EM10")
             Choose(form, "cboxSpindleName", "Sub")
             Choose(form, "cboxHeadID", "Head- 1")
