@@ -161,7 +161,7 @@ Partial Public Class frm2dMillPocket
                 ' parent operation ID.
                 If Utilities_General.m_EditMode And (m_TechType = CType(277, espTechnologyType) Or _
                        m_TechType = CType(284, espTechnologyType) Or _
-                       m_TechType = CType(301, espTechnologyType) Or _
+                       m_TechType = espTechnologyType.espTechLatheMillPocket2 Or _
                        m_TechType = CType(303, espTechnologyType)) Then
                     rest = ProcessChildrenRestOperations(oRenroRaProcess)
                     If Not rest Then
@@ -202,7 +202,7 @@ Partial Public Class frm2dMillPocket
 
             '   Get Child properties
             childOp = GetOperationByID(m_Document, ChildrenOps(ChildOpID))
-            ChildTechType = OperationType(childOp)
+            ChildTechType = GetMappedTechnologyType(childOp.Technology)
 
             ' Only children of these two types are rebuilt. Recursion descends only through them,
             ' so other children and their descendants are left as they are.
@@ -433,7 +433,7 @@ Partial Public Class frm2dMillPocket
         End If
 
         '   Validate Spindle + Head + Turret
-        If m_TechType = CType(301, espTechnologyType) And Not m_EditMode Then
+        If m_TechType = espTechnologyType.espTechLatheMillPocket2 And Not m_EditMode Then
             ' Spindle, head and turret are checked only when creating a new operation of this
             ' type.
             If Not GetSpindleHeadTurretID(m_Document, ToolName.Text, tboxSpindleName.Text, tboxHeadID.Text, iMachine, iHead, iToolLib) Then

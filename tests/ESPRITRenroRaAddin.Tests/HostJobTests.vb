@@ -116,16 +116,30 @@ Public Class HostJobTests
         Using window As New EspritHost.HostWindow()
             Dim document = MakePocket(window)
             document.Group.Add(document.FeatureChains.Cast(Of Esprit.FeatureChain)().OrderByDescending(Function(c) c.Area).First())
-            Dim messages As New List(Of String)
 
-            Answering(Sub(box)
-                          messages.Add(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
-                          box.Close()
-                      End Sub, Sub() PickMenu(window.Machining, "RenroRa MillTurn Pocketing"))
+            Dim messages = MessagesWhile(Sub() PickMenu(window.Machining, "RenroRa MillTurn Pocketing"))
 
             Assert.Equal({"Mill Operations are present, cannot process Turn operation"}, messages)
             Assert.Empty(window.ProjectManager.TabPages)
             Assert.Equal(1, document.Operations.Count)
+        End Using
+    End Sub
+
+    ' A new mill-turn pocket with the spindle and head left unpicked is refused with a message; nothing is
+    ' made and the form stays docked for the correction.
+    <Fact>
+    Public Sub MillTurnPocketingIsRefusedWithoutSpindleAndHead()
+        Using window As New EspritHost.HostWindow()
+            Dim document = OpenPocket(window)
+            PickMenu(window.Machining, "RenroRa MillTurn Pocketing")
+            Dim form = DockedForm(Of frm2dMillPocket)(window)
+            Choose(form, "ToolName", "EM10")
+
+            Dim messages = MessagesWhile(Sub() form.ExecuteTheProcess())
+
+            Assert.Equal({"Spindle or Head are not well defined"}, messages)
+            Assert.Equal(0, document.Operations.Count)
+            Assert.Same(form, DockedForm(Of frm2dMillPocket)(window))
         End Using
     End Sub
 
@@ -218,6 +232,16 @@ Public Class HostJobTests
             action()
         End Using
     End Sub
+
+    ''' <summary>The texts of the message boxes the action shows, each closed as it shows.</summary>
+    Private Shared Function MessagesWhile(action As Action) As List(Of String)
+        Dim messages As New List(Of String)
+        Answering(Sub(box)
+                      messages.Add(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
+                      box.Close()
+                  End Sub, action)
+        Return messages
+    End Function
 
     ''' <summary>Names the file in a file dialog and presses its Save or Open button.</summary>
     Private Shared Sub NameFile(dialog As Form, fileName As String)

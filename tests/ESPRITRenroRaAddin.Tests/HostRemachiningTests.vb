@@ -31,10 +31,7 @@ Public Class HostRemachiningTests
         Field(form, "Depth_Of_Cut").Text = "5"
         Field(form, "Spindle_Speed_RPM").Text = "1200"
         Field(form, "OperationName").Text = command
-        If command.Contains("MillTurn") Then ' the mill-turn forms' work setup: the spindle and head
-            Choose(form, "cboxSpindleName", "Main")
-            Choose(form, "cboxHeadID", "Head- 1")
-        End If
+        If command.Contains("MillTurn") Then PickWorkSetup(form)
         Return form
     End Function
 

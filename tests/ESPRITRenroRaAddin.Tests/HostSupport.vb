@@ -43,6 +43,12 @@ Friend Module HostSupport
         box.SelectedItem = item
     End Sub
 
+    ''' <summary>Picks the main spindle and the head in a mill-turn form's work setup, as a user does.</summary>
+    Friend Sub PickWorkSetup(form As Form)
+        Choose(form, "cboxSpindleName", "Main")
+        Choose(form, "cboxHeadID", "Head- 1")
+    End Sub
+
     ''' <summary>A double-click on the document's operation in the host's tree (counted from 0): the host asks the add-in to edit it.</summary>
     Friend Sub DoubleClickOperation(window As EspritHost.HostWindow, index As Integer)
         Dim node = window.Tree.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "Operations").Nodes(index)
@@ -103,7 +109,8 @@ Friend Module HostSupport
 
     ''' <summary>
     ''' Opens the example part as OpenPocket does and runs RenroRa Pocketing
-    ''' (or the command named) with the islands picked, tool EM10 and a stepover of half its diameter.
+    ''' (or the command named) with the islands picked, tool EM10 and a stepover of half its diameter,
+    ''' and for mill-turn the main spindle and the head.
     ''' </summary>
     Friend Function MakePocket(window As EspritHost.HostWindow, Optional part As String = "pocket.dxf", Optional command As String = "RenroRa Pocketing") As Esprit.Document
         Dim document = OpenPocket(window, part)
@@ -114,6 +121,7 @@ Friend Module HostSupport
         ' The tool is picked from the tool list, as a user does, so the feeds and the stepover percent follow it.
         Choose(form, "ToolName", "EM10")
         Field(form, "Stepover").Text = "5"
+        If command.Contains("MillTurn") Then PickWorkSetup(form)
         For Each island In chains.Skip(1)
             Click(Field(form, "lbxIslandFeatures"))
             document.ActiveSelectionSet.Add(island)
