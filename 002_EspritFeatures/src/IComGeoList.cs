@@ -16,6 +16,14 @@ public interface IComGeoList : System.Collections.IEnumerable
   [DispId(1)]
   void Add([In][MarshalAs(UnmanagedType.Interface)] EspritGeometryBase.ComGeoBase pIComGeoBase);
 
+  [DispId(2)]
+  int Count
+  {
+    [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+    [DispId(2)]
+    get;
+  }
+
   [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
   [DispId(3)]
   void Remove([In] int Index);

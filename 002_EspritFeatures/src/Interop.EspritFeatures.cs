@@ -119,6 +119,8 @@ namespace EspritFeatures
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
         [DispId(1)]
         public virtual extern void Add([In(), MarshalAs(UnmanagedType.Interface)] EspritGeometryBase.ComGeoBase pIComGeoBase);
+        [DispId(2)]
+        public virtual extern int Count { [MethodImplAttribute(MethodImplOptions.InternalCall), DispId(2)] get; }
         /// <summary>
         /// Remove takes a position, not an item, so indexes of later items shift after each call;
         /// when removing several, go from the highest index down.
