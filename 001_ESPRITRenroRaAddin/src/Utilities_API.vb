@@ -911,7 +911,7 @@ Friend Module Utilities_API
         ' Every other type is returned unchanged.
         Select Case GetMappedTechnologyType
 
-            Case CType(385, EspritConstants.espTechnologyType)  ' LathePocket2
+            Case EspritConstants.espTechnologyType.espTechLatheMillPocket2  ' LathePocket2
 
                 If IsCustomTechnology(Technology, EspritConstants.espTechnologyType.espTechLatheRestMaterial) Then
                     GetMappedTechnologyType = EspritConstants.espTechnologyType.espTechLatheRestMaterial
@@ -1854,13 +1854,13 @@ Friend Module Utilities_API
                 ' Lathe pocket and lathe rest are both created with the same raw type 385. Nothing
                 ' here writes CUSTOMSETTING3, and GetMappedTechnologyType relies on that setting
                 ' to tell the two apart. Without it, such an operation maps back to lathe pocket.
-                CreateEmptyOperation = CreateEmptyOperation_2X(Geometry, Document, ToolName, OpName, CType(385, EspritConstants.espTechnologyType), ParentFeatureSet)
+                CreateEmptyOperation = CreateEmptyOperation_2X(Geometry, Document, ToolName, OpName, EspritConstants.espTechnologyType.espTechLatheMillPocket2, ParentFeatureSet)
 
             Case EspritConstants.espTechnologyType.espTechMillRestMaterial
                 CreateEmptyOperation = CreateEmptyOperation_2X(Geometry, Document, ToolName, OpName, TechType, ParentFeatureSet)
 
             Case EspritConstants.espTechnologyType.espTechLatheRestMaterial
-                CreateEmptyOperation = CreateEmptyOperation_2X(Geometry, Document, ToolName, OpName, CType(385, EspritConstants.espTechnologyType), ParentFeatureSet)
+                CreateEmptyOperation = CreateEmptyOperation_2X(Geometry, Document, ToolName, OpName, EspritConstants.espTechnologyType.espTechLatheMillPocket2, ParentFeatureSet)
 
             Case EspritConstants.espTechnologyType.espTechMillWrapPocket
                 CreateEmptyOperation = CreateEmptyOperation_2X(Geometry, Document, ToolName, OpName, TechType, ParentFeatureSet)

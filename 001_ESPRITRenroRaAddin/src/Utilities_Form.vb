@@ -1206,7 +1206,7 @@ BYE:
         VMTechnology = Operation.Technology
         Select Case VMTechnology.TechnologyType
             ' Only TechnologyType 277 is written; any other type is left unchanged.
-            Case 277
+            Case EspritConstants.espTechnologyType.espTechMillPocket2
 
                 Dim myTech As EspritTechnology.TechMillPocket2
                 myTech = Operation.Technology
@@ -1500,7 +1500,7 @@ BYE:
         i = GetItemIndex("CUSTOMSETTING3", VMTechnology)
         ' With no previous operations, every type except 385 gets -666; type 385 always gets 301
         ' or 303.
-        If techType = 385 Then
+        If techType = EspritConstants.espTechnologyType.espTechLatheMillPocket2 Then
             If PreviousOperationItem Then
                 VMTechnology.Item(i).Value = 303
             Else
@@ -1508,7 +1508,7 @@ BYE:
             End If
         Else
             If PreviousOperationItem Then
-                If techType = 219 Then
+                If techType = EspritConstants.espTechnologyType.espTechMill3DRough Then
                     VMTechnology.Item(i).Value = 284
                 Else
                     VMTechnology.Item(i).Value = 303

@@ -158,7 +158,7 @@ Partial Public Class frm2dMillPocket
 #Region "Feed Unit"
         ' Only m_TechType 389 shows the feed unit row. boxMillPocket_3_HSize and
         ' boxMillPocket_3_Paint test the same value, so all three places must change together.
-        If m_TechType = 389 Then        'Show and set feed unit options
+        If m_TechType = eTechn.eRotaryMachining Then        'Show and set feed unit options
             lblFeedUnit.Visible = True
             FeedUnit.Visible = True
             tboxFeedUnit.Visible = True
@@ -215,7 +215,7 @@ Partial Public Class frm2dMillPocket
         Dim tmp_HSize As Integer
         If m_ShowUseFeedAndSpeed = True Then
             tmp_HSize = UseFeedAndSpeed.Top + UseFeedAndSpeed.Height + m_Appearance.TopSpace
-        ElseIf m_TechType = 389 Then
+        ElseIf m_TechType = eTechn.eRotaryMachining Then
             tmp_HSize = FeedUnit.Top + FeedUnit.Height + m_Appearance.TopSpace
         Else
             tmp_HSize = btnChipThicknessControl.Top + btnChipThicknessControl.Height + m_Appearance.TopSpace
@@ -239,7 +239,7 @@ Partial Public Class frm2dMillPocket
             'Draw Horizontal Ruler
             Dim pen1 As New Pen(Color.Black)
             Dim tmp_y As Integer
-            If m_TechType = 389 Then
+            If m_TechType = eTechn.eRotaryMachining Then
                 ' The divider sits midway between the bottom of the button and the top of the next
                 ' row: a top of 100, a height of 20 and a next row at 130 give 0.5 * (120 + 130) =
                 ' 125.

@@ -289,7 +289,7 @@ Partial Public Class frm2dMillPocket
          ReDim m_Boxes(1)
          ' Modified 4/11/05 so 2d roughing form shows correct
          ' rotary machining options
-         If ( m_TechType = 389 ) Then
+         If ( m_TechType = eTechn.eRotaryMachining ) Then
            m_Boxes(0) = boxRotaryMachining
          Else
            m_Boxes(0) = boxMillPocket_11

@@ -159,10 +159,10 @@ Partial Public Class frm2dMillPocket
                 ' Dependent rest operations are rebuilt only in edit mode and only for these four
                 ' technology types. The value returned by Process2AxisPocket is passed on as the
                 ' parent operation ID.
-                If Utilities_General.m_EditMode And (m_TechType = CType(277, espTechnologyType) Or _
-                       m_TechType = CType(284, espTechnologyType) Or _
+                If Utilities_General.m_EditMode And (m_TechType = espTechnologyType.espTechMillPocket2 Or _
+                       m_TechType = espTechnologyType.espTechMillRestMaterial Or _
                        m_TechType = espTechnologyType.espTechLatheMillPocket2 Or _
-                       m_TechType = CType(303, espTechnologyType)) Then
+                       m_TechType = espTechnologyType.espTechLatheMillRestMaterial) Then
                     rest = ProcessChildrenRestOperations(oRenroRaProcess)
                     If Not rest Then
                         ToolStripStatusLabel1.Text = "RenroRa process of Rest Children has failed"
@@ -206,8 +206,8 @@ Partial Public Class frm2dMillPocket
 
             ' Only children of these two types are rebuilt. Recursion descends only through them,
             ' so other children and their descendants are left as they are.
-            If ChildTechType = CType(284, espTechnologyType) Or _
-                ChildTechType = CType(303, espTechnologyType) Then
+            If ChildTechType = espTechnologyType.espTechMillRestMaterial Or _
+                ChildTechType = espTechnologyType.espTechLatheMillRestMaterial Then
                 'Set it up for processing
                 m_Document.Group.Clear()
                 m_Document.Group.Add(childOp)
@@ -509,7 +509,7 @@ Partial Public Class frm2dMillPocket
         End If
 
         ' WEDM is 1 only for this geometry type and is passed on to the transform and the export.
-        If GeomType = CType(6, espGraphicObjectType) Then
+        If GeomType = espGraphicObjectType.espFeatureChain Then
             WEDM = 1
         Else
             WEDM = 0
@@ -616,7 +616,7 @@ Partial Public Class frm2dMillPocket
                 If VMToleranc < 0.0001 Then VMToleranc = 0.0001
 
                 '   Transform geometry for ESPRIT process generation
-                If GeomType = CType(6, espGraphicObjectType) Then
+                If GeomType = espGraphicObjectType.espFeatureChain Then
                     '   Transform geometry for ESPRIT process generation
                     WEDM = 1
                 Else

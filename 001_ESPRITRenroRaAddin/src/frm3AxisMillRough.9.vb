@@ -41,11 +41,11 @@ Partial Public Class frm3AxisMillRough
         Utilities_Form.PositionBoxTop(m_Boxes, 15, 2, 5)
         ' The layout of the boundary group depends on both the boundary choice and m_TechType. Any
         ' other combination falls to the Else branch.
-        If cbxToolPathBoundary.Text = "Feature" And m_TechType = 284 Then
+        If cbxToolPathBoundary.Text = "Feature" And m_TechType = EspritConstants.espTechnologyType.espTechMillRestMaterial Then
             Utilities_Form.PositionBoxTop(m_Boxes, 11, 4, 5)
-        ElseIf cbxToolPathBoundary.Text = "Feature" And m_TechType = 219 Then
+        ElseIf cbxToolPathBoundary.Text = "Feature" And m_TechType = EspritConstants.espTechnologyType.espTechMill3DRough Then
             Utilities_Form.PositionBoxTop(m_Boxes, 11, 3, 5)
-        ElseIf cbxToolPathBoundary.Text <> "Feature" And m_TechType = 219 Then
+        ElseIf cbxToolPathBoundary.Text <> "Feature" And m_TechType = EspritConstants.espTechnologyType.espTechMill3DRough Then
             Utilities_Form.PositionBoxTop(m_Boxes, 11, 2, 5)
         Else
             ' Island is deleted 
