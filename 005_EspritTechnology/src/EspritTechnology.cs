@@ -5,7 +5,7 @@ namespace EspritTechnology
     using System.Runtime.CompilerServices;
     using System.Runtime.InteropServices;
 
-    // Left out of the build: ParamStruct and NameValuePair are built from the fuller copies in Interop.EspritTechnology.9.cs.
+    // Left out of the build: ParamStruct and NameValuePair are built from the fuller copies in Interop.EspritTechnology.UTechnoAndParameters.cs.
 #if DUPLICATE_LEFT_OUT
     /// <summary>
     /// Fields are marshaled in declaration order as a VT_RECORD, so their order and types must
