@@ -43,14 +43,16 @@ Module ApplicationManager
     End Sub
 
     ''' <summary>
-    ''' Relies on AM_Document having been set by an earlier new or open event. The flag set below
+    ''' Uses AM_Document when an earlier new or open event has set it. The flag set below
     ''' stops the close raised during quit from releasing it.
     ''' </summary>
     Private Sub Application_BeforeQuit() Handles Application.BeforeQuit
         Dim Selection As Esprit.SelectionSet
 
-        Selection = AM_Document.SelectionSets.Add(System.Guid.NewGuid.ToString)
-        AM_Document.ActiveSelectionSet = Selection
+        If AM_Document IsNot Nothing Then
+            Selection = AM_Document.SelectionSets.Add(System.Guid.NewGuid.ToString)
+            AM_Document.ActiveSelectionSet = Selection
+        End If
         IgnoreDocumentClose = True
     End Sub
 
