@@ -5,6 +5,7 @@ Public Class ChipControlCalculator
     Private m_Units As EspritConstants.espUnitType
 
     Public Sub New(ByVal Units As EspritConstants.espUnitType)
+        m_Units = Units
         'Initialize to parameter names
         ' resize parameters and initialize the parameter to ""
         ' and Master to true (everthing is the master
@@ -286,8 +287,8 @@ Public Class ChipControlCalculator
     Public Function ComputeSpeedRPM() As Boolean
         Dim returnValue As Boolean = True
         Dim diameter As Double = GetParameterAsDouble("ccToolDiameter")
-        ' Surface speed is read as an Integer before RPM is derived.
-        Dim speed As Integer = GetParameterAsInteger("ccCutSpeedSPM")
+        ' Surface speed is read as a Double before RPM is derived.
+        Dim speed As Double = GetParameterAsDouble("ccCutSpeedSPM")
         If (diameter > 0) Then
             UpdateParameter("ccCutSpeedRPM", Convert.ToString(Utilities_Math.ComputeCutSpeedRPM(diameter, speed, m_Units)))
         Else
