@@ -139,9 +139,9 @@ CleanUp:
         Dim NC_ToolNumber As Integer
         Dim SpindleDirection As EspritConstants.espSpindleDirection
 
-        ' No directory is prepended here, so the files are created relative to the current
+        ' The temp directory is prepended here, so the files are created in the temp
         ' directory.
-        SaveFile = System.Guid.NewGuid.ToString() & "_"
+        SaveFile = myApplication.TempDir & System.Guid.NewGuid.ToString() & "_"
 
         NumSettings = 0
         For Idx = 0 To UBound(OpIDs)
@@ -390,6 +390,7 @@ CleanUp:
         Dim Axis As EspritGeometry.ComPoint, Normal As EspritGeometry.ComPoint
         Dim StartPoint As EspritGeometry.ComPoint, EndPoint As EspritGeometry.ComPoint
         Dim Ret As Boolean
+        Dim RecordsBefore As Integer
 
         F = ElementData(3)
         StartAngle = ElementData(10)
@@ -420,6 +421,8 @@ CleanUp:
         StartPoint.Z = m_PreviousPoint.Z
         EndPoint.Z = StartPoint.Z + ZOffset
 
+        RecordsBefore = m_NumRecords
+
         ' The direction is decided by comparing the start angle with the sweep angle.
         If StartAngle > SweepAngle Then
             'Clockwise motion
@@ -431,7 +434,7 @@ CleanUp:
 
         ' The radius follows the coordinates of the arc move, matching the RI flag set in its
         ' mask.
-        m_binWriter.Write(Convert.ToSingle(F))
+        If m_NumRecords > RecordsBefore Then m_binWriter.Write(Convert.ToSingle(F))
 
         OutputArc3 = Ret
 
