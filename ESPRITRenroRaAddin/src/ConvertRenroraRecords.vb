@@ -126,37 +126,40 @@ Public Class ConvertRenroraRecords
 
             ' The header is a Short version followed by an Integer record count. The loop reads
             ' exactly that many records.
-            m_binReader = New BinaryReader(File.Open(RenroraFile, FileMode.Open))
-            vmlDoPrint = False
-            m_FileID = FreeFile()
-            FileName = "C:\RenroraRecordOutfile_TEST.txt"
-            Version = Utilities_IO.ReadShort(m_binReader)
-            TotalNumberOfRecords = Utilities_IO.ReadInteger(m_binReader)
-            If vmlDoPrint Then
-                FileOpen(m_FileID, FileName, OpenMode.Output)
-                PrintLine(m_FileID, "")
-                PrintLine(m_FileID, " Version: " & Format(Version, "") & _
-                                  "    nRecords: " & Format(TotalNumberOfRecords, ""))
-                PrintLine(m_FileID, "")
-            End If
+            m_binReader = New BinaryReader(File.Open(RenroraFile, FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
+            Try
+                vmlDoPrint = False
+                m_FileID = FreeFile()
+                FileName = "C:\RenroraRecordOutfile_TEST.txt"
+                Version = Utilities_IO.ReadShort(m_binReader)
+                TotalNumberOfRecords = Utilities_IO.ReadInteger(m_binReader)
+                If vmlDoPrint Then
+                    FileOpen(m_FileID, FileName, OpenMode.Output)
+                    PrintLine(m_FileID, "")
+                    PrintLine(m_FileID, " Version: " & Format(Version, "") & _
+                                      "    nRecords: " & Format(TotalNumberOfRecords, ""))
+                    PrintLine(m_FileID, "")
+                End If
 
-            m_FirstRecord = True
-            ' After each record the next point becomes the current point, so each move starts
-            ' where the previous one ended. With a count of zero, no record is read and the end
-            ' point comes from whatever m_NextPoint already holds.
-            For i As Integer = 1 To TotalNumberOfRecords
-                readRecord(NewOperation)
-                m_FirstRecord = False
-                If vmlDoPrint Then PrintLastInfo(i)
-                m_CurrentPoint(0) = m_NextPoint(0)
-                m_CurrentPoint(1) = m_NextPoint(1)
-                m_CurrentPoint(2) = m_NextPoint(2)
-            Next
+                m_FirstRecord = True
+                ' After each record the next point becomes the current point, so each move starts
+                ' where the previous one ended. With a count of zero, no record is read and the end
+                ' point comes from whatever m_NextPoint already holds.
+                For i As Integer = 1 To TotalNumberOfRecords
+                    readRecord(NewOperation)
+                    m_FirstRecord = False
+                    If vmlDoPrint Then PrintLastInfo(i)
+                    m_CurrentPoint(0) = m_NextPoint(0)
+                    m_CurrentPoint(1) = m_NextPoint(1)
+                    m_CurrentPoint(2) = m_NextPoint(2)
+                Next
 
-            ' The end point goes at the last position read, after all records.
-            AddEndPoint(NewOperation)
-            NewOperation.ToolPath.Close()
-            m_binReader.Close()
+                ' The end point goes at the last position read, after all records.
+                AddEndPoint(NewOperation)
+                NewOperation.ToolPath.Close()
+            Finally
+                m_binReader.Close()
+            End Try
             If vmlDoPrint Then
                 FileClose(m_FileID)
             End If
@@ -398,7 +401,7 @@ Public Class ConvertRenroraRecords
     Private Sub AddLinearMove(ByRef NewOperation As Operation)
 
         If m_OperationType = espTechnologyType.espPOCKET_5X Then
-            WrapIt_Linear(NewOperation, "Absolute")
+            WrapIt_Linear(NewOperation, m_OutputType)
             Exit Sub
         End If
 
@@ -745,11 +748,17 @@ Public Class ConvertRenroraRecords
             End If
 
             Dim unitVector(0 To 2), VectorB(0 To 2) As Single
-            ' This branch reads m_WorkPlane directly, so absolute output needs a work plane to be
-            ' set.
-            unitVector(0) = m_WorkPlane.Wx
-            unitVector(1) = m_WorkPlane.Wy
-            unitVector(2) = m_WorkPlane.Wz
+            ' Without a work plane, W is taken as world Z, matching the identity matrix used
+            ' above.
+            If Not (m_WorkPlane Is Nothing) Then
+                unitVector(0) = m_WorkPlane.Wx
+                unitVector(1) = m_WorkPlane.Wy
+                unitVector(2) = m_WorkPlane.Wz
+            Else
+                unitVector(0) = 0.0
+                unitVector(1) = 0.0
+                unitVector(2) = 1.0
+            End If
             axisVec(0) = m_Document.MillMachineSetup.Axis1Ux
             axisVec(1) = m_Document.MillMachineSetup.Axis1Uy
             axisVec(2) = m_Document.MillMachineSetup.Axis1Uz
@@ -856,7 +865,7 @@ Public Class ConvertRenroraRecords
 
         m_InsertTPI.AuxCode = 0
 
-        If OutputType = "Absolute" Then
+        If OutputType <> "Cylindrical" Then
             m_InsertTPI.Type = espToolPathItemType.espCYCNONCIRCMOVE
 
             ' The start is computed before the end, so the end angle is unwound relative to the

@@ -53,4 +53,34 @@ Public Class HostWrapTests
         Directory.Delete(folder, True)
     End Sub
 
+    ' The same job with Cylindrical Interpolation chosen (past the notice that it is not available yet): every feed
+    ' move, straight or an arc's chord, is written in the cylindrical layout, none in the absolute one.
+    <Fact>
+    Public Sub WrapPocketingWithCylindricalInterpolationWritesEveryFeedMoveCylindrical()
+        Dim folder = NewFolder()
+        Dim part = Path.Combine(folder, "wrap.dxf")
+        File.WriteAllText(part, "0|SECTION|2|ENTITIES|0|LWPOLYLINE|90|4|70|1|39|3|10|10|20|5|10|50|20|5|10|50|20|25|10|10|20|25|0|ENDSEC|0|EOF".Replace("|", vbLf))
+        Using window As New EspritHost.HostWindow()
+            Dim host As New EspritHost.Host(window, folder)
+            window.Open(part)
+            Dim document = host.Application.Document
+            CType(document.Tools, EspritHost.HostTools).LoadTools(Path.Combine(Examples, "tools.txt"))
+            document.Group.Add(document.FeatureChains(1))
+
+            PickMenu(window.Machining, "RenroRa Wrap Pocketing")
+            Dim form = DockedForm(Of frm2dMillPocket)(window)
+            Choose(form, "ToolName", "EM6")
+            Field(form, "Stepover").Text = "3"
+            Field(form, "tboxWorkingDiameter").Text = "100"
+            CType(Field(form, "CylindricalInterpolation"), ComboBox).SelectedItem = "Yes"
+            form.ExecuteTheProcess()
+
+            Dim toolPath = document.Operations(1).ToolPath
+            Dim types = Enumerable.Range(1, toolPath.Count).Select(Function(i) toolPath.ItemCopy(i).Type).ToList()
+            Assert.Contains(EspritConstants.espToolPathItemType.espCYCYLINDRICALMOVE, types)
+            Assert.DoesNotContain(EspritConstants.espToolPathItemType.espCYCNONCIRCMOVE, types)
+        End Using
+        Directory.Delete(folder, True)
+    End Sub
+
 End Class
