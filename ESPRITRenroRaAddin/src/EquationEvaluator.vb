@@ -185,6 +185,7 @@ Module EquationEvaluator
                     PushStack(PostFixTerms, iTerm)
                 ElseIf iTerm = ")" Then
                     ' look for the matching "("
+                    If opStack Is Nothing Then PostFixTerms = Nothing : Exit Do
                     For x As Integer = UBound(opStack) To 0 Step -1
                         ' Operators above the nearest "(" move to the output; the "(" itself is
                         ' dropped afterwards.
@@ -243,7 +244,7 @@ Module EquationEvaluator
             iTerm = PostFixTerms(i)
             If IsNumeric(iTerm) Then
                 PushStack(mystack, iTerm)
-            ElseIf mystack.Count >= 2 Then
+            ElseIf mystack IsNot Nothing AndAlso mystack.Count >= 2 Then
                 ' The first value popped is the right operand, so "8 2 -" gives 6 and "8 2 /"
                 ' gives 4.
                 y = Convert.ToDouble(PopStack(mystack))
@@ -254,7 +255,7 @@ Module EquationEvaluator
                 Exit Function
             End If
         Next
-        If mystack Is Nothing Then
+        If mystack Is Nothing OrElse mystack.Count <> 1 Then
             Exit Function
         Else
             Answer = ReadStack(mystack)
