@@ -1390,9 +1390,10 @@ Friend Module Utilities_API
 
         ' The parent is the operation whose vmlOperationID equals this stored ID. A negative ID
         ' means there is no parent.
-        Dim PrevOpID As Integer = GetOperationParameter(ChildOp, "vml_Previous_OperationID")
+        Dim PrevOpIDText As String = GetOperationParameter(ChildOp, "vml_Previous_OperationID")
+        If Not IsNumeric(PrevOpIDText) Then Exit Function
+        Dim PrevOpID As Integer = CInt(PrevOpIDText)
         If PrevOpID < 0 Then Exit Function
-        If Not IsNumeric(PrevOpID) Then Exit Function
 
         Dim CurrOpID As Integer
         For Each Operation As Esprit.Operation In myDocument.Operations
