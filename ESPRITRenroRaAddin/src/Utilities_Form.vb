@@ -63,7 +63,7 @@ Module Utilities_Form
     Public Function ForceToInteger(ByVal Value As String) As Integer
 
         If IsNumeric(Value) Then
-            ForceToInteger = Convert.ToInt32(Value)
+            ForceToInteger = Convert.ToInt32(Convert.ToDouble(Value))
         Else
             ForceToInteger = 0
         End If
