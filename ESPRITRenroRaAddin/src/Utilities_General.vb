@@ -70,6 +70,7 @@ Friend Module Utilities_General
         ''' so later changes to the caller's array do not affect the animation.
         ''' </summary>
         Public Sub StartTimer(ByRef Boxes() As System.Windows.Forms.GroupBox, ByVal Expand As Boolean)
+            RemoveHandler m_Timer.Elapsed, AddressOf OnTimedEvent
             AddHandler m_Timer.Elapsed, AddressOf OnTimedEvent
 
             ReDim m_Boxes(UBound(Boxes))
@@ -81,6 +82,7 @@ Friend Module Utilities_General
 
             m_Expand = Expand
 
+            m_Timer.SynchronizingObject = m_Boxes(0)
             m_Timer.Enabled = True
             m_Timer.Interval = 10
         End Sub
@@ -1800,9 +1802,9 @@ Friend Module Utilities_General
             If fci Is Nothing Then Continue For
             For Index = 1 To fci.Count
                 e = fci.Item(Index).Type
-                If Not e = EspritConstants.espFreeFormElementType.espFreeFormFinishPart _
-                Or Not e = EspritConstants.espFreeFormElementType.espFreeFormFinishCheck _
-                Or Not e = EspritConstants.espFreeFormElementType.espFreeFormStock Then
+                If e = EspritConstants.espFreeFormElementType.espFreeFormFinishPart _
+                Or e = EspritConstants.espFreeFormElementType.espFreeFormFinishCheck _
+                Or e = EspritConstants.espFreeFormElementType.espFreeFormStock Then
                     ' Only element objects that are solid faces are collected; the result is
                     ' Nothing when none are found.
                     face = TryCast(fci.Item(Index).Object, EspritSolids.SolidFace)
@@ -2334,13 +2336,13 @@ Friend Module Utilities_General
                 ConvertESPToPlane(Chain.WorkCoordinate.Plane, TempPlane)
                 ' Every chain must lie in a plane parallel to the first chain's. On the first one
                 ' that does not, the temporary plane, both selection sets and NewLayer are removed
-                ' and the function returns at once.
+                ' and the function returns Nothing at once.
                 If Not ParallelWorkPlane(aPlane, Chain) Then
                     myDocument.SelectionSets.Remove(NewChains.Name)
                     myDocument.SelectionSets.Remove(tempSS.Name)
                     myDocument.Planes.Remove(TempPlane.Name)
                     myDocument.Layers.Remove(NewLayer.Name)
-                    Return NewChains
+                    Return Nothing
                 End If
                 tempSS.Add(gObject)
             End If
