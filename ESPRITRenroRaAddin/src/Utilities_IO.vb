@@ -104,10 +104,10 @@ Module Utilities_IO
         openFileDialog1.RestoreDirectory = True
         Do While openFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK
             lengt = openFileDialog1.FileName.Length
-            ' IndexOf finds the first occurrence, and the name is accepted only when that
+            ' LastIndexOf finds the last occurrence, and the name is accepted only when that
             ' occurrence sits at the very end. For example, suffix "xml" in "a.xml" gives 2 = 5 -
             ' 3.
-            idot = openFileDialog1.FileName.IndexOf(suffix)
+            idot = openFileDialog1.FileName.LastIndexOf(suffix)
             If idot = lengt - suffix.Length Then
                 filnam = openFileDialog1.FileName
                 Exit Do
@@ -147,7 +147,7 @@ Module Utilities_IO
         saveFileDialog1.RestoreDirectory = True
         Do While saveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK
             lengt = saveFileDialog1.FileName.Length
-            idot = saveFileDialog1.FileName.IndexOf(suffix)
+            idot = saveFileDialog1.FileName.LastIndexOf(suffix)
             If idot = lengt - suffix.Length Then
                 filnam = saveFileDialog1.FileName
                 Exit Do
@@ -297,6 +297,7 @@ Module Utilities_IO
         Dim name As String
         Dim box_line As String = Nothing
         Dim islbox_name As String = Nothing
+        Dim islkeybox_name As String = Nothing
         Dim op_name As String = Nothing
         Dim opID_name As String = Nothing
         Dim words() As String
@@ -402,11 +403,11 @@ Module Utilities_IO
                     i = j - 1
                 End If
 
-                islbox_name = Trim(box_line)
+                islkeybox_name = Trim(box_line)
                 If Not IncludeIslands Then
                     islkeys = Nothing
                 End If
-                SetListBoxControl(FormControls, islbox_name, islkeys)
+                SetListBoxControl(FormControls, islkeybox_name, islkeys)
                 '   ******************************************************************************************** 
                 '               for the operation list box fill in the value of the listbox on the form
                 '   ******************************************************************************************** 
@@ -817,8 +818,8 @@ Module Utilities_IO
         ' *****************************************************************
         OutputGeometry = False
         If Not (SS Is Nothing) Then numSS = SS.Count
-        ' A heap set that is not Nothing counts as one entry however many chains it holds. This
-        ' count feeds both the emptiness check below and the layer count.
+        ' A heap set that is not Nothing counts as one entry here however many chains it holds.
+        ' This count feeds the emptiness check below.
         If Not (SS_Heap Is Nothing) Then numSS_Heap = 1
         If numSS <= 0 And numSS_Heap <= 0 Then Exit Function
         LoopNumber = 0
@@ -848,7 +849,7 @@ Module Utilities_IO
         PrintLine(FileID, 70)
         ' Group 70 gives the table's entry count: two layers (PART and MATERIAL) per counted
         ' entry.
-        PrintLine(FileID, (numSS + numSS_Heap) * 2)
+        PrintLine(FileID, (numSS + If(SS_Heap Is Nothing, 0, SS_Heap.Count)) * 2)
 
         For i = 1 To SS.Count
             obj = SS(i)
@@ -869,15 +870,20 @@ Module Utilities_IO
             End If
         Next
         If Not (SS_Heap Is Nothing) Then
-            PrintLine(FileID, 0)
-            PrintLine(FileID, "LAYER")
-            PrintLine(FileID, 2)
-            PrintLine(FileID, "PART-LOOP-" & Convert.ToString(LoopNumber))
-            PrintLine(FileID, 0)
-            PrintLine(FileID, "LAYER")
-            PrintLine(FileID, 2)
-            PrintLine(FileID, "MATERIAL-LOOP-" & Convert.ToString(LoopNumber))
-            LoopNumber = LoopNumber + 1
+            For i = 1 To SS_Heap.Count
+                obj = SS_Heap(i)
+                If obj.GraphicObjectType = espGraphicObjectType.espFeatureChain Then
+                    PrintLine(FileID, 0)
+                    PrintLine(FileID, "LAYER")
+                    PrintLine(FileID, 2)
+                    PrintLine(FileID, "PART-LOOP-" & Convert.ToString(LoopNumber))
+                    PrintLine(FileID, 0)
+                    PrintLine(FileID, "LAYER")
+                    PrintLine(FileID, 2)
+                    PrintLine(FileID, "MATERIAL-LOOP-" & Convert.ToString(LoopNumber))
+                    LoopNumber = LoopNumber + 1
+                End If
+            Next
         End If
 
         PrintLine(FileID, 0)
@@ -1366,8 +1372,8 @@ Module Utilities_IO
         PrintLine(FID, TAB(5), "NeedsPartialRebuild ", TAB(35), Operation.NeedsPartialRebuild)
         PrintLine(FID, TAB(5), "NeedsRebuild ", TAB(35), Operation.NeedsRebuild)
         PrintLine(FID, TAB(5), "Rebuildable ", TAB(35), Operation.Rebuildable)
-        PrintLine(FID, TAB(5), "SuppressRebuildOnModify ", TAB(35), Operation.NeedsRebuild)
-        PrintLine(FID, TAB(5), "Suppress ", TAB(35), Operation.NeedsRebuild)
+        PrintLine(FID, TAB(5), "SuppressRebuildOnModify ", TAB(35), Operation.SuppressRebuildOnModify)
+        PrintLine(FID, TAB(5), "Suppress ", TAB(35), Operation.Suppress)
         PrintLine(FID, " ")
         PrintLine(FID, " ")
         PrintLine(FID, " ")
