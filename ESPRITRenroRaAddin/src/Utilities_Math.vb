@@ -538,7 +538,7 @@ Module Utilities_Math
         PITCH = PITCH / vmlPIx2
         TMP_LEN = Math.Abs(PHI) * safeSqrt(radius * radius + PITCH * PITCH)
 
-        Tolerance = vmlTolerance_Chord
+        If Tolerance <= 0 Then Tolerance = vmlTolerance_Chord
         ' w is the chord length whose sagitta equals the chord tolerance: 2 * sqrt(r² - (r - t)²).
         ' Example: r = 1, t = 0.001 gives w = 0.0894. A radius below the tolerance makes the root
         ' clamp to 0, so nLoops falls to 1.
@@ -1048,7 +1048,9 @@ Module Utilities_Math
         myGraphicSelection.Add(myGraphicObject)
         myGraphicSelection.AlignPlane(Plane, EspritConstants.espAlignPlaneMode.espUnalignPlane)
 
-        outPoint = myGraphicObject
+        Dim myPoint As ESPRIT.Point = myGraphicObject
+        outPoint = New EspritGeometry.ComPoint
+        outPoint.SetXYZ(myPoint.X, myPoint.Y, myPoint.Z)
         m_Document.SelectionSets.Remove(myGraphicSelection.Name)
         m_Document.GraphicsCollection.Remove(myGraphicObject.GraphicsCollectionIndex)
     End Sub
