@@ -93,9 +93,10 @@ TheEnd:
             Stepover_PCT_override = ForceToDouble(Side_mill_Stepover_PCT.Text)
             Stepover_PCT_override = Max(0.001, Min(100.0, Stepover_PCT_override))
 
-            ' Unlike the pocket case, the percent field keeps the text as typed; the clamped value
-            ' only feeds the stepover.
+            ' As in the pocket case, the percent field shows the clamped value, which also feeds
+            ' the stepover.
             Side_mill_Stepover.Text = FormatDouble(Stepover_PCT_override * ToolDiameter / 100.0)
+            Side_mill_Stepover_PCT.Text = FormatDouble(Stepover_PCT_override)
             UpdateControlColor(m_FormControls, m_FormControls_Save, Side_mill_Stepover_PCT.Name, Technology_User)
             UpdateControlColor(m_FormControls, m_FormControls_Save, Side_mill_Stepover.Name, Technology_UTechnoComputed)
             ComputeFeedsAndSpeeds(Nothing, "PM")
@@ -111,6 +112,7 @@ TheEnd:
             If EqualControlText(m_FormControls, m_FormControls_Save, Side_mill_Stepover.Name) Then GoTo TheEnd
             StepOver_Override = ForceToDouble(Side_mill_Stepover.Text)
             StepOver_Override = Max(0.001, Min(ToolDiameter, StepOver_Override))
+            Side_mill_Stepover.Text = FormatDouble(StepOver_Override)
             ' Here the percent comes from the clamped value itself, not from the rounded stepover
             ' text.
             Side_mill_Stepover_PCT.Text = FormatDouble(100.0 * StepOver_Override / ToolDiameter)
