@@ -133,16 +133,13 @@ Partial Public Class frm2dMillPocket
 
             'Initialize global parameters
             If Not (InitializeRestParameters()) Then
-                ' A rest parameter failure stops the loop only on the last item. Earlier items go
-                ' on to validation and processing.
-                If ii = UBound(m_GroupItems) Then
-                    MsgBox(" Cannot initialize Rest Parameters ", MsgBoxStyle.OkOnly, " RenroRa")
-                    status = False
-                    ' Restore the full selection group before leaving, so the user's items are not
-                    ' lost.
-                    ReGroupItems(m_Document, m_GroupItems)
-                    Exit For
-                End If
+                ' A rest parameter failure stops the loop on any item.
+                MsgBox(" Cannot initialize Rest Parameters ", MsgBoxStyle.OkOnly, " RenroRa")
+                status = False
+                ' Restore the full selection group before leaving, so the user's items are not
+                ' lost.
+                ReGroupItems(m_Document, m_GroupItems)
+                Exit For
             End If
 
             '   Check if form input is correct prior to processing
@@ -213,14 +210,14 @@ Partial Public Class frm2dMillPocket
                 m_Document.Group.Add(childOp)
 
                 'Process the rest operation
-                ProcessRebuild(childOp.Technology, ChildTechType, False)
+                If ProcessRebuild(childOp.Technology, ChildTechType, False) < 0 Then status = False
 
                 ' Clear the group before recursing, so the child's selection does not carry into
                 ' the next rebuild.
                 m_Document.Group.Clear()
 
                 'Process children of the child rest
-                ProcessChildrenRestOperations(ChildrenOps(ChildOpID))
+                If Not ProcessChildrenRestOperations(ChildrenOps(ChildOpID)) Then status = False
 
             End If
 
@@ -595,16 +592,19 @@ Partial Public Class frm2dMillPocket
         '   Place user default file or current file as reserve value
         If Not OutputParameters(tempParameterFile, CType(0, espGraphicObjectType)) Then
             MsgBox("...CANNOT output parameters ????? ", MsgBoxStyle.OkOnly, " RenroRa")
+            Process2AxisPocket_rotated = False
         Else
             Dim GeomType As espGraphicObjectType
             GeomType = CType(0, espGraphicObjectType)
             myOutline = GetGeometryForOperation(HighFeatureSet, GeomType)
             If myOutline Is Nothing Then
                 MsgBox("No geometry for operation", MsgBoxStyle.OkOnly, " RenroRa")
+                Process2AxisPocket_rotated = False
                 Exit Function
             End If
             If myOutline.Count < 1 Then
                 MsgBox("No geometry for operation", MsgBoxStyle.OkOnly, " RenroRa")
+                Process2AxisPocket_rotated = False
                 Exit Function
             End If
 
@@ -626,9 +626,11 @@ Partial Public Class frm2dMillPocket
                 transOutline = TransformFeatureChains(m_Document, myOutline, myLayer, myPlane, WEDM)
 
                 '   OUTPUT geometry to xml file (EspritToRenroRa.xml) and geometry.dxf file
-                retVal = OutputGeometry(myOutline, Nothing, FreeFile(), tempGeometryFile, VMToleranc, True, WEDM)
+                retVal = OutputGeometry(transOutline, Nothing, FreeFile(), tempGeometryFile, VMToleranc, True, WEDM)
                 If Not retVal Then
                     MsgBox("...CANNOT output geometry ????? ", MsgBoxStyle.OkOnly, " RenroRa")
+                    Process2AxisPocket_rotated = False
+                    If transOutline IsNot Nothing Then m_Document.SelectionSets.Remove(transOutline.Name)
                     If myPlane IsNot Nothing Then
                         m_Document.Planes.Remove(myPlane.Name)
                     End If
@@ -644,9 +646,12 @@ Partial Public Class frm2dMillPocket
 
                 If iVMTotal < 0 Then
                     MsgBox("...CANNOT call RenroRa successfully ????? ", MsgBoxStyle.OkOnly, " RenroRa")
+                    Process2AxisPocket_rotated = False
+                    If myLayer IsNot Nothing Then m_Document.Layers.Remove(myLayer.Name)
                     If myPlane IsNot Nothing Then
                         m_Document.Planes.Remove(myPlane.Name)
                     End If
+                    If transOutline IsNot Nothing Then m_Document.SelectionSets.Remove(transOutline.Name)
                     Exit Function
                 End If
 
@@ -658,15 +663,18 @@ Partial Public Class frm2dMillPocket
                 '   Read binary file to extract toolpaths and create Esprit process
                 If iRetVal <= 0 Then
                     OutputErrorMessage(iRetVal)
+                    Process2AxisPocket_rotated = False
+                    If myLayer IsNot Nothing Then m_Document.Layers.Remove(myLayer.Name)
                     If myPlane IsNot Nothing Then
                         m_Document.Planes.Remove(myPlane.Name)
                     End If
+                    If transOutline IsNot Nothing Then m_Document.SelectionSets.Remove(transOutline.Name)
                     Exit Function
                 End If
             End If  '   Batch mode
             '   Create Esprit process
             iRetVal = CreateEspritProcess(myOutline, transOutline, myPlane, iVMTotal, tempRenroraFile, HighFeatureSet)
-            Process2AxisPocket_rotated = CBool(iRetVal)
+            Process2AxisPocket_rotated = (iRetVal >= 0)
 
             If iRetVal < 0 Then
                 MsgBox("...CANNOT create Esprit Process ????? ", MsgBoxStyle.OkOnly, " RenroRa")
