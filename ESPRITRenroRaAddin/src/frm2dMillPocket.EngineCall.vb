@@ -16,7 +16,6 @@ Partial Public Class frm2dMillPocket
         Dim FeatureChain As Esprit.FeatureChain
         Dim Operation As Esprit.Operation
         Dim Geometry As SelectionSet
-        Dim NewSelectionSet As SelectionSet
         Dim GeometryCount As Integer
         Dim tempList As String
         Dim tempshortName As String
@@ -33,7 +32,6 @@ Partial Public Class frm2dMillPocket
         GeometryCount = m_Document.Group.Count
 
         ' If more than tw are selected then, the first will represent the loop, the rest will be ignored.
-        NewSelectionSet = m_Document.SelectionSets.Add(System.Guid.NewGuid.ToString)
         ' With an empty group, Geometry is still Nothing and is returned as such.
         If GeometryCount >= 1 Then
             Geometry = Utilities_General.GetFeatureChainsFromGroup(m_Document, Guid.NewGuid.ToString, ParentFeatureSet, firstFeatureType)
