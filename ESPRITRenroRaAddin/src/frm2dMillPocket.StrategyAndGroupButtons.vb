@@ -172,20 +172,22 @@ Partial Public Class frm2dMillPocket
             ' Both slot values default to zero and are replaced only when an override is on.
             m_VMUParameters.setParameter(VMU_Parameter.Slot_Depth_of_Cut, dblType, "0.0")
             m_VMUParameters.setParameter(VMU_Parameter.Slot_Feedrate, dblType, "0.0")
-            If (OverrideSlotFeedrate.Text = "Yes") Then
+            If (OverrideMaxSlotDepth.Text = "Yes") Then
                 overrideSlotSpeed = True
                 ' Send values of Slot_DOC and Slot_FeedRate
                 m_VMUParameters.setParameter(VMU_Parameter.Slot_Depth_of_Cut, dblType, Slot_Depth_of_Cut.Text)
+                slotDOC = ForceToDouble(Slot_Depth_of_Cut.Text)
             End If
             If (OverrideSlotFeedrate.Text = "Yes") Then
                 overrideSlotSpeed = True
                 m_VMUParameters.setParameter(VMU_Parameter.Slot_Feedrate, dblType, Slot_Feedrate_PM.Text)
+                slotFR = ForceToDouble(Slot_Feedrate_PM.Text)
             End If
             ' Updating Slot_DOC and Slot_FeedRate fields
             If (overrideSlotSpeed) Then
                 ComputeSlotParameters(ToolDia, stepover, axialDOC, feedrate, slotDOC, slotFR)
-                ' When an override is on, the computed slotDOC and slotFR replace the values just
-                ' taken from the slot fields.
+                ' The overridden values taken from the slot fields pass through unchanged, and the
+                ' other one is computed from them.
                 m_VMUParameters.setParameter(VMU_Parameter.Slot_Depth_of_Cut, dblType, CStr(slotDOC))
                 m_VMUParameters.setParameter(VMU_Parameter.Slot_Feedrate, dblType, CStr(slotFR))
 
