@@ -501,6 +501,7 @@ Partial Public Class frm2dMillPocket
 
     Private Sub High_Feedrate_PT_LocationChanged(sender As Object, e As EventArgs) Handles High_Feedrate_PT.LocationChanged
         If Not m_FirstTime Then
+            ReConfigureTextBoxes(High_Feedrate_PM, High_Feedrate_PT, 0)
         End If
     End Sub
 
