@@ -56,8 +56,7 @@ Partial Public Class frm2dMillPocket
             If OverrideSlotFeedrate.Text = "No" Then
                 Exit Sub
             End If
-            ' No formula is evaluated before pairing here; the evaluation happens afterwards,
-            ' inside ProcessKeyDown.
+            ' AdjustFeedrates evaluates the formula in the per-tooth box before it pairs it.
             Call AdjustFeedrates(Slot_Feedrate_PM, Slot_Feedrate_PT, _
                eFeedsType.ePT, Spindle_Speed_RPM.Text, e)
 
