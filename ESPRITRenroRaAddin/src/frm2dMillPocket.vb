@@ -171,7 +171,7 @@ Partial Public Class frm2dMillPocket
     ''' </summary>
     Private Const GWL_STYLE As Integer = -16
 
-    Private Declare Function BringWindowToTop Lib "user32" (ByVal hwnd As Long) As Long
+    Private Declare Function BringWindowToTop Lib "user32" (ByVal hwnd As IntPtr) As Integer
 
     ''' <summary>
     ''' The ".\" prefix makes the loader resolve the DLL against the process's current directory,
@@ -212,11 +212,11 @@ Partial Public Class frm2dMillPocket
     ''' The alias binds to the ANSI entry point exported by user32. Used with GWL_STYLE, it returns
     ''' the current style bits so they can be changed and written back with SetWindowLong.
     ''' </summary>
-    Private Declare Function GetWindowLong Lib "user32" Alias "GetWindowLongA" (ByVal hwnd As Long, ByVal nIndex As Long) As Long
+    Private Declare Function GetWindowLong Lib "user32" Alias "GetWindowLongA" (ByVal hwnd As IntPtr, ByVal nIndex As Integer) As Integer
     ''' <summary>
     ''' Writes the whole style value in one step. Read the current value with GetWindowLong first
     ''' and change only the bits intended, or every other style bit of the window is replaced.
     ''' </summary>
-    Private Declare Function SetWindowLong Lib "user32" Alias "SetWindowLongA" (ByVal hwnd As Long, ByVal nIndex As Long, ByVal dwNewLong As Long) As Long
+    Private Declare Function SetWindowLong Lib "user32" Alias "SetWindowLongA" (ByVal hwnd As IntPtr, ByVal nIndex As Integer, ByVal dwNewLong As Integer) As Integer
 
 End Class
