@@ -289,17 +289,20 @@ Partial Public Class frm3AxisMillRough
                 'Initialize
                 m_VMUParameters.setParameter(VMU_Parameter.Slot_Depth_of_Cut, aDouble, "0.0")
                 m_VMUParameters.setParameter(VMU_Parameter.Slot_Feedrate, aDouble, "0.0")
-                If OverrideSlotFeedrate.Text = "Yes" Then
+                If OverrideMaxSlotDepth.Text = "Yes" Then
                     UserFeedrate = True
                     m_VMUParameters.setParameter(VMU_Parameter.Slot_Depth_of_Cut, aDouble, Slot_Depth_of_Cut.Text)
+                    SlotDepthOfCut = Utilities_Form.ForceToDouble(Slot_Depth_of_Cut.Text)
                 End If
                 If OverrideSlotFeedrate.Text = "Yes" Then
                     UserFeedrate = True
                     m_VMUParameters.setParameter(VMU_Parameter.Slot_Feedrate, aDouble, Slot_Feedrate_PM.Text)
+                    SlotFeedrate = Utilities_Form.ForceToDouble(Slot_Feedrate_PM.Text)
                 End If
 
                 If UserFeedrate Then
-                    ' The computed slot depth and feedrate replace the values written just above.
+                    ' The overridden values pass through unchanged, and the other one is computed from
+                    ' them.
                     ' This reads Stepover, Depth_Of_Cut and Feedrate back from m_VMUParameters, so
                     ' those must already have been set earlier in this function.
                     Utilities_Math.ComputeSlotParameters(ToolDiameter, ToolStepOver, DepthOfCut, Feedrate, SlotDepthOfCut, SlotFeedrate)
