@@ -248,8 +248,8 @@ Partial Public Class frm3AxisMillRough
         ' per-minute feed conversions below divide or multiply by it.
         Dim bHaveParams As Boolean = Utilities_General.MillToolParameters(m_Document, Me.ToolName.Text, toolDiameter, cornerRadius, ptsPerInch, spindleDirection, "-666")
         If (bHaveParams = True) Then
-            ' RPM is read here once and never reassigned, so every feed conversion below uses the
-            ' speed typed on entry, even when the RPM text is recomputed from SPM just after.
+            ' RPM is read here and read again whenever the RPM text is recomputed from SPM just
+            ' after, so every feed conversion below uses the current speed.
             ' Convert.ToInt32 throws on empty or non-integer text.
             RPM = Convert.ToInt32(Me.Spindle_Speed_RPM.Text)
             rampRPM = Convert.ToInt32(Me.Ramp_Spindle_Speed_RPM.Text)
@@ -264,7 +264,8 @@ Partial Public Class frm3AxisMillRough
                     doCompute = Not (SuppressRPM = "Spindle_Speed_RPM")
                 End If
                 If doCompute Then
-                    Me.Spindle_Speed_RPM.Text = Convert.ToString(Utilities_Math.ComputeCutSpeedRPM(toolDiameter, Convert.ToInt32(Me.Spindle_Speed_SPM.Text), m_Document.SystemUnit))
+                    Me.Spindle_Speed_RPM.Text = Convert.ToString(Utilities_Math.ComputeCutSpeedRPM(toolDiameter, Convert.ToInt32(Convert.ToDouble(Me.Spindle_Speed_SPM.Text)), m_Document.SystemUnit))
+                    RPM = Convert.ToInt32(Convert.ToDouble(Me.Spindle_Speed_RPM.Text))
                 End If
             End If
             ' Same rule as the main spindle, but keyed on "Ramp_Spindle_Speed_RPM". rampRPM only
@@ -278,7 +279,7 @@ Partial Public Class frm3AxisMillRough
                     doCompute = Not (SuppressRPM = "Ramp_Spindle_Speed_RPM")
                 End If
                 If doCompute Then
-                    Me.Ramp_Spindle_Speed_RPM.Text = Convert.ToString(Utilities_Math.ComputeCutSpeedRPM(toolDiameter, Convert.ToInt32(Me.Ramp_Spindle_Speed_SPM.Text), m_Document.SystemUnit))
+                    Me.Ramp_Spindle_Speed_RPM.Text = Convert.ToString(Utilities_Math.ComputeCutSpeedRPM(toolDiameter, Convert.ToInt32(Convert.ToDouble(Me.Ramp_Spindle_Speed_SPM.Text)), m_Document.SystemUnit))
                 End If
             End If
 
@@ -334,7 +335,7 @@ Partial Public Class frm3AxisMillRough
             Me.Stepover.Text = Utilities_Form.FormatDouble(Convert.ToDouble(Me.Stepover_PCT.Text) * toolDiameter / 100)
             ' Side-mill stepover uses the same rule. For example, 10 percent of a 0.5 diameter
             ' gives 0.05.
-            Me.Side_mill_Stepover.Text = Format(Convert.ToDouble(Me.Side_mill_Stepover_PCT.Text) * toolDiameter / 100, "")
+            Me.Side_mill_Stepover.Text = Utilities_Form.FormatDouble(Convert.ToDouble(Me.Side_mill_Stepover_PCT.Text) * toolDiameter / 100)
 
             ' Compute Slot Parameters
 
