@@ -15,7 +15,7 @@ Partial Public Class frm2dMillPocket
                                              Top:=Me.Toolpath_CCW.Top + Me.Toolpath_CCW.Height, Left:=Me.Toolpath_CCW.Left, Width:=m_PictureWidth, Height:=m_PictureHeight, _
                                              margin:=m_PictureBorder, color:=Utilities_General.vmlGroupBox)
         'Move control to the top
-        Me.boxMillPocket_6.Controls.SetChildIndex(Me.Toolpath_CCW, 0)
+        Me.boxMillPocket_6.Controls.SetChildIndex(Me.pnlClimbConventional_Image, 0)
         ' Focus returns to the combo box so the panel opens without moving the input position.
         Me.Toolpath_CCW.Focus()
     End Sub

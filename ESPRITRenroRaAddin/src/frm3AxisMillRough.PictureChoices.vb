@@ -224,7 +224,7 @@ Partial Class frm3AxisMillRough
     End Sub
     Private Sub Toolpath_CCW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Toolpath_CCW.Click
         Call InitializePicturePanel(pnlClimbConventional_Image, PictureBox_Climb, PictureBox_Conventional, Toolpath_CCW.Top + Toolpath_CCW.Height, Toolpath_CCW.Left, m_PictureWidth, m_PictureHeight, m_PictureBorder, vmlGroupBox)
-        boxMillPocket_6.Controls.SetChildIndex(Toolpath_CCW, 0)
+        boxMillPocket_6.Controls.SetChildIndex(pnlClimbConventional_Image, 0)
         Toolpath_CCW.Focus()
     End Sub
     Private Sub PictureBox_Climb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox_Climb.Click
