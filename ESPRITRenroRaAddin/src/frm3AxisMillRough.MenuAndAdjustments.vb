@@ -83,7 +83,7 @@ Partial Public Class frm3AxisMillRough
         btnMillPocket_14.Tag = action
         btnToolPathBoundary.Tag = action
         btnIslandFeatures.Tag = action
-        boxStockAutomation.Tag = action
+        btnStockAutomation.Tag = action
         btnMillPocket_15.Tag = action
         btnMillPocket_16.Tag = action
         AccuracyButton.Tag = action
