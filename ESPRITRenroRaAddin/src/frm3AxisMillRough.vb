@@ -56,7 +56,7 @@ Partial Public Class frm3AxisMillRough
 
 #Region "Public Dlls"
 
-    Private Declare Function BringWindowToTop Lib "user32" (ByVal hwnd As Long) As Long
+    Private Declare Function BringWindowToTop Lib "user32" (ByVal hwnd As IntPtr) As Integer
     ''' <summary>
     ''' The path ".\RenroRaResources.dll" is relative, so Windows resolves it against the process's
     ''' current directory, not the folder this add-in was loaded from. The library is loaded on the
@@ -109,13 +109,13 @@ Partial Public Class frm3AxisMillRough
     Public Shared Function SetParent(ByVal hWndChild As IntPtr, ByVal hWndNewParent As IntPtr) As IntPtr
     End Function
 
-    Private Declare Function GetWindowLong Lib "user32" Alias "GetWindowLongA" (ByVal hwnd As Long, ByVal nIndex As Long) As Long
+    Private Declare Function GetWindowLong Lib "user32" Alias "GetWindowLongA" (ByVal hwnd As IntPtr, ByVal nIndex As Integer) As Integer
     ''' <summary>
     ''' SetWindowLong replaces the whole value at the given index. To change one style bit, read the
     ''' current style with GetWindowLong, change that bit, and write the result back. Writing a bare
     ''' constant would clear every other style bit. The A suffix selects the ANSI entry points.
     ''' </summary>
-    Private Declare Function SetWindowLong Lib "user32" Alias "SetWindowLongA" (ByVal hwnd As Long, ByVal nIndex As Long, ByVal dwNewLong As Long) As Long
+    Private Declare Function SetWindowLong Lib "user32" Alias "SetWindowLongA" (ByVal hwnd As IntPtr, ByVal nIndex As Integer, ByVal dwNewLong As Integer) As Integer
 
 #End Region
 
