@@ -474,7 +474,7 @@ Partial Public Class frm2dMillPocket
 
         '   Write parameters required from RenroRa to file (ESPtoVMParamters.txt)
         '   Place user default file or current file as reserve value
-        GeomType = CType(0, espGraphicObjectType)
+        GeomType = espGraphicObjectType.Undefined
         myOutline = GetGeometryForOperation(HighFeatureSet, GeomType)
 
         ' Parameters are written before the geometry is checked, so the file exists even when
@@ -590,12 +590,12 @@ Partial Public Class frm2dMillPocket
 
         '   Write parameters required from RenroRa to file (ESPtoVMParamters.txt)
         '   Place user default file or current file as reserve value
-        If Not OutputParameters(tempParameterFile, CType(0, espGraphicObjectType)) Then
+        If Not OutputParameters(tempParameterFile, espGraphicObjectType.Undefined) Then
             MsgBox("...CANNOT output parameters ????? ", MsgBoxStyle.OkOnly, " RenroRa")
             Process2AxisPocket_rotated = False
         Else
             Dim GeomType As espGraphicObjectType
-            GeomType = CType(0, espGraphicObjectType)
+            GeomType = espGraphicObjectType.Undefined
             myOutline = GetGeometryForOperation(HighFeatureSet, GeomType)
             If myOutline Is Nothing Then
                 MsgBox("No geometry for operation", MsgBoxStyle.OkOnly, " RenroRa")
