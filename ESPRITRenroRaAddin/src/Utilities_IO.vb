@@ -851,40 +851,28 @@ Module Utilities_IO
         ' entry.
         PrintLine(FileID, (numSS + If(SS_Heap Is Nothing, 0, SS_Heap.Count)) * 2)
 
-        For i = 1 To SS.Count
-            obj = SS(i)
-            If obj.GraphicObjectType = espGraphicObjectType.espFeatureChain Then
-                PrintLine(FileID, 0)
-                PrintLine(FileID, "LAYER")
-                PrintLine(FileID, 2)
-                ' Layer names are numbered from 0 in chain order, and the entity pass below must
-                ' assign the same numbers.
-                PrintLine(FileID, "PART-LOOP-" & Convert.ToString(LoopNumber))
-                PrintLine(FileID, 0)
-                PrintLine(FileID, "LAYER")
-                PrintLine(FileID, 2)
-                PrintLine(FileID, "MATERIAL-LOOP-" & Convert.ToString(LoopNumber))
-                LoopNumber = LoopNumber + 1
-            Else
-                Continue For
-            End If
-        Next
-        If Not (SS_Heap Is Nothing) Then
-            For i = 1 To SS_Heap.Count
-                obj = SS_Heap(i)
+        ' The heap set's chains follow the part chains and carry the numbering on.
+        For Each LoopSet As Esprit.SelectionSet In {SS, SS_Heap}
+            If LoopSet Is Nothing Then Continue For
+            For i = 1 To LoopSet.Count
+                obj = LoopSet(i)
                 If obj.GraphicObjectType = espGraphicObjectType.espFeatureChain Then
                     PrintLine(FileID, 0)
                     PrintLine(FileID, "LAYER")
                     PrintLine(FileID, 2)
+                    ' Layer names are numbered from 0 in chain order, and the entity pass below
+                    ' must assign the same numbers.
                     PrintLine(FileID, "PART-LOOP-" & Convert.ToString(LoopNumber))
                     PrintLine(FileID, 0)
                     PrintLine(FileID, "LAYER")
                     PrintLine(FileID, 2)
                     PrintLine(FileID, "MATERIAL-LOOP-" & Convert.ToString(LoopNumber))
                     LoopNumber = LoopNumber + 1
+                Else
+                    Continue For
                 End If
             Next
-        End If
+        Next
 
         PrintLine(FileID, 0)
         PrintLine(FileID, "ENDTAB")
