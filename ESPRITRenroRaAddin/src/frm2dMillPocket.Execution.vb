@@ -630,14 +630,7 @@ Partial Public Class frm2dMillPocket
                 If Not retVal Then
                     MsgBox("...CANNOT output geometry ????? ", MsgBoxStyle.OkOnly, " RenroRa")
                     Process2AxisPocket_rotated = False
-                    If transOutline IsNot Nothing Then m_Document.SelectionSets.Remove(transOutline.Name)
-                    If myPlane IsNot Nothing Then
-                        m_Document.Planes.Remove(myPlane.Name)
-                    End If
-                    ' The layer is removed only if the transform created one.
-                    If myLayer Is Nothing Then Exit Function
-                    'If Esprit layer exist, remove before return
-                    m_Document.Layers.Remove(myLayer.Name)
+                    cleanUp(m_Document, myLayer, myPlane, transOutline)
                     Exit Function
                 End If
 
@@ -647,11 +640,7 @@ Partial Public Class frm2dMillPocket
                 If iVMTotal < 0 Then
                     MsgBox("...CANNOT call RenroRa successfully ????? ", MsgBoxStyle.OkOnly, " RenroRa")
                     Process2AxisPocket_rotated = False
-                    If myLayer IsNot Nothing Then m_Document.Layers.Remove(myLayer.Name)
-                    If myPlane IsNot Nothing Then
-                        m_Document.Planes.Remove(myPlane.Name)
-                    End If
-                    If transOutline IsNot Nothing Then m_Document.SelectionSets.Remove(transOutline.Name)
+                    cleanUp(m_Document, myLayer, myPlane, transOutline)
                     Exit Function
                 End If
 
@@ -664,11 +653,7 @@ Partial Public Class frm2dMillPocket
                 If iRetVal <= 0 Then
                     OutputErrorMessage(iRetVal)
                     Process2AxisPocket_rotated = False
-                    If myLayer IsNot Nothing Then m_Document.Layers.Remove(myLayer.Name)
-                    If myPlane IsNot Nothing Then
-                        m_Document.Planes.Remove(myPlane.Name)
-                    End If
-                    If transOutline IsNot Nothing Then m_Document.SelectionSets.Remove(transOutline.Name)
+                    cleanUp(m_Document, myLayer, myPlane, transOutline)
                     Exit Function
                 End If
             End If  '   Batch mode
