@@ -248,7 +248,7 @@ Partial Public Class frm3AxisMillRough
         ' per-minute feed conversions below divide or multiply by it.
         Dim bHaveParams As Boolean = Utilities_General.MillToolParameters(m_Document, Me.ToolName.Text, toolDiameter, cornerRadius, ptsPerInch, spindleDirection, "-666")
         If (bHaveParams = True) Then
-            ' RPM is read here and read again whenever the RPM text is recomputed from SPM just
+            ' RPM is read here and takes the new value whenever the RPM is recomputed from SPM just
             ' after, so every feed conversion below uses the current speed.
             ' Convert.ToInt32 throws on empty or non-integer text.
             RPM = Convert.ToInt32(Me.Spindle_Speed_RPM.Text)
@@ -264,8 +264,8 @@ Partial Public Class frm3AxisMillRough
                     doCompute = Not (SuppressRPM = "Spindle_Speed_RPM")
                 End If
                 If doCompute Then
-                    Me.Spindle_Speed_RPM.Text = Convert.ToString(Utilities_Math.ComputeCutSpeedRPM(toolDiameter, Convert.ToInt32(Convert.ToDouble(Me.Spindle_Speed_SPM.Text)), m_Document.SystemUnit))
-                    RPM = Convert.ToInt32(Convert.ToDouble(Me.Spindle_Speed_RPM.Text))
+                    RPM = Utilities_Math.ComputeCutSpeedRPM(toolDiameter, Convert.ToInt32(Convert.ToDouble(Me.Spindle_Speed_SPM.Text)), m_Document.SystemUnit)
+                    Me.Spindle_Speed_RPM.Text = Convert.ToString(RPM)
                 End If
             End If
             ' Same rule as the main spindle, but keyed on "Ramp_Spindle_Speed_RPM". rampRPM only
