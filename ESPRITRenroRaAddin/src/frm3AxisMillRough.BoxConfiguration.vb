@@ -538,12 +538,6 @@ Partial Public Class frm3AxisMillRough
 
                 Me.boxIslandFeatures.Visible = True
 
-            Else
-
-                txtBoundaryFeature.Visible = False
-                lblBoundaryFeature.Visible = False
-                btnBoundaryFeature.Visible = False
-
             End If
 
             txtProfileOffset.Top = vTop
@@ -551,10 +545,6 @@ Partial Public Class frm3AxisMillRough
 
             vTop = vTop + txtProfileOffset.Height + vSpace
 
-        End If
-
-        If cbxToolPathBoundary.SelectedItem <> "Feature" Then
-            Me.boxIslandFeatures.Visible = False
         End If
 
         boxToolPathBoundary.Height = vTop
