@@ -122,8 +122,7 @@ Partial Public Class frm3AxisMillRough
                 aTechMill3DRough.ZFeedratePM = System.Convert.ToDouble(Ramp_Feedrate_PM.Text)
                 aTechMill3DRough.ZFeedratePT = System.Convert.ToDouble(Ramp_Feedrate_PT.Text)
                 ' RPM comes from m_VMUParameters, not from the form, so
-                ' ConvertUserParametersToRenrora must run first. When Override_Ramp is not "No",
-                ' that value is the ramp RPM.
+                ' ConvertUserParametersToRenrora must run first.
                 m_VMUParameters.getParameter(VMU_Parameter.Spindle_Speed, aTechMill3DRough.SpindleSpeedRPM)
                 ' Convert.ToInt32 throws on text with a fraction, such as "12.5", as well as on
                 ' empty text.
@@ -326,9 +325,6 @@ Partial Public Class frm3AxisMillRough
                 m_VMUParameters.setParameter(VMU_Parameter.Ramp_Spindle_Speed, anInteger, Spindle_Speed_RPM.Text)
                 m_VMUParameters.setParameter(VMU_Parameter.Dwell_After_Plunge, aDouble, CStr(0.0))
             Else
-                ' This overwrites the main Spindle_Speed with the ramp RPM, and
-                ' FillInTechnologyParameters later copies that value into SpindleSpeedRPM.
-                m_VMUParameters.setParameter(VMU_Parameter.Spindle_Speed, anInteger, Ramp_Spindle_Speed_RPM.Text)
                 m_VMUParameters.setParameter(VMU_Parameter.Ramp_Spindle_Speed, anInteger, Ramp_Spindle_Speed_RPM.Text)
                 m_VMUParameters.setParameter(VMU_Parameter.Dwell_After_Plunge, aDouble, Dwell_After_Plunge.Text)
 

@@ -22,7 +22,8 @@ Public Class HostRemachiningTests
     End Function
 
     ' Picks the command and fills in the form that docks: the tool from the tool list, the stepover, the
-    ' depth of cut, the RPM, the operation's name (the command's) and for mill-turn the spindle and head.
+    ' depth of cut, the RPM, a ramp RPM of its own, the operation's name (the command's) and for mill-turn the
+    ' spindle and head.
     Private Shared Function Dock(window As EspritHost.HostWindow, command As String, tool As String) As frm3AxisMillRough
         PickMenu(window.Machining, command)
         Dim form = DockedForm(Of frm3AxisMillRough)(window)
@@ -30,13 +31,15 @@ Public Class HostRemachiningTests
         Field(form, "Stepover").Text = "2"
         Field(form, "Depth_Of_Cut").Text = "5"
         Field(form, "Spindle_Speed_RPM").Text = "1200"
+        Choose(form, "Override_Ramp", "Yes")
+        Field(form, "Ramp_Spindle_Speed_RPM").Text = "500"
         Field(form, "OperationName").Text = command
         If command.Contains("MillTurn") Then PickWorkSetup(form)
         Return form
     End Function
 
-    ' The grouped roughing is listed as the rest's previous operation; the rest keeps the RPM typed and
-    ' cuts in the slot, which the roughing left, and not over the step, which it cleared.
+    ' The grouped roughing is listed as the rest's previous operation; the rest keeps the RPM typed, not the
+    ' ramp's, and cuts in the slot, which the roughing left, and not over the step, which it cleared.
     Private Shared Sub Remachine(roughCommand As String, restCommand As String)
         Using window As New EspritHost.HostWindow()
             Dim document = Rough(window, roughCommand)
