@@ -481,8 +481,7 @@ namespace Esprit
 		}
 		public void Dispose()
 		{
-			// Runs the finalization logic now. The finalizer is then suppressed so that logic
-			// doesn't run a second time.
+			// Releases all references to COM objects held onto by this .NET class.
 			this.RemoveAllEventSinks();
 			GC.SuppressFinalize(this);
 		}

@@ -967,8 +967,7 @@ namespace Esprit
         }
 
         /// <summary>
-        /// Runs the finalization path directly, then suppresses the finalizer so it does not run a
-        /// second time for this instance.
+        /// Releases all references to COM objects held onto by this .NET class.
         /// </summary>
         public void Dispose()
         {

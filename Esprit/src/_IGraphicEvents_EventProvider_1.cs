@@ -373,7 +373,7 @@ namespace Esprit
 		}
 
 		/// <summary>
-		/// GC.SuppressFinalize stops a second run of Finalize by the collector.
+		/// Releases all references to COM objects held onto by this .NET class.
 		/// </summary>
 		public void Dispose()
 		{

@@ -386,8 +386,7 @@ namespace Esprit
         }
 
         /// <summary>
-        /// Runs Finalize directly, then suppresses the finalizer so the garbage collector does not
-        /// run it again.
+        /// Releases all references to COM objects held onto by this .NET class.
         /// </summary>
         public void Dispose()
         {

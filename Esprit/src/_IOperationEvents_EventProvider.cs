@@ -846,8 +846,7 @@ namespace Esprit
 		}
 
 		/// <summary>
-		/// Runs Finalize directly; GC.SuppressFinalize then stops the garbage collector from
-		/// running it a second time.
+		/// Releases all references to COM objects held onto by this .NET class.
 		/// </summary>
 		public void Dispose()
 		{

@@ -1281,7 +1281,7 @@ namespace Esprit
 		}
 
 		/// <summary>
-		/// Calls Finalize directly, then tells the GC not to call it again for this instance.
+		/// Releases all references to COM objects held onto by this .NET class.
 		/// </summary>
 		public void Dispose()
 		{
